@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits Form
 
-    Private WithEvents MQTTClients As List(Of uPLibrary.Networking.M2Mqtt.MqttClient)
+    Private Delegate Sub UpdateControlTextDelegate(Ctrl As Control, value As String)
 
     Private Sub MQTTPublish(key As String, JSONString As String)
     End Sub

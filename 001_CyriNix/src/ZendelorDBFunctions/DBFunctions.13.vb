@@ -526,6 +526,13 @@ Namespace ZendelorDBFunctions
             Me.InvokeAsync("ReturnCurrencies", New Object() {Token}, Me.ReturnCurrenciesOperationCompleted, userState)
         End Sub
         
+        Private Sub OnReturnCurrenciesOperationCompleted(ByVal arg As Object)
+            If (Not (Me.ReturnCurrenciesCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent ReturnCurrenciesCompleted(Me, New ReturnCurrenciesCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
     End Class
     
 End Namespace

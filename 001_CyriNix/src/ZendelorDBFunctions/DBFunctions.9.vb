@@ -403,6 +403,20 @@ Namespace ZendelorDBFunctions
             Me.changeTSEditAsync(Token, TSID, StartTime, EndTime, Location, Customer, TaskDescription, Workdone, UserID, BillDuration, TimeID, LunchTime, BillingRate, InvoicePrice, Nothing)
         End Sub
         
+        Public Overloads Sub changeTSEditAsync(ByVal Token As String, ByVal TSID As Long, ByVal StartTime As String, ByVal EndTime As String, ByVal Location As String, ByVal Customer As String, ByVal TaskDescription As String, ByVal Workdone As String, ByVal UserID As String, ByVal BillDuration As String, ByVal TimeID As String, ByVal LunchTime As String, ByVal BillingRate As String, ByVal InvoicePrice As String, ByVal userState As Object)
+            If (Me.changeTSEditOperationCompleted Is Nothing) Then
+                Me.changeTSEditOperationCompleted = AddressOf Me.OnchangeTSEditOperationCompleted
+            End If
+            Me.InvokeAsync("changeTSEdit", New Object() {Token, TSID, StartTime, EndTime, Location, Customer, TaskDescription, Workdone, UserID, BillDuration, TimeID, LunchTime, BillingRate, InvoicePrice}, Me.changeTSEditOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnchangeTSEditOperationCompleted(ByVal arg As Object)
+            If (Not (Me.changeTSEditCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent changeTSEditCompleted(Me, New changeTSEditCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
     End Class
     
 End Namespace

@@ -6,6 +6,39 @@ Imports System.Xml.Serialization
 Namespace ZendelorDBFunctions
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub AddDialCampaignCompletedEventHandler(ByVal sender As Object, ByVal e As AddDialCampaignCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub AddDialCampaignV2CompletedEventHandler(ByVal sender As Object, ByVal e As AddDialCampaignV2CompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub AddDialCampaignV3CompletedEventHandler(ByVal sender As Object, ByVal e As AddDialCampaignV3CompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub AllowIPCompletedEventHandler(ByVal sender As Object, ByVal e As AllowIPCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub BillTSEditCompletedEventHandler(ByVal sender As Object, ByVal e As BillTSEditCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub BlobUpdateCompletedEventHandler(ByVal sender As Object, ByVal e As BlobUpdateCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub CalculateDiscountCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub CallExchangeRateAPICompletedEventHandler(ByVal sender As Object, ByVal e As CallExchangeRateAPICompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub ChargeCCCompletedEventHandler(ByVal sender As Object, ByVal e As ChargeCCCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub ChargeCCManualStrCompletedEventHandler(ByVal sender As Object, ByVal e As ChargeCCManualStrCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
+    Public Delegate Sub ChargeCCTokenCompletedEventHandler(ByVal sender As Object, ByVal e As ChargeCCTokenCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub ChargeECheckCompletedEventHandler(ByVal sender As Object, ByVal e As ChargeECheckCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _

@@ -75,6 +75,63 @@ Namespace GeneralServices
         '''<remarks/>
         Public Event GetSchemaColumnsCompleted As GetSchemaColumnsCompletedEventHandler
         
+        '''<remarks/>
+        Public Event MessageBoxCompleted As MessageBoxCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetItemQuantitiesCompleted As GetItemQuantitiesCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event ProductsSearchCompleted As ProductsSearchCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event ProductsCompleted As ProductsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event ContactsSearchCompleted As ContactsSearchCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event ContactsCompleted As ContactsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event NewContactsCompleted As NewContactsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event CompaniesCompleted As CompaniesCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event CCMerchantsCompleted As CCMerchantsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event CountriesCompleted As CountriesCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event CategoriesCompleted As CategoriesCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event EbayItemsCompleted As EbayItemsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event UserLoginCompleted As UserLoginCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event UsersCompleted As UsersCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event NewUsersCompleted As NewUsersCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event WarehouseBinLocationsCompleted As WarehouseBinLocationsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event NewWarehouseBinLocationsCompleted As NewWarehouseBinLocationsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event PhysicalCountsCompleted As PhysicalCountsCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event NewPhysicalCountsCompleted As NewPhysicalCountsCompletedEventHandler
+        
     End Class
     
 End Namespace

@@ -196,13 +196,6 @@ Namespace GeneralServices
     End Class
     
     ''' <summary>
-    ''' A handler attaches only if its signature matches exactly: an Object sender and this exact
-    ''' argument type. A handler written for the base AsyncCompletedEventArgs does not fit here.
-    ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub AddressValidationCompletedEventHandler(ByVal sender As Object, ByVal e As AddressValidationCompletedEventArgs)
-    
-    ''' <summary>
     ''' Handlers typed on plain AsyncCompletedEventArgs get no Result property, so nothing throws
     ''' when the call fails. The handler must check e.Error and e.Cancelled itself, or a failed call
     ''' passes unnoticed.
@@ -226,40 +219,10 @@ Namespace GeneralServices
     Public Delegate Sub CopyFileCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub CorrectAddressCompletedEventHandler(ByVal sender As Object, ByVal e As CorrectAddressCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub CountriesCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub CreditAmazonPayCompletedEventHandler(ByVal sender As Object, ByVal e As CreditAmazonPayCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub DeleteSellBriteItemCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostConvertLabelToZPLCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostConvertLabelToZPLCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostCreateBatchCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostCreateBatchCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostCreateManifestCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostCreateManifestCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostGetCarriersCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostGetCarriersCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostGetManifestCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostGetManifestCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostRefundCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostRefundCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostShipmentIDCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostShipmentIDCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub EasyPostStartTrackingCompletedEventHandler(ByVal sender As Object, ByVal e As EasyPostStartTrackingCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub EbayItemsCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
@@ -271,30 +234,12 @@ Namespace GeneralServices
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub ExecuteNonQueryCompletedEventHandler(ByVal sender As Object, ByVal e As ExecuteNonQueryCompletedEventArgs)
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub GetCompanyTableCompletedEventHandler(ByVal sender As Object, ByVal e As GetCompanyTableCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub GetEasyPostRateEstimateCompletedEventHandler(ByVal sender As Object, ByVal e As GetEasyPostRateEstimateCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub GetEasyPostShipmentCompletedEventHandler(ByVal sender As Object, ByVal e As GetEasyPostShipmentCompletedEventArgs)
-    
     ''' <summary>
     ''' Pairs with GetItemQuantitiesCompletedEventArgs, so a handler receives the quantities as a
     ''' String through e.Result.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub GetItemQuantitiesCompletedEventHandler(ByVal sender As Object, ByVal e As GetItemQuantitiesCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub GetMagentoInStockStatusCompletedEventHandler(ByVal sender As Object, ByVal e As GetMagentoInStockStatusCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub GetMagentoProductCompletedEventHandler(ByVal sender As Object, ByVal e As GetMagentoProductCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub GetMagentoProductVisibilityCompletedEventHandler(ByVal sender As Object, ByVal e As GetMagentoProductVisibilityCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub GetSchemaColumnsCompletedEventHandler(ByVal sender As Object, ByVal e As GetSchemaColumnsCompletedEventArgs)
@@ -304,15 +249,6 @@ Namespace GeneralServices
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub GetSchemaTablesCompletedEventHandler(ByVal sender As Object, ByVal e As GetSchemaTablesCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub ManualRatesV3CompletedEventHandler(ByVal sender As Object, ByVal e As ManualRatesV3CompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub ManualRatesV8CompletedEventHandler(ByVal sender As Object, ByVal e As ManualRatesV8CompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub ManualShippingLabelCompletedEventHandler(ByVal sender As Object, ByVal e As ManualShippingLabelCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub MessageBoxCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
@@ -349,79 +285,12 @@ Namespace GeneralServices
     Public Delegate Sub ReturnDatasetCompletedEventHandler(ByVal sender As Object, ByVal e As ReturnDatasetCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub ReturnLabelCompletedEventHandler(ByVal sender As Object, ByVal e As ReturnLabelCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub ReturnReportingDatasetCompletedEventHandler(ByVal sender As Object, ByVal e As ReturnReportingDatasetCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SKUSKUVaultInventoryCompletedEventHandler(ByVal sender As Object, ByVal e As SKUSKUVaultInventoryCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SKUVaultInventoryCompletedEventHandler(ByVal sender As Object, ByVal e As SKUVaultInventoryCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SKUVaultLocationsCompletedEventHandler(ByVal sender As Object, ByVal e As SKUVaultLocationsCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SendEMailCompletedEventHandler(ByVal sender As Object, ByVal e As SendEMailCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SendPasswordResetEmailCompletedEventHandler(ByVal sender As Object, ByVal e As SendPasswordResetEmailCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SetMagentoInStockStatusCompletedEventHandler(ByVal sender As Object, ByVal e As SetMagentoInStockStatusCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SetMagentoMaxSaleCompletedEventHandler(ByVal sender As Object, ByVal e As SetMagentoMaxSaleCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SetMagentoProductVisibilityCompletedEventHandler(ByVal sender As Object, ByVal e As SetMagentoProductVisibilityCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SetMagentoTaxCodeCompletedEventHandler(ByVal sender As Object, ByVal e As SetMagentoTaxCodeCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SetSKUVaultQuantitiesCompletedEventHandler(ByVal sender As Object, ByVal e As SetSKUVaultQuantitiesCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub SetSKUVaultQuantityCompletedEventHandler(ByVal sender As Object, ByVal e As SetSKUVaultQuantityCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub ShipShopifyCompletedEventHandler(ByVal sender As Object, ByVal e As ShipShopifyCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub ShippingLabelCompletedEventHandler(ByVal sender As Object, ByVal e As ShippingLabelCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub TrackingWavCompletedEventHandler(ByVal sender As Object, ByVal e As TrackingWavCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub UpdateFacebookAvailabilityCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateFacebookAvailabilityCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub UpdateFacebookIDsCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateFacebookIDsCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub UserLoginCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub UsersCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub VerifyPasswordHashCompletedEventHandler(ByVal sender As Object, ByVal e As VerifyPasswordHashCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub WarehouseBinLocationsCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
-    
-    ''' <summary>
-    ''' This type and SKUVaultLocationsCompletedEventHandler take different argument types, so a
-    ''' handler written for one cannot be attached where the other is expected.
-    ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub getSKUVaultLocationsCompletedEventHandler(ByVal sender As Object, ByVal e As getSKUVaultLocationsCompletedEventArgs)
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
-    Public Delegate Sub pickSKUVaultCompletedEventHandler(ByVal sender As Object, ByVal e As pickSKUVaultCompletedEventArgs)
     
 End Namespace
