@@ -18,6 +18,8 @@ Partial Public Class Form1
         If LoggedInUserName = "" Then Login.ShowDialog()
         LastActiveForm = Me
         Dim UserFolder As String = "c:\ralmeno\oneapp\" & LoggedInUserName & "\"
+        ' c:\ralmeno\ holds the picture cache, the user's folder oneapp.ini and forms.txt.
+        My.Computer.FileSystem.CreateDirectory("c:\ralmeno\")
         My.Computer.FileSystem.CreateDirectory(UserFolder)
         If File.Exists(UserFolder & "oneapp.ini") Then INIRecords = File.ReadAllLines(UserFolder & "oneapp.ini") Else INIRecords = New String() {}
         GeneralServices.Url = My.Settings.CyriNix_GeneralServices_GeneralServices
