@@ -15,7 +15,8 @@ Partial Public Class Form1
     ''' is then drawn. Login runs this again after a new sign-in.
     ''' </summary>
     Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
-        If LoggedInUserName = "" Then Login.ShowDialog()
+        ' A dialog is only hidden when it closes: disposing it gives the next sign-in a new one.
+        If LoggedInUserName = "" Then Login.ShowDialog() : Login.Dispose()
         LastActiveForm = Me
         Dim UserFolder As String = "c:\ralmeno\oneapp\" & LoggedInUserName & "\"
         ' c:\ralmeno\ holds the picture cache, the user's folder oneapp.ini and forms.txt.
@@ -40,6 +41,10 @@ Partial Public Class Form1
                 Forms.forms.Add(JsonConvert.DeserializeObject(Of Class1.Form)(Row("Model").ToString()))
             Next
         End If
+        ' A menu item with no items never opens, so its DropDownOpening would never fill it.
+        InventoryToolStripMenuItem_DropDownOpening(Me, EventArgs.Empty)
+        FulfillmentToolStripMenuItem_DropDownOpening(Me, EventArgs.Empty)
+        AdministrationToolStripMenuItem_DropDownOpening(Me, EventArgs.Empty)
         If Forms.forms.Count > 0 Then
             SelectedForm = Forms.forms(0).name
             DrawForm()
