@@ -59,6 +59,7 @@ Public Class SearchList
 
         Dim reader As New StreamReader(response.GetResponseStream())
         Dim responseText As String = reader.ReadToEnd()
+        response.Close()
 
         ' Any literal {"d":null} text is removed before parsing. The result is late-bound, so a
         ' reply lacking items or RecordCount fails here at run time.
@@ -77,7 +78,7 @@ Public Class SearchList
                 Dim found As Boolean = False
                 For Each col As SharedClass.Class1.controlColumns In ControlModel.controlColumns
                     If col.columnIndex = columnIndex Then
-                        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(CallByName(item, col.dataColumn, CallType.Get))
+                        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(CStr(CallByName(item, col.dataColumn, CallType.Get)))
                         found = True
                         Exit For
                     End If
@@ -150,8 +151,9 @@ Public Class SearchList
 
     Private Sub PageSizeComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PageSizeComboBox.SelectedIndexChanged
         PageSize = CInt(PageSizeComboBox.Text)
-        ' Nothing is fetched until the list already holds rows.
+        ' Nothing is fetched until the list already holds rows. A new size starts again at page 1.
         If ListView1.Items.Count > 0 Then
+            PageNumber = 1
             PopulateList()
         End If
     End Sub

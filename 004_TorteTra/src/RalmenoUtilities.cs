@@ -51,7 +51,7 @@ namespace TorteTra
                         diff = Convert.ToDouble(TS.TotalDays / 365);
                         break;
                     case "q":
-                        diff = Convert.ToDouble(TS.TotalDays / 365 / 4);
+                        diff = Convert.ToDouble(TS.TotalDays / 365 * 4);
                         break;
                     default:
                         diff = Convert.ToDouble(TS.TotalDays);

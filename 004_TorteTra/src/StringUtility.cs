@@ -21,7 +21,7 @@ namespace TorteTra
 
         public static String Mid(String param, int startIndex)
         {
-            return param.Substring(startIndex);
+            return param.Substring(startIndex - 1);
         }
 
     }
