@@ -116,6 +116,7 @@ Public Class LibraryTests
             Chart.GunaChart1.DrawToBitmap(Picture, New Rectangle(0, 0, 400, 300 - Top))
             Dim Count = Function(c As Color) (From x In Enumerable.Range(0, 400) From y In Enumerable.Range(0, 300 - Top) Where Picture.GetPixel(x, y).ToArgb() = c.ToArgb()).Count()
             Dim Red = Count(Color.Red), Blue = Count(Color.Blue)
+            ' Each dataset has a 12x12 legend square; the red bar is twice as tall as the blue.
             Assert.Greater(Blue, 0)
             Assert.That(Red - 144, Iz.EqualTo(2 * (Blue - 144)).Within(Blue \ 10))
         End Using
