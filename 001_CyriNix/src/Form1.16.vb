@@ -59,7 +59,7 @@ Partial Public Class Form1
         Dim col As Int32 = 1
         Dim row As Int64
 
-        GeneralServices.Url = "https://services.example/generalservices/servicesv1a.asmx"
+        GeneralServices.Url = My.Settings.CyriNix_GeneralServices_GeneralServices
 
         ExcelPackage.LicenseContext = LicenseContext.Commercial
 
@@ -67,7 +67,7 @@ Partial Public Class Form1
         Dim xlPackage As New ExcelPackage(New IO.FileInfo("C:\Ralmeno\Amazon orders to ship.xlsx"))
 
 
-        Dim sheet = xlPackage.Workbook.Worksheets(col)
+        Dim sheet = xlPackage.Workbook.Worksheets(0)
 
         ' Starts at row 1, so a header row is looked up like any order. Only a matching invoice
         ' writes to column 2.
@@ -132,6 +132,29 @@ Partial Public Class Form1
             CleanProjectToolStripMenuItem.Visible = True
             CopyModelToolStripMenuItem.Visible = True
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Prints the record shown, found as the File menu finds it: the page's printTemplate is HTML
+    ''' in which each {Field} of that record becomes its value; the hidden PrintWebView is given
+    ''' the document and asked to print it.
+    ''' </summary>
+    Private Async Sub PrintToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintToolStripMenuItem.Click
+        Dim familyNbr As Long = 0
+        Dim familyColumn As String = ""
+        For Each item As SharedClass.Class1.FormControl In GetModelForm(SelectedForm).formControls
+            If item.isID Then
+                familyNbr = Val("0" & GetControl(item.Name, Nothing).Text)
+                familyColumn = item.dataModel
+            End If
+        Next
+        Dim Document As String = GetModel(SelectedForm, "printTemplate")
+        For Each Field As KeyValuePair(Of String, Object) In GetRalmenoObject(familyColumn, "ID=" & familyNbr)(0)
+            Document = Document.Replace("{" & Field.Key & "}", Net.WebUtility.HtmlEncode(Convert.ToString(Field.Value)))
+        Next
+        Await PrintWebView.EnsureCoreWebView2Async()
+        PrintWebView.CoreWebView2.NavigateToString(Document)
+        PrintWebView.CoreWebView2.ShowPrintUI()
     End Sub
 
 End Class

@@ -7,6 +7,8 @@ Imports Newtonsoft.Json
 Public Class PublishForm
 
     Private Sub PublishForm_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' The dialog is closed, not disposed, so Load runs again on its next showing.
+        PagesCheckedListBox.Items.Clear()
         For Each Page In Form1.Forms.forms
             PagesCheckedListBox.Items.Add(Page.name, True)
         Next
@@ -17,7 +19,13 @@ Public Class PublishForm
         For Each Page In Form1.Forms.forms
             If Not PagesCheckedListBox.CheckedItems.Contains(Page.name) Then Continue For
             Dim Version As Long = 0
-            For Each Row As Object In Form1.GetRalmenoObject("ApplicationForms", "Form=" & Uri.EscapeDataString(Page.name))
+            Dim Rows As Object = Form1.GetRalmenoObject("ApplicationForms", "Form=" & Uri.EscapeDataString(Page.name))
+            ' Nothing when the server could not be asked: without the page's versions none is sent.
+            If Rows Is Nothing Then
+                Form1.ShowMessageBox("The versions of " & Page.name & " could not be read", MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
+            For Each Row As Object In Rows
                 Version = Math.Max(Version, CLng(Row.Version))
             Next
             Dim Record As New Dictionary(Of String, Object) From {{"ID", ""}, {"Form", Page.name}, {"Version", Version + 1}, {"Model", JsonConvert.SerializeObject(Page)}, {"Application", Page.application}, {"UpdatedBy", Form1.LoggedInUserName}, {"UpdateDate", Now}}

@@ -3,9 +3,10 @@ Public Class VersionUpdate
 
 
         Dim WS As New GeneralServices.GeneralServices
-        WS.Url = "https://www.services.example/generalservices/servicesv1a.asmx"
-        ' Backup taken before forms.txt is overwritten below.
-        FileCopy("c:\ralmeno\oneapp\" & Form1.LoggedInUserName & "\forms.txt", "c:\ralmeno\oneapp\" & Form1.LoggedInUserName & "\forms.save")
+        WS.Url = Form1.GeneralServices.Url
+        ' Backup taken before forms.txt is overwritten below; a user whose pages came from the
+        ' server at the start has no forms.txt yet.
+        If IO.File.Exists("c:\ralmeno\oneapp\" & Form1.LoggedInUserName & "\forms.txt") Then FileCopy("c:\ralmeno\oneapp\" & Form1.LoggedInUserName & "\forms.txt", "c:\ralmeno\oneapp\" & Form1.LoggedInUserName & "\forms.save")
         ' Rebuilt only from fetched rows; forms the service omits are dropped.
         Form1.Forms.forms.Clear()
         ' Returns each Form's highest-Version row; rows tied at that maximum are all added.
