@@ -56,7 +56,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub UpdateExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UpdateExcelToolStripMenuItem.Click
-        Dim col As Int32 = 1
+        Dim col As Int32 = 0
         Dim row As Int64
 
         GeneralServices.Url = My.Settings.CyriNix_GeneralServices_GeneralServices
@@ -67,7 +67,7 @@ Partial Public Class Form1
         Dim xlPackage As New ExcelPackage(New IO.FileInfo("C:\Ralmeno\Amazon orders to ship.xlsx"))
 
 
-        Dim sheet = xlPackage.Workbook.Worksheets(0)
+        Dim sheet = xlPackage.Workbook.Worksheets(col)
 
         ' Starts at row 1, so a header row is looked up like any order. Only a matching invoice
         ' writes to column 2.
