@@ -4,7 +4,7 @@
 Public Class UserControl1
     Inherits UserControl
 
-    Private WithEvents Editor As New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .AcceptsTab = True}
+    Private WithEvents Editor As New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Both, .AcceptsTab = True}
 
     Public Sub New()
         Controls.Add(Editor)
@@ -19,6 +19,13 @@ Public Class UserControl1
             Editor.Text = value
         End Set
     End Property
+
+    ' The editor fills the control. Not docked: Mono lays out a docked multiline box that is added
+    ' to a window already shown one line high.
+    Protected Overrides Sub OnResize(e As EventArgs)
+        MyBase.OnResize(e)
+        Editor.Bounds = ClientRectangle
+    End Sub
 
     Private Sub Editor_TextChanged(sender As Object, e As EventArgs) Handles Editor.TextChanged
         OnTextChanged(e)

@@ -172,9 +172,9 @@ Partial Public Class Form1
     Private Sub TextBoxContextMenuStrip_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TextBoxContextMenuStrip.Opening
 
         CutToolStripMenuItem.Enabled = False
-        CopyToolStripMenuItem.Enabled = False
-        PasteToolStripMenuItem.Enabled = False
-        DeleteToolStripMenuItem.Enabled = False
+        CopyToolStripMenuItem1.Enabled = False
+        PasteToolStripMenuItem1.Enabled = False
+        DeleteToolStripMenuItem1.Enabled = False
         SelectAllToolStripMenuItem.Enabled = False
         OpenToolStripMenuItem.Enabled = False
         OpenInNewPageToolStripMenuItem.Enabled = False
@@ -186,15 +186,16 @@ Partial Public Class Form1
         SelectAllToolStripMenuItem.Enabled = True
 
         If Clipboard.ContainsText() Then
-            PasteToolStripMenuItem.Enabled = True
+            PasteToolStripMenuItem1.Enabled = True
         End If
 
         Dim TB As Guna2TextBox = CType(SelectedControl, Guna2TextBox)
-        ' Cut and Copy need a non-empty selection, Paste only needs text on the clipboard, and the
-        ' Open items need a hyperlink target in the model.
+        ' Cut, Copy and Delete need a non-empty selection, Paste only needs text on the clipboard,
+        ' and the Open items need a hyperlink target in the model.
         If TB.SelectionLength > 0 Then
             CutToolStripMenuItem.Enabled = True
-            CopyToolStripMenuItem.Enabled = True
+            CopyToolStripMenuItem1.Enabled = True
+            DeleteToolStripMenuItem1.Enabled = True
         End If
 
         Dim hyperlink As String = GetModel(SelectedForm, SelectedControl.Name, "hyperlink")
@@ -251,7 +252,7 @@ Partial Public Class Form1
     End Sub
     Private Sub OpenInNewPageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenInNewPageToolStripMenuItem.Click
         Dim tb As Guna2TextBox = GetControl(GetModel(SelectedForm, SelectedControl.Name, "name"), Nothing)
-        Dim strModel As String = GetModel(SelectedForm, SelectedControl.Name, "DataModel") & "(" & GetModel(SelectedForm, SelectedControl.Name, "DataColumn") & "=" & tb.Text & ")"
+        Dim strModel As String = GetModel(SelectedForm, SelectedControl.Name, "DataColumn") & "=" & tb.Text
         ' The target opens in a separate window and SelectedForm is left unchanged here.
         OpenInNewWindow(GetModel(SelectedForm, SelectedControl.Name, "hyperlink"), strModel)
     End Sub

@@ -537,11 +537,11 @@ Partial Public Class Form1
         ' Counts only datasets that have no fillColor. The palette has eight entries, so the ninth
         ' such dataset onward gets no fill color added.
         Dim int As Integer = -1
+        ' The axis maximum is the largest value of all datasets. Starting at 1 keeps it at least 1
+        ' when every value is zero or negative.
+        Dim maxdp As Double = 1
         For Each dataas In obj.dataset
             Dim GunaBarDataset = New Guna.Charts.WinForms.GunaBarDataset()
-            ' Starting at 1 keeps the axis maximum at least 1 when every value is zero or
-            ' negative.
-            Dim maxdp As Double = 1
             If dataas.fillColor Is Nothing Then
                 int += 1
                 Select Case int

@@ -135,6 +135,8 @@ Partial Public Class Form1
         ' Pending messages for the new window, such as its activation, are processed while
         ' SelectedForm still holds its previous value.
         System.Windows.Forms.Application.DoEvents()
+        ' The page is drawn on the pop-up even where its activation comes later (Mono).
+        LastActiveForm = popup
 
         ' SelectedForm stays set to FormToShow after this returns.
         SelectedForm = FormToShow

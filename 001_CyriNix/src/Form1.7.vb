@@ -47,7 +47,7 @@ Partial Public Class Form1
         If Mid(result, 1, 1) = "["c Then
             dt = JsonConvert.DeserializeObject(Of List(Of System.Dynamic.ExpandoObject))(result.Replace("{""d"":null}", ""))
         Else
-            If InStr(result, "messaqge") > 0 Then
+            If InStr(result, "message") > 0 Then
                 dt = JsonConvert.DeserializeObject(Of System.Dynamic.ExpandoObject)(result.Replace("{""d"":null}", ""))
                 ShowMessageBox(dt.message, vbOKOnly)
                 Exit Sub
@@ -93,7 +93,7 @@ Partial Public Class Form1
                             Dim columns = control.dataColumn.Split(".")
                             If UBound(columns) = 1 Then
                                 Dim Column1 = CallByName(dt(0), columns(0), CallType.Get)
-                                If CallByName(Column1, control.dataColumn, CallType.Get) = "True" Then
+                                If CallByName(Column1, columns(1), CallType.Get) = "True" Then
                                     GetControlCheckBox(control.Name, Nothing).Checked = True
                                 Else
                                     GetControlCheckBox(control.Name, Nothing).Checked = False
@@ -109,7 +109,7 @@ Partial Public Class Form1
                             Dim columns = control.dataColumn.Split(".")
                             If UBound(columns) = 1 Then
                                 Dim Column1 = CallByName(dt(0), columns(0), CallType.Get)
-                                If CallByName(Column1, control.dataColumn, CallType.Get) = "True" Then
+                                If CallByName(Column1, columns(1), CallType.Get) = "True" Then
                                     GetControlToggleSwitch(control.Name, SelForm).Checked = True
                                 Else
                                     GetControlToggleSwitch(control.Name, SelForm).Checked = False
@@ -121,12 +121,12 @@ Partial Public Class Form1
                                     GetControlToggleSwitch(control.Name, SelForm).Checked = False
                                 End If
                             End If
-                        ElseIf control.Type = "Calendar" Then
+                        ElseIf control.Type = "MonthCalendar" Then
                             Dim columns = control.dataColumn.Split(".")
                             If UBound(columns) = 1 Then
                                 Dim Column1 = CallByName(dt(0), columns(0), CallType.Get)
-                                If IsDate(CallByName(dt(0), control.dataColumn, CallType.Get)) Then
-                                    GetControlMonthCalendar(control.Name, Nothing).SetDate(CallByName(Column1, control.dataColumn, CallType.Get))
+                                If IsDate(CallByName(Column1, columns(1), CallType.Get)) Then
+                                    GetControlMonthCalendar(control.Name, Nothing).SetDate(CallByName(Column1, columns(1), CallType.Get))
                                 End If
                             Else
                                 If IsDate(CallByName(dt(0), control.dataColumn, CallType.Get)) Then
@@ -660,7 +660,7 @@ Partial Public Class Form1
                                                 ElseIf fcontrol.image > "" Then
                                                     Try
                                                         If Dir("c:\ralmeno\" + fcontrol.image) = "" Then
-                                                            Dim request2 As WebRequest = WebRequest.Create("http://images.example/images/framework/" + fcontrol.image)
+                                                            Dim request2 As WebRequest = WebRequest.Create(WebAddress & "/images/framework/" + fcontrol.image)
                                                             System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateCertificate)
                                                             Dim response2 As WebResponse = request2.GetResponse()
 

@@ -13,7 +13,7 @@ Partial Public Class Form1
     Sub ClearScreen(Optional DataModel As String = "")
         Dim F = GetModelForm(SelectedForm)
         For Each FCon In F.formControls
-            If IsNothing(FCon.dataModel) Then Continue For
+            If FCon.dataModel = "" Then Continue For
 
 
             If FCon.dataModel.ToLower = DataModel.ToLower Or DataModel = "" Then

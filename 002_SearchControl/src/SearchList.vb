@@ -77,7 +77,7 @@ Public Class SearchList
                 Dim found As Boolean = False
                 For Each col As SharedClass.Class1.controlColumns In ControlModel.controlColumns
                     If col.columnIndex = columnIndex Then
-                        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(CallByName(item, col.dataColumn, CallType.Get))
+                        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(CStr(CallByName(item, col.dataColumn, CallType.Get)))
                         found = True
                         Exit For
                     End If

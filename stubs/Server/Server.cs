@@ -14,10 +14,12 @@
 //   [brackets] and GetDate() are translated.
 // JSON (GET/POST .../servicesv1a.asmx/<Op>?<query>), Basic auth checked against Users on every
 //   route: UserLogin, MessageBox, Charts, any table T (GET filters, POST upsert), NewT, TSearch.
+// Page images: GET /images/framework/<file> serves <file> of the folder "images" in the working folder.
 // Licensing: CheckSiteID is always false, GetClientData and ReturnConnection always a SOAP fault.
 // It never grants a licence.
 // Conventions of this stand-in: tables with a CompanyNbr column are scoped to the signed-in user's
 // company; a table C with a column <T>ID is a child list of T (each T record carries "C": [rows]);
+// a column declared JSON holds a nested object (stored as its text, sent as JSON);
 // NewT is a template (all columns null, ID "", child lists []); chart SQL lives in table Charts;
 // Users.Password is write-only (never in a JSON reply or in GetSchemaColumns); a GET of a plain
 // table with SearchList's Offset/Records keys gets the search reply. SQL values are parameters,
@@ -97,6 +99,13 @@ static class Server
             try { reply = Route(c, path.Substring(GsPath.Length + 1), query); }
             catch (Exception e) { reply = Error(e.Message); }
             Send(c, 200, "application/json; charset=utf-8", reply.ToString(Formatting.None));
+        }
+        else if (lower.StartsWith("/images/framework/") && File.Exists(Path.Combine("images", Path.GetFileName(path))))
+        {
+            byte[] b = File.ReadAllBytes(Path.Combine("images", Path.GetFileName(path)));
+            c.Response.ContentLength64 = b.Length;
+            c.Response.OutputStream.Write(b, 0, b.Length);
+            c.Response.Close();
         }
         else Send(c, 404, "text/plain; charset=utf-8", "Not found");
     }
@@ -363,6 +372,7 @@ static class Server
     static JToken ToJson(Column col, object v)
     {
         if (v == null || v is DBNull) return JValue.CreateNull();
+        if (col != null && col.Decl.Equals("JSON", StringComparison.OrdinalIgnoreCase) && v is string) return JToken.Parse((string)v);
         if (v is DateTime) return new JValue(((DateTime)v).ToString("yyyy-MM-ddTHH:mm:ss", Inv));
         if (col != null && col.Kind == 'b' && !(v is bool)) { try { return new JValue(Convert.ToInt64(v, Inv) != 0); } catch { } }
         if (v is byte[]) return new JValue(Convert.ToBase64String((byte[])v));
