@@ -63,7 +63,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Object_DragDrop(sender As Object, e As DragEventArgs)
+    ''' <summary>
+    ''' A control dropped on a container goes into it; dropped on the page itself (this form) it
+    ''' leaves its container, so its InControl, and its caption's, become empty.
+    ''' </summary>
+    Private Sub Object_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
         If DesignModeToolStripMenuItem.Checked Then
             If SelectedControl Is Nothing Then Exit Sub
             ToolStripStatusLabel1.Text = SelectedControl.Name & " dropped on Panel " & sender.Name
@@ -92,7 +96,7 @@ Partial Public Class Form1
 
                 UpdateModel(SelectedForm, SelectedControl.Name, "X", SelectedControl.Location.X)
                 UpdateModel(SelectedForm, SelectedControl.Name, "Y", SelectedControl.Location.Y)
-                UpdateModel(SelectedForm, SelectedControl.Name, "InControl", sender.name)
+                UpdateModel(SelectedForm, SelectedControl.Name, "InControl", If(sender Is Me, "", sender.name))
 
                 If GetModel(SelectedForm, SelectedControl.Name, "Caption") > "" Then
                     Dim lbl As Control
@@ -111,7 +115,7 @@ Partial Public Class Form1
 
                         UpdateModel(SelectedForm, lbl.Name, "X", lbl.Location.X)
                         UpdateModel(SelectedForm, lbl.Name, "Y", lbl.Location.Y)
-                        UpdateModel(SelectedForm, lbl.Name, "InControl", sender.name)
+                        UpdateModel(SelectedForm, lbl.Name, "InControl", If(sender Is Me, "", sender.name))
                     End If
 
                 End If
@@ -270,6 +274,8 @@ Partial Public Class Form1
         CleanProjectToolStripMenuItem.Enabled = True
         PropertiesToolStripMenuItem.Enabled = True
         AddToolStripMenuItem.Enabled = True
+        ' A right-click on the page itself selects the page (Form1) for Properties and Delete.
+        Me.ContextMenuStrip = ContextMenuStrip1
         DrawForm()
     End Sub
 
@@ -283,6 +289,7 @@ Partial Public Class Form1
         CleanProjectToolStripMenuItem.Enabled = False
         PropertiesToolStripMenuItem.Enabled = False
         AddToolStripMenuItem.Enabled = False
+        Me.ContextMenuStrip = Nothing
         Properties.Hide()
         DrawForm()
     End Sub

@@ -575,9 +575,9 @@ Partial Public Class Form1
             .inControl = InControl.Name
             Form.formControls.Add(C)
             DrawForm(Nothing)
-            ' Tab pages are children of their tab control rather than of the form, so the drawn
-            ' page is looked up in the container's own Controls.
-            SelectedControl = InControl.Controls(ControlName)
+            ' Tab pages are children of their tab control rather than of the form, and DrawForm
+            ' has replaced that control, so the drawn page is looked up through its container.
+            SelectedControl = GetControl(ControlName)
             SelectedColumn = Nothing
             SelectedListViewColumn = Nothing
             PropertiesToolStripMenuItem_Click(sender, e)

@@ -334,10 +334,10 @@ Partial Public Class Form1
         Dim sName As String = "DataGridViewTextBoxColumn0"
         Dim form = GetModelForm(SelectedForm)
         If form Is Nothing Then Exit Sub
-        ' A control must be selected even when a grid column is selected. Adding a column clears
-        ' SelectedControl, so another column can be added only after a control is selected again.
-        If SelectedControl Is Nothing Then Exit Sub
-        Dim control = GetModelControl(SelectedForm, SelectedControl.Name)
+        ' The grid is the selected control or the owner of the selected column. Adding a column
+        ' selects the new column, so the next one goes to the same grid.
+        If SelectedControl Is Nothing And SelectedColumn Is Nothing Then Exit Sub
+        Dim control = GetModelControl(SelectedForm, If(SelectedControl Is Nothing, SelectedColumn.Name, SelectedControl.Name))
         ' A selected column takes priority over the selected control. The new column goes to the
         ' grid that owns the selected column, found by matching its name across all controls.
         If SelectedColumn Is Nothing = False Then
@@ -379,8 +379,8 @@ Partial Public Class Form1
         Dim sName As String = "DataGridViewComboBoxColumn0"
         Dim form = GetModelForm(SelectedForm)
         If form Is Nothing Then Exit Sub
-        If SelectedControl Is Nothing Then Exit Sub
-        Dim control = GetModelControl(SelectedForm, SelectedControl.Name)
+        If SelectedControl Is Nothing And SelectedColumn Is Nothing Then Exit Sub
+        Dim control = GetModelControl(SelectedForm, If(SelectedControl Is Nothing, SelectedColumn.Name, SelectedControl.Name))
         If SelectedColumn Is Nothing = False Then
             For Each i In form.formControls
                 For Each z In i.controlColumns
@@ -420,8 +420,8 @@ Partial Public Class Form1
         Dim sName As String = "DataGridViewCheckBoxColumn0"
         Dim form = GetModelForm(SelectedForm)
         If form Is Nothing Then Exit Sub
-        If SelectedControl Is Nothing Then Exit Sub
-        Dim control = GetModelControl(SelectedForm, SelectedControl.Name)
+        If SelectedControl Is Nothing And SelectedColumn Is Nothing Then Exit Sub
+        Dim control = GetModelControl(SelectedForm, If(SelectedControl Is Nothing, SelectedColumn.Name, SelectedControl.Name))
         If SelectedColumn Is Nothing = False Then
             For Each i In form.formControls
                 For Each z In i.controlColumns

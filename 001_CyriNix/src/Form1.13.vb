@@ -194,8 +194,9 @@ Partial Public Class Form1
                     AddColumnToolStripMenuItem.Visible = True
             End Select
 
-            BringToFrontToolStripMenuItem.Enabled = True
-            SendToBackToolStripMenuItem.Enabled = True
+            ' The page itself has no place in the z-order.
+            BringToFrontToolStripMenuItem.Enabled = SelectedControl IsNot Me
+            SendToBackToolStripMenuItem.Enabled = SelectedControl IsNot Me
             ' GetModel's result is compared as the text "True", and anything else leaves the item
             ' unchecked.
             If GetModel(SelectedForm, SelectedControl.Name, "bringToFront") = "True" Then
@@ -300,14 +301,14 @@ Partial Public Class Form1
             modelForm.formControls.Remove(GetModelControl(SelectedForm, SelectedControl.Name))
 
             ' After each removal the scan restarts, because a For Each cannot continue over a list
-            ' it has just modified. Matching is by inControl against the deleted control's name,
-            ' ignoring case.
+            ' it has just modified. A control goes when its inControl names no control left in the
+            ' model, so the deleted control's children go, then theirs.
             Dim foundAnother = True
             Do Until foundAnother = False
                 foundAnother = False
                 For Each modelControl In modelForm.formControls
                     If modelControl.inControl Is Nothing Then Continue For
-                    If modelControl.inControl.ToLower = SelectedControl.Name.ToLower Then
+                    If modelControl.inControl > "" AndAlso GetModelControl(SelectedForm, modelControl.inControl) Is Nothing Then
                         modelForm.formControls.Remove(modelControl)
                         foundAnother = True
                         Exit For
@@ -376,10 +377,10 @@ Partial Public Class Form1
 
                 For Each modelControl In modelForm.formControls
                     For Each modelDGColumn In modelControl.controlColumns
-                        ' Starting from the copied name, the highest numeric tail after a column's
-                        ' type prefix, across every control on the form, is kept.
-                        If Mid(modelDGColumn.Name, 1, Len(modelDGColumn.Type)).ToLower = modelDGColumn.Type.ToLower And IsNumeric(Mid(modelDGColumn.Name, Len(modelDGColumn.Type) + 1)) Then
-                            If Val(Mid(modelDGColumn.Name, Len(modelDGColumn.Type) + 1)) > Val(Mid(newModelDGColumn.Name, Len(modelDGColumn.Type) + 1)) Then
+                        ' Starting from the copied name, the highest numeric tail after the copied
+                        ' column's type prefix, across every control on the form, is kept.
+                        If Mid(modelDGColumn.Name, 1, Len(newModelDGColumn.Type)).ToLower = newModelDGColumn.Type.ToLower And IsNumeric(Mid(modelDGColumn.Name, Len(newModelDGColumn.Type) + 1)) Then
+                            If Val(Mid(modelDGColumn.Name, Len(newModelDGColumn.Type) + 1)) > Val(Mid(newModelDGColumn.Name, Len(newModelDGColumn.Type) + 1)) Then
                                 newModelDGColumn.Name = modelDGColumn.Name
                             End If
                         End If
@@ -491,8 +492,8 @@ Partial Public Class Form1
                 newModelCaption.OnTextChanged = copiedCaption.OnTextChanged
                 newModelControl.isID = False
                 'need to set the caption to the position as if it was the textbox in the copy to the left of the new textbox in the paste
-                Dim xDifference As Integer = GetModel(SelectedForm, CopiedControl.Name, "X") - GetModel(SelectedForm, copiedCaption.Name, "X")
-                Dim yDifference As Integer = GetModel(SelectedForm, CopiedControl.Name, "Y") - GetModel(SelectedForm, copiedCaption.Name, "Y")
+                Dim xDifference As Integer = CopiedControl.x - copiedCaption.x
+                Dim yDifference As Integer = CopiedControl.y - copiedCaption.y
                 ' The caption keeps the same offset from the control as in the original. A control
                 ' at X = 120 with its caption at X = 40 places the new caption at 5 - 80 = -75.
                 newModelCaption.x = 5 - xDifference

@@ -109,8 +109,11 @@ Partial Public Class Form1
         RunControlScript(sender, "OnClick")
     End Sub
 
+    ''' <summary>
+    ''' In design mode focus moves by itself when the page is redrawn, so only a click selects.
+    ''' </summary>
     Private Sub Object_GotFocus(sender As Object, e As EventArgs)
-        SelectObject(sender)
+        If DesignModeToolStripMenuItem.Checked = False Then SelectObject(sender)
         RunControlScript(sender, "OnGotFocus")
     End Sub
 

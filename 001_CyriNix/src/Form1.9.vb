@@ -991,6 +991,8 @@ Partial Public Class Form1
                         AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.LostFocus, AddressOf Object_LostFocus
                         AddHandler NewObject.CellMouseClick, AddressOf Object_ColumnHeaderMouseClick
+                        ' Mono raises CellMouseClick for cells only; a header click comes as this.
+                        AddHandler NewObject.ColumnHeaderMouseClick, AddressOf Object_ColumnHeaderMouseClick
                         AddHandler NewObject.ColumnWidthChanged, AddressOf Object_ColumnWidthChanged
                         AddHandler NewObject.KeyDown, AddressOf Object_KeyDown
                         AddHandler NewObject.MouseDown, AddressOf Object_MouseDown

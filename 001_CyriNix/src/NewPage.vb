@@ -151,7 +151,7 @@ createandsave:
     ''' </summary>
     Private Sub NewPage_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim response As HttpWebResponse = Nothing
-        Dim sUrl As String = "https://services.example/GeneralServices/Servicesv1a.asmx/Applications"
+        Dim sUrl As String = Form1.GeneralServices.Url & "/Applications"
         Dim request2 As HttpWebRequest = HttpWebRequest.Create(sUrl)
 
         request2.UserAgent = "RalmenoAPI"

@@ -79,6 +79,94 @@ Partial Public Class Properties
     Friend WithEvents OpenFileDialog1 As OpenFileDialog
 
     Dim Encrypt As New Encrypt()
+
+    ''' <summary>
+    ''' An edited value goes into the model through Form1.UpdateModel: of the selected grid column,
+    ''' of the page when Form1 itself is selected, else of the selected control. The page's
+    ''' Location is its left,top; Caption is the text of the caption label; a new LoginPassword is
+    ''' stored encrypted with the API token. A rename carries over to the controls that name the
+    ''' control as their container or caption. The page is redrawn, the selection pointed at the
+    ''' redrawn control or column, and the grid refilled (after this event, as it rebuilds rows).
+    ''' </summary>
+    Private Sub PropertiesGridView_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles PropertiesGridView.CellEndEdit
+        Dim Name As String = PropertiesGridView.Rows(e.RowIndex).Cells(0).Value
+        Dim Value As String = If(PropertiesGridView.Rows(e.RowIndex).Cells(1).Value, "").ToString
+        If Form1.SelectedColumn Is Nothing And Form1.SelectedControl Is Nothing Then Exit Sub
+        Dim Selected As String = If(Form1.SelectedColumn Is Nothing, Form1.SelectedControl.Name, Form1.SelectedColumn.Name)
+        Dim Target As String = Selected
+        Try
+            ' A colour the page can't draw is refused before it is stored.
+            If Name.EndsWith("Color") AndAlso Value > "" Then ColorTranslator.FromHtml(Value)
+            If Selected = "Form1" And Form1.SelectedColumn Is Nothing Then
+                If Name = "Location" Then
+                    Form1.UpdateModel(Form1.SelectedForm, "left", Value.Split(",")(0))
+                    Form1.UpdateModel(Form1.SelectedForm, "top", Value.Split(",")(1))
+                ElseIf Name <> "Name" Then
+                    Form1.UpdateModel(Form1.SelectedForm, Name, Value)
+                End If
+            Else
+                Select Case Name
+                    Case "Caption" : Target = Form1.GetModel(Form1.SelectedForm, Selected, "caption") : Name = "Text"
+                    Case "Date/Time" : Name = "datetime"
+                    Case "LoginPassword" : If Value = "************" Then Exit Sub Else Value = Encrypt.EncryptString(Value, Form1.APIToken)
+                End Select
+                If Target > "" Then Form1.UpdateModel(Form1.SelectedForm, Target, Name, Value)
+                If Name = "Name" Then
+                    For Each fc In Form1.GetModelForm(Form1.SelectedForm).formControls
+                        If fc.inControl = Selected Then fc.inControl = Value
+                        If fc.caption = Selected Then fc.caption = Value
+                    Next
+                    Selected = Value
+                End If
+            End If
+            Form1.DrawForm()
+        Catch ex As Exception
+            Console.WriteLine(ex.Message & " | " & ex.StackTrace)
+        End Try
+        If Form1.SelectedColumn IsNot Nothing Then
+            Form1.SelectedColumn = CType(Form1.GetControl(Form1.GetModelControl(Form1.SelectedForm, Selected).Name), DataGridView).Columns(Selected)
+        ElseIf Selected <> "Form1" Then
+            Form1.SelectedControl = Form1.GetControl(Selected)
+        End If
+        BeginInvoke(New MethodInvoker(AddressOf FillGrid))
+    End Sub
+
+    ''' <summary>
+    ''' The grid's buttons: Columns and Nodes open their editors on the selected control's model,
+    ''' Image picks a picture and copies it into c:\ralmeno\, where DrawForm reads it; these redraw
+    ''' the page, so the selection and the grid are renewed. The others (Code) open the script of
+    ''' the row's name in CodeBehind.
+    ''' </summary>
+    Private Sub PropertiesGridView_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles PropertiesGridView.CellContentClick
+        If e.RowIndex < 0 OrElse TypeOf PropertiesGridView.Rows(e.RowIndex).Cells(e.ColumnIndex) IsNot DataGridViewButtonCell Then Exit Sub
+        Dim Name As String = PropertiesGridView.Rows(e.RowIndex).Cells(0).Value
+        Dim Selected As String = Form1.SelectedControl.Name
+        Select Case Name
+            ' These dialogs close themselves and are disposed here once closed, so the next one
+            ' loads afresh; one disposed while shown would leave the other windows disabled.
+            Case "Columns"
+                PropertiesColumns.ModelControl = Form1.GetModelControl(Form1.SelectedForm, Selected)
+                PropertiesColumns.ShowDialog()
+                PropertiesColumns.Dispose()
+            Case "Nodes"
+                PropertiesNodes.ModelControl = Form1.GetModelControl(Form1.SelectedForm, Selected)
+                PropertiesNodes.ShowDialog()
+                PropertiesNodes.Dispose()
+            Case "Image"
+                If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+                Dim Image As String = IO.Path.GetFileName(OpenFileDialog1.FileName)
+                Dim Copy As String = IO.Path.Combine(IO.Path.GetFullPath("c:\ralmeno\"), Image)
+                If Copy <> OpenFileDialog1.FileName Then IO.File.Copy(OpenFileDialog1.FileName, Copy, True)
+                Form1.UpdateModel(Form1.SelectedForm, Selected, "image", Image)
+                Form1.DrawForm()
+            Case Else
+                CodeBehind.SaveButton.Tag = Name
+                CodeBehind.ShowDialog()
+                Exit Sub
+        End Select
+        If Selected <> "Form1" Then Form1.SelectedControl = Form1.GetControl(Selected)
+        FillGrid()
+    End Sub
     ''' <summary>
     ''' Appends the data source rows for FormControl. Which rows follow DataSource depends on its
     ''' dataSource: table, column and IsID for RestAPI, or client, topic and item for MQTT.

@@ -75,10 +75,10 @@ Public Class PropertiesColumns
             End If
         Next
         Form1.DrawForm(Nothing)
-        Dispose()
+        Close()
     End Sub
 
     Private Sub CancelButton_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
-        Dispose()
+        Close()
     End Sub
 End Class

@@ -7,7 +7,7 @@ Public Class PropertiesNodes
 
     Private Sub CancelButton_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
         ' Closes without touching controlColumns, so grid edits are discarded.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub OKButton_Click(sender As Object, e As EventArgs) Handles OKButton.Click
@@ -34,7 +34,7 @@ Public Class PropertiesNodes
         Next
         ' Redraws the designed form only after the level list has been fully replaced.
         Form1.DrawForm(Nothing)
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub PropertiesNodes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
