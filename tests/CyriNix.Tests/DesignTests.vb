@@ -143,6 +143,8 @@ Public Class DesignTests
         F.RunModeToolStripMenuItem.PerformClick()
         F.DesignModeToolStripMenuItem.PerformClick()
         Assert.IsTrue(F.FormComboBox.Visible And F.AddToolStripMenuItem.Enabled And F.SaveToolStripMenuItem.Enabled)
+        ' A right-click on the page itself opens the design menu for the page.
+        Assert.AreSame(F.ContextMenuStrip1, F.ContextMenuStrip)
         CollectionAssert.AreEqual({"Design", "Second"}, F.FormComboBox.Items)
         F.FormComboBox.SelectedItem = "Second"
         Assert.AreEqual("Second", F.SelectedForm)
@@ -151,6 +153,7 @@ Public Class DesignTests
         Assert.IsNull(F.Controls("TextBox1"))
         F.RunModeToolStripMenuItem.PerformClick()
         Assert.IsFalse(F.FormComboBox.Visible Or F.AddToolStripMenuItem.Enabled Or F.SaveToolStripMenuItem.Enabled)
+        Assert.IsNull(F.ContextMenuStrip)
         Assert.IsNotNull(F.Controls("Button1"))
     End Sub
 
@@ -401,8 +404,12 @@ Public Class DesignTests
         Assert.AreEqual({"-95", "25", "Name"}, {Model("Caption1").x.ToString, Model("Caption1").y.ToString, Model("Caption1").text})
         Assert.IsNotNull(F.GetControl("TextBox2"))
 
-        ' Cut: copy, delete, paste; the paste is numbered on from the name copied.
-        Menu(F.GetControl("TextBox2"), F.CopyToolStripMenuItem)
+        ' Cut: copy, delete, paste; the paste is numbered on from the name copied. A right-click
+        ' on a text box opens the design menu too.
+        Raise(F.GetControl("TextBox2"), "MouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Assert.AreEqual("TextBox2", F.ControlNameToolStripMenuItem.Text)
+        F.CopyToolStripMenuItem.PerformClick()
+        F.ContextMenuStrip1.Close()
         Menu(F.GetControl("TextBox2"), F.DeleteToolStripMenuItem)
         Assert.IsNull(Model("TextBox2"))
         Assert.IsNull(F.GetControl("TextBox2"))
