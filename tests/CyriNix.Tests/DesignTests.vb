@@ -184,13 +184,15 @@ Public Class DesignTests
         Assert.AreEqual("TabControl2", Model("TabPage3").inControl)
         Assert.AreEqual("Scanner1", F.SelectedControl.Name)
         ' Columns, from the grid's and the list view's menus.
+        ' After the first, a column (the one just added) is selected: the next goes to its grid.
+        Menu(F.GetControl("DataGridView1"), F.AddTextBoxToolStripMenuItem1)
         Menu(F.GetControl("DataGridView1"), F.AddTextBoxToolStripMenuItem1)
         Menu(F.GetControl("DataGridView1"), F.AddComboBoxToolStripMenuItem)
         Menu(F.GetControl("DataGridView1"), F.AddCheckBoxToolStripMenuItem)
         Menu(F.GetControl("ListView1"), F.AddColumnToolStripMenuItem)
-        CollectionAssert.AreEqual({"DataGridViewTextBoxColumn1", "DataGridViewTextBoxColumn2", "DataGridViewTextBoxColumn3", "DataGridViewComboBoxColumn1", "DataGridViewCheckBoxColumn1"},
+        CollectionAssert.AreEqual({"DataGridViewTextBoxColumn1", "DataGridViewTextBoxColumn2", "DataGridViewTextBoxColumn3", "DataGridViewTextBoxColumn4", "DataGridViewComboBoxColumn1", "DataGridViewCheckBoxColumn1"},
             From c In Model("DataGridView1").controlColumns Order By c.columnIndex Select c.Name)
-        CollectionAssert.AreEqual({"DataGridViewTextBoxColumn1", "DataGridViewTextBoxColumn2", "DataGridViewTextBoxColumn3", "DataGridViewComboBoxColumn1", "DataGridViewCheckBoxColumn1"},
+        CollectionAssert.AreEqual({"DataGridViewTextBoxColumn1", "DataGridViewTextBoxColumn2", "DataGridViewTextBoxColumn3", "DataGridViewTextBoxColumn4", "DataGridViewComboBoxColumn1", "DataGridViewCheckBoxColumn1"},
             From c As DataGridViewColumn In CType(F.GetControl("DataGridView1"), DataGridView).Columns Select c.Name)
         CollectionAssert.AreEqual({"ListViewColumn1", "ListViewColumn2"}, From c As ColumnHeader In CType(F.GetControl("ListView1"), ListView).Columns Select c.Name)
     End Sub
