@@ -99,6 +99,9 @@ Public Class PropertiesNodes
 
     'Edited modified and new 
     Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        ' Mono's grid keeps a value picked in the new-row placeholder nowhere, so there is nothing
+        ' to refresh (and its cells can't be read).
+        If e.RowIndex = DataGridView1.NewRowIndex Then Exit Sub
         If e.ColumnIndex = 0 And e.RowIndex > -1 Then
             ' Turns a cleared cell into "" so the ToString below can run.
             If DataGridView1.Rows(e.RowIndex).Cells(0).Value Is Nothing Then

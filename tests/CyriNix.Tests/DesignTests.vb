@@ -338,6 +338,8 @@ Public Class DesignTests
         Pick("TreeView1")
         F.PropertiesToolStripMenuItem.PerformClick()
         Harness.Answer(Of CyriNix.PropertiesNodes)(Sub(p)
+                                                       ' A pick in the new-row placeholder ends its edit too.
+                                                       Raise(p.DataGridView1, "CellEndEdit", New DataGridViewCellEventArgs(0, p.DataGridView1.NewRowIndex))
                                                        p.DataGridView1.Rows(0).Cells(2).Value = "Folder"
                                                        p.OKButton.PerformClick()
                                                    End Sub, Sub() Click("Nodes"))
