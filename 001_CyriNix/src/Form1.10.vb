@@ -274,8 +274,6 @@ Partial Public Class Form1
         CleanProjectToolStripMenuItem.Enabled = True
         PropertiesToolStripMenuItem.Enabled = True
         AddToolStripMenuItem.Enabled = True
-        ' A right-click on the page itself selects the page (Form1) for Properties and Delete.
-        Me.ContextMenuStrip = ContextMenuStrip1
         DrawForm()
     End Sub
 
@@ -289,7 +287,6 @@ Partial Public Class Form1
         CleanProjectToolStripMenuItem.Enabled = False
         PropertiesToolStripMenuItem.Enabled = False
         AddToolStripMenuItem.Enabled = False
-        Me.ContextMenuStrip = Nothing
         Properties.Hide()
         DrawForm()
     End Sub
