@@ -1,8 +1,8 @@
 // Stand-in server. It stands in for two services of the company that are not in the repository
 // and cannot be had: the GeneralServices web service (SOAP 1.1 and JSON, at
 // /generalservices/servicesv1a.asmx) and the licensing service (/globalmanagement/licensing.asmx).
-// It serves only what the programs in this repository call, in the shapes they send and parse
-// (see /work/shared/notes A §5, B §4, F §3.3-3.4). It is for testing on one machine: it listens on
+// It serves only what the programs in this repository call, in the shapes they send and parse.
+// It is for testing on one machine: it listens on
 // 127.0.0.1 only and has no hardening.
 //
 //   mono Server.exe <port> <database file>
