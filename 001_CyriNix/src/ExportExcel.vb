@@ -6,6 +6,8 @@ Public Class ExportExcel
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Button1.Enabled = False
+        ' Each export writes a file of its own; an earlier one may be open or already saved.
+        myFile = "c:\ralmeno\Excel" & Guid.NewGuid.ToString() & ".xlsx"
         Try
             MkDir("c:\ralmeno")
         Catch ex As Exception

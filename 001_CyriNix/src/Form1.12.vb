@@ -83,10 +83,10 @@ Partial Public Class Form1
         End With
         form.formControls.Add(panel)
         ' Each panel list starts with one child panel, and inControl ties that child to its parent
-        ' by name. The child's name is fixed and is not numbered by the loop above.
+        ' by name. The child is named after its own panel list.
         panel = New SharedClass.Class1.FormControl()
         With panel
-            .Name = "PanelList0-0"
+            .Name = sName & "-0"
             .Type = "Panel"
             ' The child sits 4 pixels in from the parent's top left corner.
             .x = 4
@@ -458,10 +458,50 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DGImageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DGImageToolStripMenuItem.Click
-
+        AddGridColumn("DataGridViewImageColumn", "Header Image", 100, sender, e)
     End Sub
 
     Private Sub DGButtonToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DGButtonToolStripMenuItem.Click
+        AddGridColumn("DataGridViewButtonColumn", "Header Button", 100, sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Adds a column of ColumnType to the selected grid, or to the grid of the selected column, as
+    ''' the handlers above do: named ColumnType and the next number over the page, after the grid's
+    ''' last column, then selected and shown in Properties.
+    ''' </summary>
+    Private Sub AddGridColumn(ColumnType As String, HeaderText As String, ColumnWidth As Integer, sender As Object, e As EventArgs)
+        Dim sName As String = ColumnType & "0"
+        Dim form = GetModelForm(SelectedForm)
+        If form Is Nothing Then Exit Sub
+        If SelectedControl Is Nothing And SelectedColumn Is Nothing Then Exit Sub
+        Dim control = GetModelControl(SelectedForm, If(SelectedControl Is Nothing, SelectedColumn.Name, SelectedControl.Name))
+        Dim Length As Integer = Len(ColumnType)
+        For Each i In form.formControls
+            For Each zz In i.controlColumns
+                If Mid(zz.Name, 1, Length).ToLower() = ColumnType.ToLower() And IsNumeric(Mid(zz.Name, Length + 1)) = True Then
+                    If Val(Mid(zz.Name, Length + 1)) > Val(Mid(sName, Length + 1)) Then sName = zz.Name
+                End If
+            Next
+        Next
+        sName = ColumnType & (Val(Mid(sName, Length + 1)) + 1).ToString
+        Dim column As New SharedClass.Class1.controlColumns
+        column.Name = sName
+        column.Type = ColumnType
+        column.Text = HeaderText
+        column.Width = ColumnWidth
+        column.visible = True
+        column.columnIndex = 0
+        For Each col In control.controlColumns
+            If Not col.columnIndex < column.columnIndex Then column.columnIndex = col.columnIndex + 1
+        Next
+        control.controlColumns.Add(column)
+        DrawForm(Nothing)
+        Dim lv As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
+        SelectedColumn = lv.Columns(sName)
+        SelectedListViewColumn = Nothing
+        SelectedControl = Nothing
+        PropertiesToolStripMenuItem_Click(sender, e)
     End Sub
 
 #End Region

@@ -140,7 +140,10 @@ Partial Public Class Form1
 
         ' SelectedForm stays set to FormToShow after this returns.
         SelectedForm = FormToShow
+        ' The main window's next redraw removes the controls of its own previous page.
+        Dim MainPreviousForm As Class1.Form = PreviousSelectedForm
         DrawForm("")
+        PreviousSelectedForm = MainPreviousForm
 
         ' A Nothing or empty query string compares equal to "" here, so no record is loaded into
         ' the popup.

@@ -28,6 +28,7 @@ Partial Public Class Form1
         End If
         If MQTTClients IsNot Nothing Then
             MQTTClients.Clear()
+            MQTTClientIds.Clear()
         End If
         ' Key capture is switched off for every redraw and switched back on only when the new
         ' definition holds a Scanner outside design mode. Screens without a scanner therefore stop
@@ -341,7 +342,6 @@ Partial Public Class Form1
                         AddHandler NewObject.Click, AddressOf Object_Click
                         AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.KeyDown, AddressOf Object_KeyDown
-                        AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.LostFocus, AddressOf Object_LostFocus
                         AddHandler NewObject.MouseDown, AddressOf Object_MouseDown
                         AddHandler NewObject.MouseUp, AddressOf Object_MouseUp
@@ -398,10 +398,8 @@ Partial Public Class Form1
                         ' Numeric boxes get Object_KeyDown_Numeric in place of Object_KeyDown,
                         ' never both.
                         If FC.numeric = True Then AddHandler NewObject.KeyDown, AddressOf Object_KeyDown_Numeric Else AddHandler NewObject.KeyDown, AddressOf Object_KeyDown
-                        AddHandler NewObject.Click, AddressOf Object_Click
                         AddHandler NewObject.TextChanged, AddressOf Object_TextChanged
                         AddHandler NewObject.LostFocus, AddressOf Object_LostFocus
-                        AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.MouseDown, AddressOf Object_MouseDown
                         AddHandler NewObject.MouseUp, AddressOf Object_MouseUp
                         ' Tag holds searchTextSize only for boxes that also get the KeyUp handler.
@@ -435,10 +433,8 @@ Partial Public Class Form1
                         AddHandler NewObject.Click, AddressOf Object_Click
                         AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.KeyDown, AddressOf Object_KeyDown
-                        AddHandler NewObject.Click, AddressOf Object_Click
                         AddHandler NewObject.TextChanged, AddressOf Object_TextChanged
                         AddHandler NewObject.LostFocus, AddressOf Object_LostFocus
-                        AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.MouseDown, AddressOf Object_MouseDown
                         AddHandler NewObject.MouseUp, AddressOf Object_MouseUp
                         'populate if it isnt in another control
@@ -487,7 +483,6 @@ Partial Public Class Form1
                         AddHandler NewObject.Click, AddressOf Object_Click
                         AddHandler NewObject.TextChanged, AddressOf Object_TextChanged
                         AddHandler NewObject.LostFocus, AddressOf Object_LostFocus
-                        AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.MouseDown, AddressOf Object_MouseDown
                         AddHandler NewObject.MouseUp, AddressOf Object_MouseUp
                         'populate if it isnt in another control
@@ -591,7 +586,6 @@ Partial Public Class Form1
                         AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.KeyDown, AddressOf Object_KeyDown
                         AddHandler NewObject.TextChanged, AddressOf Object_TextChanged
-                        AddHandler NewObject.GotFocus, AddressOf Object_GotFocus
                         AddHandler NewObject.LostFocus, AddressOf Object_LostFocus
                         AddHandler NewObject.DropDown, AddressOf Object_DropDown
                         AddHandler NewObject.SelectedIndexChanged, AddressOf Object_SelectedIndexChanged
@@ -1179,6 +1173,9 @@ Partial Public Class Form1
         End If
         'run onload
         If DesignModeToolStripMenuItem.Checked = True Then Exit Sub
+        ' The redraw disposed the control that had the focus; the window takes it, so that its
+        ' KeyPreview gets the scanner's keys.
+        If HandleScanning = True Then Focus()
         ' OnLoad never runs in design mode because of the exit above. Any exception thrown while
         ' running the script is shown with the "Compile Error" prefix, not only compile failures.
         ' The screen is fully drawn by this point either way.

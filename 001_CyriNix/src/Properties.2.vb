@@ -12,8 +12,21 @@ Partial Public Class Properties
             PropertiesGridView.Rows.Clear()
 
             If Form1.SelectedListViewColumn IsNot Nothing Then
-
-
+                ' A list view column has its header text, width and data column in the model.
+                Dim listControl As FormControl = Form1.GetModelControl(Form1.SelectedForm, Form1.SelectedListViewColumn.Name)
+                Dim listColumn As controlColumns = Form1.GetModelColumn(Form1.SelectedForm, Form1.SelectedListViewColumn.Name)
+                Dim listDataColumnCell As New DataGridViewComboBoxCell()
+                PropertiesGridView.Rows.Add("Name", listColumn.Name)
+                PropertiesGridView.Rows.Add("Text", listColumn.Text)
+                PropertiesGridView.Rows.Add("Width", listColumn.Width)
+                PropertiesGridView.Rows.Add("DataColumn", "")
+                PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = listDataColumnCell
+                If listControl.listDataModel > "" Then
+                    For Each column As String In Form1.GeneralServices.GetSchemaColumns(listControl.listDataModel)
+                        listDataColumnCell.Items.Add(column)
+                        If column = listColumn.dataColumn Then listDataColumnCell.Value = column
+                    Next
+                End If
             End If
 
 

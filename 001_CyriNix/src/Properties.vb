@@ -81,8 +81,8 @@ Partial Public Class Properties
     Dim Encrypt As New Encrypt()
 
     ''' <summary>
-    ''' An edited value goes into the model through Form1.UpdateModel: of the selected grid column,
-    ''' of the page when Form1 itself is selected, else of the selected control. The page's
+    ''' An edited value goes into the model through Form1.UpdateModel: of the selected grid or list
+    ''' column, of the page when Form1 itself is selected, else of the selected control. The page's
     ''' Location is its left,top; Caption is the text of the caption label; a new LoginPassword is
     ''' stored encrypted with the API token. A rename carries over to the controls that name the
     ''' control as their container or caption. The page is redrawn, the selection pointed at the
@@ -91,13 +91,14 @@ Partial Public Class Properties
     Private Sub PropertiesGridView_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles PropertiesGridView.CellEndEdit
         Dim Name As String = PropertiesGridView.Rows(e.RowIndex).Cells(0).Value
         Dim Value As String = If(PropertiesGridView.Rows(e.RowIndex).Cells(1).Value, "").ToString
-        If Form1.SelectedColumn Is Nothing And Form1.SelectedControl Is Nothing Then Exit Sub
-        Dim Selected As String = If(Form1.SelectedColumn Is Nothing, Form1.SelectedControl.Name, Form1.SelectedColumn.Name)
+        Dim Column As Object = If(Form1.SelectedColumn, CObj(Form1.SelectedListViewColumn))
+        If Column Is Nothing And Form1.SelectedControl Is Nothing Then Exit Sub
+        Dim Selected As String = If(Column Is Nothing, Form1.SelectedControl.Name, Column.Name)
         Dim Target As String = Selected
         Try
             ' A colour the page can't draw is refused before it is stored.
             If Name.EndsWith("Color") AndAlso Value > "" Then ColorTranslator.FromHtml(Value)
-            If Selected = "Form1" And Form1.SelectedColumn Is Nothing Then
+            If Selected = "Form1" And Column Is Nothing Then
                 If Name = "Location" Then
                     Form1.UpdateModel(Form1.SelectedForm, "left", Value.Split(",")(0))
                     Form1.UpdateModel(Form1.SelectedForm, "top", Value.Split(",")(1))
@@ -125,6 +126,8 @@ Partial Public Class Properties
         End Try
         If Form1.SelectedColumn IsNot Nothing Then
             Form1.SelectedColumn = CType(Form1.GetControl(Form1.GetModelControl(Form1.SelectedForm, Selected).Name), DataGridView).Columns(Selected)
+        ElseIf Form1.SelectedListViewColumn IsNot Nothing Then
+            Form1.SelectedListViewColumn = CType(Form1.GetControl(Form1.GetModelControl(Form1.SelectedForm, Selected).Name), ListView).Columns(Selected)
         ElseIf Selected <> "Form1" Then
             Form1.SelectedControl = Form1.GetControl(Selected)
         End If

@@ -71,7 +71,7 @@ Public Class PropertiesNodes
             Dim cboDataColumnNodes As New DataGridViewComboBoxCell()
             cboDataColumnNodes.Items.Clear()
             cboDataColumnNodes.Items.Add("")
-            cboDataColumnNodes.Items.Add(controlColumn.folderDataColumn)
+            If String.IsNullOrEmpty(controlColumn.folderDataColumn) = False Then cboDataColumnNodes.Items.Add(controlColumn.folderDataColumn)
             schemas = Form1.GeneralServices.GetSchemaColumns(controlColumn.folderDataModel)
 
             For Each schemaloop As String In schemas
@@ -99,9 +99,12 @@ Public Class PropertiesNodes
 
     'Edited modified and new 
     Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        ' Mono's grid keeps a value picked in the new-row placeholder nowhere, so there is nothing
-        ' to refresh (and its cells can't be read).
-        If e.RowIndex = DataGridView1.NewRowIndex Then Exit Sub
+        ' Mono's grid commits a value picked in the new-row placeholder only after this event, so
+        ' the row is handled again once it is committed (and not when the pick was dropped).
+        If e.RowIndex = DataGridView1.NewRowIndex Then
+            BeginInvoke(New MethodInvoker(Sub() If e.RowIndex <> DataGridView1.NewRowIndex Then DataGridView1_CellEndEdit(sender, e)))
+            Exit Sub
+        End If
         If e.ColumnIndex = 0 And e.RowIndex > -1 Then
             ' Turns a cleared cell into "" so the ToString below can run.
             If DataGridView1.Rows(e.RowIndex).Cells(0).Value Is Nothing Then

@@ -17,6 +17,6 @@ Public Class VersionUpdate
         Next
         Dim FormsToText As String = Newtonsoft.Json.JsonConvert.SerializeObject(Form1.Forms)
         My.Computer.FileSystem.WriteAllText("c:\ralmeno\oneapp\" & Form1.LoggedInUserName & "\forms.txt", FormsToText, False)
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
