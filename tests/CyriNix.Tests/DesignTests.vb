@@ -489,6 +489,7 @@ Public Class DesignTests
         Assert.IsNotNull(F.GetModelForm("Design"))
         Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.YesButton.PerformClick(), Sub() Menu(F, F.DeleteToolStripMenuItem))
         Assert.IsNull(F.GetModelForm("Design"))
+        Assert.AreEqual({"Second"}, F.Forms.forms.Select(Function(f) f.name).ToArray())
     End Sub
 
     <Test>

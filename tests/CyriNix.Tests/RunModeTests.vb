@@ -374,25 +374,6 @@ Public Class RunModeTests
     End Sub
 
     <Test>
-    Public Sub DeletingAPageInDesignModeGoesOnOnlyOnYes()
-        Show(Scripts(), Page("T6Other"))
-        Dim Window = Harness.Form1
-        Window.DesignModeToolStripMenuItem.PerformClick()
-        Try
-            ' A right-click on the page itself selects the whole page (ContextMenuStrip1_Opening).
-            Window.SelectedControl = Window
-            Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.NoButton.PerformClick(), Sub() Window.DeleteToolStripMenuItem.PerformClick())
-            Assert.IsNotNull(Window.GetModelForm("T6Scripts"))
-            Window.SelectedControl = Window
-            Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.YesButton.PerformClick(), Sub() Window.DeleteToolStripMenuItem.PerformClick())
-            Assert.IsNull(Window.GetModelForm("T6Scripts"))
-            Assert.AreEqual({"T6Other"}, Window.Forms.forms.Select(Function(f) f.name).ToArray())
-        Finally
-            Window.RunModeToolStripMenuItem.PerformClick()
-        End Try
-    End Sub
-
-    <Test>
     Public Sub VerticalBarChartIsFilledFromTheChartsRoute()
         Sql("CREATE TABLE IF NOT EXISTS T6Sales (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Region NVARCHAR(50), Month NVARCHAR(10), Amount MONEY);
              DELETE FROM T6Sales; DELETE FROM Charts WHERE Chart = 'T6Sales';

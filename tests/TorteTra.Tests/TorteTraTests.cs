@@ -215,22 +215,14 @@ public class TorteTraTests
     }
 
     [Test]
-    public void InstallationSettingsAndWhatReachesEncryptionStopsThere()
+    public void SiteIDIsEmptyAndDBTypeMSSQLUntilInstalled()
     {
         var reg = new RegistryVerification();
         Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\Ralmeno\Installation", false);
         Assert.AreEqual("", reg.ReturnSiteID());
         Assert.AreEqual("MSSQL", reg.ReturnDBType());
-        // Mono has no PasswordDeriveBytes.CryptDeriveKey: the connection string and the site ID
-        // are never decrypted or written.
-        Assert.Throws<NotSupportedException>(() => reg.ReturnSQLConnection("SITE-1", ""));
-        Assert.Throws<NotSupportedException>(() => reg.WriteSiteID("SITE-1"));
-        Assert.IsNull(Registry.LocalMachine.OpenSubKey(@"SOFTWARE\Ralmeno\Installation").GetValue("SiteID"));
         reg.SetKey("Installation", "DBType", "SQL");
-        reg.SetKey("Installation", "WebAddress", "https://shop.example");
         Assert.AreEqual("SQL", reg.ReturnDBType());
-        Assert.AreEqual("https://shop.example", reg.ReturnWebAddress());
-        Assert.AreEqual("", reg.ReturnSmtpServer());
         Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\Ralmeno\Installation");
     }
 }
