@@ -465,6 +465,10 @@ Namespace GeneralServices
         End Property
     End Class
     
+    ''' <summary>
+    ''' A handler attaches only if its signature matches exactly: an Object sender and this exact
+    ''' argument type. A handler written for the base AsyncCompletedEventArgs does not fit here.
+    ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub AddressValidationCompletedEventHandler(ByVal sender As Object, ByVal e As AddressValidationCompletedEventArgs)
     
@@ -1021,6 +1025,10 @@ Namespace GeneralServices
         End Property
     End Class
     
+    ''' <summary>
+    ''' This type and SKUVaultLocationsCompletedEventHandler take different argument types, so a
+    ''' handler written for one cannot be attached where the other is expected.
+    ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>  _
     Public Delegate Sub getSKUVaultLocationsCompletedEventHandler(ByVal sender As Object, ByVal e As getSKUVaultLocationsCompletedEventArgs)
     
