@@ -17,7 +17,7 @@ Public Class DesignTests
         "{""Name"":""DataGridView1"",""Type"":""DataGridView"",""x"":20,""y"":150,""width"":400,""height"":150,""visible"":true,""controlColumns"":[" &
         "{""Name"":""DataGridViewTextBoxColumn1"",""Type"":""DataGridViewTextBoxColumn"",""Text"":""First"",""Width"":100,""columnIndex"":0,""visible"":true}," &
         "{""Name"":""DataGridViewTextBoxColumn2"",""Type"":""DataGridViewTextBoxColumn"",""Text"":""Second"",""Width"":120,""columnIndex"":1,""visible"":true}]}," &
-        "{""Name"":""ListView1"",""Type"":""ListView"",""dataModel"":""Contacts"",""x"":20,""y"":330,""width"":400,""height"":120,""visible"":true,""columnHeadersVisible"":true,""controlColumns"":[" &
+        "{""Name"":""ListView1"",""Type"":""ListView"",""dataModel"":""Contacts"",""listDataModel"":""Contacts"",""x"":20,""y"":330,""width"":400,""height"":120,""visible"":true,""columnHeadersVisible"":true,""controlColumns"":[" &
         "{""Name"":""ListViewColumn1"",""Type"":""ListViewColumn"",""Text"":""Col"",""Width"":100,""columnIndex"":0,""visible"":true}]}," &
         "{""Name"":""TabControl1"",""Type"":""TabControl"",""x"":20,""y"":470,""width"":400,""height"":150,""visible"":true,""selectedTab"":""TabPage1""}," &
         "{""Name"":""TabPage1"",""Type"":""TabPage"",""text"":""Page one"",""inControl"":""TabControl1"",""visible"":true}," &
@@ -183,17 +183,23 @@ Public Class DesignTests
         Assert.AreEqual("TabControl2", Model("TabPage2").inControl)
         Assert.AreEqual("TabControl2", Model("TabPage3").inControl)
         Assert.AreEqual("Scanner1", F.SelectedControl.Name)
+        ' Each panel list's first panel is named after it.
+        F.PanelListToolStripMenuItem.PerformClick()
+        Assert.AreEqual({"PanelList1", "PanelList2"}, {Model("PanelList1-0").inControl, Model("PanelList2-0").inControl})
         ' Columns, from the grid's and the list view's menus.
         ' After the first, a column (the one just added) is selected: the next goes to its grid.
         Menu(F.GetControl("DataGridView1"), F.AddTextBoxToolStripMenuItem1)
         Menu(F.GetControl("DataGridView1"), F.AddTextBoxToolStripMenuItem1)
         Menu(F.GetControl("DataGridView1"), F.AddComboBoxToolStripMenuItem)
         Menu(F.GetControl("DataGridView1"), F.AddCheckBoxToolStripMenuItem)
+        Menu(F.GetControl("DataGridView1"), F.AddImageToolStripMenuItem)
+        F.DGButtonToolStripMenuItem.PerformClick()
         Menu(F.GetControl("ListView1"), F.AddColumnToolStripMenuItem)
-        CollectionAssert.AreEqual({"DataGridViewTextBoxColumn1", "DataGridViewTextBoxColumn2", "DataGridViewTextBoxColumn3", "DataGridViewTextBoxColumn4", "DataGridViewComboBoxColumn1", "DataGridViewCheckBoxColumn1"},
-            From c In Model("DataGridView1").controlColumns Order By c.columnIndex Select c.Name)
-        CollectionAssert.AreEqual({"DataGridViewTextBoxColumn1", "DataGridViewTextBoxColumn2", "DataGridViewTextBoxColumn3", "DataGridViewTextBoxColumn4", "DataGridViewComboBoxColumn1", "DataGridViewCheckBoxColumn1"},
-            From c As DataGridViewColumn In CType(F.GetControl("DataGridView1"), DataGridView).Columns Select c.Name)
+        Dim Added = {"DataGridViewTextBoxColumn1", "DataGridViewTextBoxColumn2", "DataGridViewTextBoxColumn3", "DataGridViewTextBoxColumn4", "DataGridViewComboBoxColumn1", "DataGridViewCheckBoxColumn1", "DataGridViewImageColumn1", "DataGridViewButtonColumn1"}
+        CollectionAssert.AreEqual(Added, From c In Model("DataGridView1").controlColumns Order By c.columnIndex Select c.Name)
+        CollectionAssert.AreEqual(Added, From c As DataGridViewColumn In CType(F.GetControl("DataGridView1"), DataGridView).Columns Select c.Name)
+        Assert.IsInstanceOf(Of DataGridViewImageColumn)(CType(F.GetControl("DataGridView1"), DataGridView).Columns("DataGridViewImageColumn1"))
+        Assert.IsInstanceOf(Of DataGridViewButtonColumn)(CType(F.GetControl("DataGridView1"), DataGridView).Columns("DataGridViewButtonColumn1"))
         CollectionAssert.AreEqual({"ListViewColumn1", "ListViewColumn2"}, From c As ColumnHeader In CType(F.GetControl("ListView1"), ListView).Columns Select c.Name)
     End Sub
 
@@ -304,6 +310,16 @@ Public Class DesignTests
         Dim Column = CType(F.GetControl("DataGridView1"), DataGridView).Columns("DataGridViewTextBoxColumn2")
         Assert.AreEqual({"Amount", "150"}, {Column.HeaderText, Column.Width.ToString})
         Assert.AreSame(Column, F.SelectedColumn)
+
+        Raise(F.GetControl("ListView1"), "ColumnClick", New ColumnClickEventArgs(0))
+        F.PropertiesToolStripMenuItem.PerformClick()
+        Assert.AreEqual({"ListViewColumn1", "Col", "100"}, {Row("Name").Cells(1).Value, Row("Text").Cells(1).Value, Row("Width").Cells(1).Value.ToString})
+        CollectionAssert.Contains(CType(Row("DataColumn").Cells(1), DataGridViewComboBoxCell).Items, "FirstName")
+        Edit("Text", "Given name")
+        Edit("DataColumn", "FirstName")
+        Assert.AreEqual({"Given name", "FirstName"}, {F.GetModelColumn("Design", "ListViewColumn1").Text, F.GetModelColumn("Design", "ListViewColumn1").dataColumn})
+        Assert.AreEqual("Given name", F.SelectedListViewColumn.Text)
+        Assert.AreSame(CType(F.GetControl("ListView1"), ListView).Columns(0), F.SelectedListViewColumn)
     End Sub
 
     <Test>
@@ -337,9 +353,23 @@ Public Class DesignTests
 
         Pick("TreeView1")
         F.PropertiesToolStripMenuItem.PerformClick()
+        ' A level picked in the new row lists its data columns once the row is committed; kept
+        ' without one, it opens again.
+        Model("TreeView1").controlColumns.Clear()
+        Dim Listed As Object() = Nothing
         Harness.Answer(Of CyriNix.PropertiesNodes)(Sub(p)
-                                                       ' A pick in the new-row placeholder ends its edit too.
-                                                       Raise(p.DataGridView1, "CellEndEdit", New DataGridViewCellEventArgs(0, p.DataGridView1.NewRowIndex))
+                                                       Dim Grid = p.DataGridView1
+                                                       Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells(0)
+                                                       Grid.BeginEdit(True)
+                                                       CType(Grid.EditingControl, ComboBox).SelectedItem = "InvoiceLines"
+                                                       Grid.EndEdit()
+                                                       Application.DoEvents()
+                                                       Listed = CType(Grid.Rows(0).Cells(1), DataGridViewComboBoxCell).Items.Cast(Of Object).ToArray()
+                                                       p.OKButton.PerformClick()
+                                                   End Sub, Sub() Click("Nodes"))
+        CollectionAssert.Contains(Listed, "Description")
+        Harness.Answer(Of CyriNix.PropertiesNodes)(Sub(p)
+                                                       p.DataGridView1.Rows(0).Cells(1).Value = "Description"
                                                        p.DataGridView1.Rows(0).Cells(2).Value = "Folder"
                                                        p.OKButton.PerformClick()
                                                    End Sub, Sub() Click("Nodes"))

@@ -79,9 +79,9 @@ Public Class DeviceTests
     ''' A page with an MQTT client, its password stored encrypted with the API token (the client
     ''' decrypts it so), and one control of each kind the client fills, under topic plant.
     ''' </summary>
-    Private Shared Function SensorPage(Server As String) As Class1.Form
-        Dim Page As New Class1.Form With {.name = "Sensors"}
-        Page.formControls.Add(New Class1.FormControl With {.Name = "MQTTClient1", .Type = "MQTTClient", .server = Server, .LoginUser = "plant",
+    Private Shared Function SensorPage(Server As String, Optional Name As String = "Sensors", Optional Client As String = "MQTTClient1") As Class1.Form
+        Dim Page As New Class1.Form With {.name = Name}
+        Page.formControls.Add(New Class1.FormControl With {.Name = Client, .Type = "MQTTClient", .server = Server, .LoginUser = "plant",
                               .LoginPassword = Harness.Form1.Encrypt.EncryptString("s3cret", "dev-api-token")})
         For Each c In {"TextBox1 TextBox temp", "CheckBox1 CheckBox pump", "MonthCalendar1 MonthCalendar date", "PictureBox1 PictureBox cam"}
             Dim Parts = c.Split(" "c)
@@ -93,7 +93,7 @@ Public Class DeviceTests
     <Test>
     Public Sub PublishedValuesFillThePageAndSwitchingPageDisconnects()
         Using b As New Broker
-            StartPage(SensorPage("127.0.0.1:" & b.Port), New Class1.Form With {.name = "Plain"})
+            StartPage(SensorPage("127.0.0.1:" & b.Port), SensorPage("127.0.0.1:" & b.Port, "Line 2", "MQTTClient2"))
             Dim w = Harness.Form1
             WaitFor(Function() b.Log.Contains("Sending SUBACK to MQTTClient1"))
             Dim Picture As String = Path.Combine(Harness.Folder, "cam.png")
@@ -110,9 +110,12 @@ Public Class DeviceTests
             Assert.AreEqual(#3/14/2026#, w.GetControlMonthCalendar("MonthCalendar1").SelectionStart)
             Assert.AreEqual(4, w.GetControlPictureBox("PictureBox1").Image.Width)
 
-            w.SelectedForm = "Plain"
+            ' The next page's client signs in with its own name and credentials.
+            w.SelectedForm = "Line 2"
             w.DrawForm()
             WaitFor(Function() Regex.IsMatch(b.Log, "Client MQTTClient1\S+ disconnected\."))
+            WaitFor(Function() b.Log.Contains("Sending SUBACK to MQTTClient2"))
+            Assert.IsFalse(b.Log.Contains("not authorised"))
         End Using
     End Sub
 
@@ -186,7 +189,13 @@ Public Class DeviceTests
 
     <Test>
     Public Sub ScanRunsTheScannerScript()
-        StartPage(ScanPage())
+        ' Reached from another page, whose focused control the redraw takes away: the window
+        ' takes the focus, so that the scanner's keys reach it.
+        StartPage(New Class1.Form With {.name = "Plain", .formControls = ScanPage().formControls.Skip(1).ToList()}, ScanPage())
+        Harness.Form1.GetControl("TextBox1").Focus()
+        Harness.Form1.SelectedForm = "Scan"
+        Harness.Form1.DrawForm()
+        Assert.IsTrue(Harness.Form1.Focused)
         Keystroke(Keys.Control Or Keys.B, ChrW(2))
         Wedge("4006381333931")
         Assert.AreEqual("[4006381333931]", Harness.Form1.GetControl("TextBox1").Text)

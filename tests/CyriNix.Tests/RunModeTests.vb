@@ -59,7 +59,7 @@ Public Class RunModeTests
         Sql("CREATE TABLE IF NOT EXISTS T6Orders (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Customer NVARCHAR(100), Paid BIT, Rush BIT, OrderDate DATETIME, Notes NTEXT, Shipping JSON);
              CREATE TABLE IF NOT EXISTS T6OrderLines (ID INTEGER PRIMARY KEY, T6OrdersID INT NOT NULL, CompanyNbr INT NOT NULL, Item NVARCHAR(100), Qty INT);
              DELETE FROM T6Orders; DELETE FROM T6OrderLines;
-             INSERT INTO T6Orders VALUES (1, 1, 'Acme', 1, 0, '2024-03-15 00:00:00', '<p>Back door</p>', '{""City"":""Lyon"",""Insured"":true,""Fragile"":true,""ShipDate"":""2024-03-20T00:00:00""}'),
+             INSERT INTO T6Orders VALUES (1, 1, 'Acme', 1, 0, '2024-03-15 13:47:00', '<p>Back door</p>', '{""City"":""Lyon"",""Insured"":true,""Fragile"":true,""ShipDate"":""2024-03-20T00:00:00""}'),
                                          (2, 1, 'Globex', 0, 1, '2024-05-02 00:00:00', '', '{""City"":""Oslo"",""Insured"":false,""Fragile"":false,""ShipDate"":""2024-05-09T00:00:00""}');
              INSERT INTO T6OrderLines VALUES (1, 1, 1, 'Anvil', 2), (2, 1, 1, 'Rocket skates', 1), (3, 2, 1, 'Stapler', 10)")
         Picture("t6logo.png") : Picture("t6panel.png")
@@ -126,7 +126,7 @@ Public Class RunModeTests
                     Control.dataModel = "T6Contacts" : Control.dataColumn = Column : Return Control
                 End Function
         Dim Box = C("ScriptBox", "TextBox", 10, 100)
-        Box.OnGotFocus = Log("""GotFocus""") : Box.OnLostFocus = Log("""LostFocus""") : Box.OnTextChanged = Log("""Text("" & sender.Text & "")""")
+        Box.OnGotFocus = Log("""GotFocus""") : Box.OnClick = Log("""BoxClick""") : Box.OnLostFocus = Log("""LostFocus""") : Box.OnTextChanged = Log("""Text("" & sender.Text & "")""")
         Dim Click = C("ClickButton", "Button", 200, 100, 90, 30) : Click.text = "Click me" : Click.OnClick = Log("""Click""")
         Dim Source = C("SourceList", "ListView", 10, 140, 180, 120) : Source.controlColumns.Add(Col("SourceColumn", 0, "Source"))
         Source.OnItemSelect = "If sender.SelectedItems.Count > 0 Then " & Log("""Select("" & sender.SelectedItems(0).Text & "")""")
@@ -156,7 +156,7 @@ Public Class RunModeTests
         End Using
     End Sub
 
-    ''' <summary>The window a script or menu opened, closed again; Form1 draws its own page next.</summary>
+    ''' <summary>The window a script or menu opened.</summary>
     Private Shared Function Popup(Open As Action) As Form
         Dim Before = Application.OpenForms.Cast(Of Form).ToList()
         Open()
@@ -164,10 +164,10 @@ Public Class RunModeTests
         Return Application.OpenForms.Cast(Of Form).Except(Before).Single()
     End Function
 
-    Private Shared Sub ClosePopup(Window As Form, PageOfForm1 As String)
+    ''' <summary>The window closed and the main window active again, where Form1 draws its pages next.</summary>
+    Private Shared Sub ClosePopup(Window As Form)
         Window.Close()
         Harness.Form1.LastActiveForm = Harness.Form1
-        Harness.Form1.PreviousSelectedForm = Harness.Form1.GetModelForm(PageOfForm1)
     End Sub
 
 #End Region
@@ -180,7 +180,8 @@ Public Class RunModeTests
         Assert.AreEqual("Acme", Ctl("Customer").Text)
         Assert.IsTrue(CType(Ctl("Paid"), CheckBox).Checked)
         Assert.IsFalse(CType(Ctl("Rush"), CheckBox).Checked)
-        Assert.AreEqual(#3/15/2024#, CType(Ctl("OrderPicker"), DateTimePicker).Value.Date)
+        ' A date with a time of day, as a save stores it.
+        Assert.AreEqual(#3/15/2024 1:47:00 PM#, CType(Ctl("OrderPicker"), DateTimePicker).Value)
         ' Obj.Field columns read the nested object, on every kind of control.
         Assert.AreEqual("Lyon", Ctl("ShipCity").Text)
         Assert.IsTrue(CType(Ctl("Insured"), CheckBox).Checked)
@@ -285,6 +286,7 @@ Public Class RunModeTests
         Log.Text = ""
         Dim Box = Ctl("ScriptBox")
         Raise(Box, "OnGotFocus", EventArgs.Empty)
+        Raise(Box, "OnClick", EventArgs.Empty)
         Box.Text = "ab"
         Raise(Box, "OnLostFocus", EventArgs.Empty)
         Press("ClickButton")
@@ -294,7 +296,8 @@ Public Class RunModeTests
         Raise(Target, "OnDragDrop", New DragEventArgs(New DataObject(Source.Items(0)), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
         Assert.AreEqual(0, Source.Items.Count)
         Assert.AreEqual("Alpha", Target.Items(0).Text)
-        StringAssert.IsMatch("^(GotFocus )+Text\(ab\) LostFocus Click Select\(Alpha\) Drop\(Alpha\) $", Log.Text)
+        ' Each event runs its script once.
+        Assert.AreEqual("GotFocus BoxClick Text(ab) LostFocus Click Select(Alpha) Drop(Alpha) ", Log.Text)
     End Sub
 
     <Test>
@@ -325,8 +328,12 @@ Public Class RunModeTests
             Assert.IsNull(Harness.Form1.Controls("Customer"), "Form1 keeps its own page")
             Assert.IsNotNull(Harness.Form1.Controls("PopupButton"))
         Finally
-            ClosePopup(Window, "T6Scripts")
+            ClosePopup(Window)
         End Try
+        ' The main window's next page takes the place of its own page.
+        Harness.Form1.SelectedForm = "T6Order"
+        Harness.Form1.DrawForm()
+        Assert.IsNull(Harness.Form1.Controls("PopupButton"))
     End Sub
 
     <Test>
@@ -432,7 +439,7 @@ Public Class RunModeTests
         Try
             Assert.AreEqual("Acme", NewPage.Controls("Customer").Text)
         Finally
-            ClosePopup(NewPage, "T6Products")
+            ClosePopup(NewPage)
         End Try
         Window.SelectedForm = "T6Products"
         Pick(Window.OpenToolStripMenuItem)

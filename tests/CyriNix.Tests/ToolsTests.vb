@@ -160,6 +160,7 @@ Public Class ToolsTests
         Answering(Sub() Form1.VersionUpdateToolStripMenuItem.PerformClick(), Sub(f) CType(f, CyriNix.VersionUpdate).UpgradeButton.PerformClick())
         Assert.AreEqual(JsonConvert.SerializeObject(Form1.Forms), File.ReadAllText("c:\ralmeno\oneapp\developer\forms.txt"))
         Assert.IsFalse(File.Exists("c:\ralmeno\oneapp\developer\forms.save"))
+        Assert.IsTrue(Form1.Enabled, "the closed dialog leaves the window usable")
     End Sub
 
     Private Shared Function NewInvoice(InvoiceNbr As Long, ExternalID As String, Optional CustomerName As String = "Customer") As Long
@@ -172,11 +173,14 @@ Public Class ToolsTests
         Harness.Start()
         Dim First As Long = NewInvoice(6001, "export-first-row")
         NewInvoice(6002, "export-2")
-        Dim Dialog As CyriNix.ExportExcel = Nothing, Status As String = Nothing
+        Dim Dialog As CyriNix.ExportExcel = Nothing, Status As String = Nothing, FirstFile As String = Nothing
         Dim Shown = Answering(Sub() Form1.ExcelToolStripMenuItem.PerformClick(),
                   Sub(f)
                       Dialog = CType(f, CyriNix.ExportExcel)
                       Dialog.SQLCommandString.Text = "SELECT ID, ExternalID, InvoiceDate, InvoiceNbr * 10000000 AS Big FROM Invoice WHERE ExternalID LIKE 'export-%' ORDER BY ID"
+                      Dialog.Button1.PerformClick()
+                      ' The dialog stays after the error; the next export is a file of its own.
+                      FirstFile = Dialog.myFile
                       Dialog.Button1.PerformClick()
                   End Sub,
                   Sub(f)
@@ -188,6 +192,8 @@ Public Class ToolsTests
         ' Mono here cannot do, so its error is the message shown while "Opening Excel" is up.
         Assert.AreEqual("Opening Excel....", Status)
         Assert.IsInstanceOf(Of CyriNix.MessageBox)(Shown(1))
+        Assert.IsInstanceOf(Of CyriNix.MessageBox)(Shown(2))
+        Assert.AreNotEqual(FirstFile, Dialog.myFile)
         ' Read back as the dialog's second path reads it.
         Using Package As New ExcelPackage(New FileInfo(Dialog.myFile))
             Dim Sheet = Package.Workbook.Worksheets(0)
