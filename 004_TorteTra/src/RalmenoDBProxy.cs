@@ -68,7 +68,7 @@ namespace TorteTra
             String temp = "";
             try
             {
-                temp = FieldValue.ToString();
+                temp = (FieldValue is float || FieldValue is double || FieldValue is decimal) ? Convert.ToString(FieldValue, System.Globalization.CultureInfo.InvariantCulture) : FieldValue.ToString();
             }
             catch { }
             bool b = false;
@@ -135,7 +135,7 @@ namespace TorteTra
                         }
                         else
                         {
-                            fieldvalues = fv;
+                            fieldvalues = "'" + fv + "'";
                         }
                     }
                     else
@@ -146,7 +146,7 @@ namespace TorteTra
                         }
                         else
                         {
-                            fieldvalues = fieldvalues + "," + fv;
+                            fieldvalues = fieldvalues + ",'" + fv + "'";
                         }
                     }
                 }
@@ -158,7 +158,7 @@ namespace TorteTra
                         {
                             fieldPart = fi + " = '" + fv + "'";
                         } else {
-                            fieldPart = fi + " = " + fv;
+                            fieldPart = fi + " = '" + fv + "'";
                         }
                     }
                     else
@@ -167,7 +167,7 @@ namespace TorteTra
                         {
                             fieldPart = fieldPart + ',' + fi + " = '" + fv + "'";
                         } else {
-                            fieldPart = fieldPart + ',' + fi + " = " + fv;
+                            fieldPart = fieldPart + ',' + fi + " = '" + fv + "'";
                         }
                     }
                 }

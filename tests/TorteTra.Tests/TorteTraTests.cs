@@ -96,17 +96,17 @@ public class TorteTraTests
         Assert.Throws<OdbcException>(() => conn.Open());
     }
 
-    [Test]
+    [Test, SetCulture("de-DE")]
     public void DBProxyInsertsAndUpdatesQuotingByTheDataDictionary()
     {
         var conn = NewDatabase();
         conn.Open();
-        foreach (var field in new[] { "CompanyNbr", "InvoiceNbr" })
+        foreach (var (field, type) in new[] { ("CompanyNbr", "int"), ("InvoiceNbr", "int"), ("Total", "float") })
         {
             var cmd = RalmenoData.ReturnCommand("INSERT INTO DataDictionary (TableName, FieldName, DataType) VALUES (?, ?, ?)", conn, Odbc);
             RalmenoData.AddParameter(cmd, "table", "Invoice");
             RalmenoData.AddParameter(cmd, "field", field);
-            RalmenoData.AddParameter(cmd, "type", "int");
+            RalmenoData.AddParameter(cmd, "type", type);
             cmd.ExecuteNonQuery();
         }
         conn.Close();
@@ -116,16 +116,17 @@ public class TorteTraTests
         proxy.Add("InvoiceNbr", "");
         proxy.Add("CustomerName", "O'Brien");
         proxy.Add("ExternalID", true);
-        Assert.AreEqual("INSERT INTO Invoice (CompanyNbr,InvoiceNbr,CustomerName,ExternalID) VALUES (1,0,'O''Brien','True')", proxy.returnSql());
+        proxy.Add("Total", 12.5);
+        Assert.AreEqual("INSERT INTO Invoice (CompanyNbr,InvoiceNbr,CustomerName,ExternalID,Total) VALUES ('1','0','O''Brien','True','12.5')", proxy.returnSql());
         int id = proxy.Update("ID");
         Assert.AreEqual(1, id);
         proxy.Edit("SELECT * FROM Invoice WHERE ID = " + id + " ORDER BY ID");
         proxy.Add("InvoiceNbr", 7);
         proxy.Add("CustomerName", "Smith");
         proxy.Add("CustomerName", "Jones");
-        Assert.AreEqual("UPDATE  Invoice  SET InvoiceNbr = 7,CustomerName = 'Jones' WHERE  ID = 1 ", proxy.returnSql());
+        Assert.AreEqual("UPDATE  Invoice  SET InvoiceNbr = '7',CustomerName = 'Jones' WHERE  ID = 1 ", proxy.returnSql());
         proxy.Update();
-        Assert.AreEqual("Jones 7", Scalar(conn, "SELECT CustomerName || ' ' || InvoiceNbr FROM Invoice WHERE ID = 1"));
+        Assert.AreEqual("Jones 7 12.5", Scalar(conn, "SELECT CustomerName || ' ' || InvoiceNbr || ' ' || Total FROM Invoice WHERE ID = 1"));
         Assert.Throws<IndexOutOfRangeException>(() => proxy.Edit("SELECT * FROM Invoice"));
     }
 
