@@ -4,7 +4,7 @@
 set -eu
 top=$(cd "$(dirname "$0")" && pwd)
 port=${PORT:-8085}
-bin="$top/001_CyriNix/src/bin/Debug/net48"
+bin="$top/CyriNix/bin/Debug/net48"
 mkdir -p "$top/run" && cd "$top/run"
 mono "$top/stubs/Server/bin/Debug/net48/Server.exe" "$port" stand-in.db > server.log &
 server=$!
