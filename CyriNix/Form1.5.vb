@@ -331,8 +331,7 @@ Partial Public Class Form1
                     ' Location arrives as "X,Y" and is split into two properties, so "10,20" sets
                     ' X=10 and Y=20. A value without a comma throws IndexOutOfRangeException.
                     If ControlProperty = "Location" Then
-                        Dim Location As String = ControlValue
-                        Dim LocationI = Location.Split(",")
+                        Dim LocationI = ControlValue.Split(",")
                         CallByName(fControl, "X", CallType.Set, LocationI(0))
                         CallByName(fControl, "Y", CallType.Set, LocationI(1))
                     Else
@@ -387,30 +386,22 @@ Partial Public Class Form1
             aRequest.Accept = "application/json"
             aRequest.Method = "GET"
             aRequest.ContentType = "text/html"
-            Dim encodedApo As String
-            Dim customerApo As String
-            Dim apiApo As String
-            customerApo = APIUser
-            apiApo = APIPassword
             ' Basic authentication is the Base64 of ASCII "user:password". For example, "ab:cd"
             ' becomes "YWI6Y2Q=". Non-ASCII characters are encoded as "?".
-            encodedApo = customerApo & ":" & apiApo
-            Dim encodingBytesApo As Byte() = System.Text.Encoding.ASCII.GetBytes(encodedApo)
-            Dim encodedStringApo As String = Convert.ToBase64String(encodingBytesApo)
-            aRequest.Headers.Add("Authorization", "Basic " & encodedStringApo)
+            Dim credentials As String = APIUser & ":" & APIPassword
+            Dim credentialBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(credentials)
+            Dim encodedCredentials As String = Convert.ToBase64String(credentialBytes)
+            aRequest.Headers.Add("Authorization", "Basic " & encodedCredentials)
 
             Dim oRes As HttpWebResponse = aRequest.GetResponse
             aResponse = aRequest.GetResponse
 
             Dim aReader As New StreamReader(aResponse.GetResponseStream())
             Dim ApiResponse As String = aReader.ReadToEnd
-            Dim obj As Object
 
             ' The literal {"d":null} body is stripped before parsing. That leaves an empty string,
             ' which deserializes to Nothing instead of failing as a list.
-            obj = JsonConvert.DeserializeObject(Of List(Of ExpandoObject))(ApiResponse.Replace("{""d"":null}", ""))
-
-            Return obj
+            Return JsonConvert.DeserializeObject(Of List(Of ExpandoObject))(ApiResponse.Replace("{""d"":null}", ""))
         Catch ex As Exception
             Return Nothing
         End Try
@@ -432,7 +423,7 @@ Partial Public Class Form1
             ' The filter is everything from the first "(" to the end, parentheses included. InStr
             ' is 1-based and returns 0 when there is no match.
             If InStr(DataSource, "(") > 0 Then
-                Filter = Microsoft.VisualBasic.Strings.Mid(DataSource, InStr(DataSource, "(")).ToString()
+                Filter = Microsoft.VisualBasic.Strings.Mid(DataSource, InStr(DataSource, "("))
                 DataSource = Microsoft.VisualBasic.Strings.Mid(DataSource, 1, InStr(DataSource, "(") - 1).Trim
             End If
             Dim myParams() As String = DataSource.Split(",")
@@ -511,15 +502,10 @@ Partial Public Class Form1
         aRequest.Accept = "application/json"
         aRequest.Method = "GET"
         aRequest.ContentType = "text/html"
-        Dim encodedApo As String
-        Dim customerApo As String
-        Dim apiApo As String
-        customerApo = APIUser
-        apiApo = APIPassword
-        encodedApo = customerApo & ":" & apiApo
-        Dim encodingBytesApo As Byte() = System.Text.Encoding.ASCII.GetBytes(encodedApo)
-        Dim encodedStringApo As String = Convert.ToBase64String(encodingBytesApo)
-        aRequest.Headers.Add("Authorization", "Basic " & encodedStringApo)
+        Dim credentials As String = APIUser & ":" & APIPassword
+        Dim credentialBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(credentials)
+        Dim encodedCredentials As String = Convert.ToBase64String(credentialBytes)
+        aRequest.Headers.Add("Authorization", "Basic " & encodedCredentials)
 
         Dim oRes As HttpWebResponse = aRequest.GetResponse
         aResponse = aRequest.GetResponse
@@ -536,15 +522,15 @@ Partial Public Class Form1
 
         ' Counts only datasets that have no fillColor. The palette has eight entries, so the ninth
         ' such dataset onward gets no fill color added.
-        Dim int As Integer = -1
+        Dim paletteIndex As Integer = -1
         ' The axis maximum is the largest value of all datasets. Starting at 1 keeps it at least 1
         ' when every value is zero or negative.
         Dim maxdp As Double = 1
-        For Each dataas In obj.dataset
+        For Each chartDataset In obj.dataset
             Dim GunaBarDataset = New Guna.Charts.WinForms.GunaBarDataset()
-            If dataas.fillColor Is Nothing Then
-                int += 1
-                Select Case int
+            If chartDataset.fillColor Is Nothing Then
+                paletteIndex += 1
+                Select Case paletteIndex
                     Case 0
                         GunaBarDataset.FillColors.Add(ColorTranslator.FromHtml("#5E94FF"))
                     Case 1
@@ -563,9 +549,9 @@ Partial Public Class Form1
                         GunaBarDataset.FillColors.Add(ColorTranslator.FromHtml("#0314AF"))
                 End Select
             End If
-            GunaBarDataset.Label = dataas.Label
+            GunaBarDataset.Label = chartDataset.Label
             GunaBarDataset.YFormat = "{0:N0}"
-            For Each datapoint In dataas.datapoint
+            For Each datapoint In chartDataset.datapoint
                 GunaBarDataset.DataPoints.Add(datapoint.Text, datapoint.Value)
                 If datapoint.value > maxdp Then
                     maxdp = datapoint.value
@@ -592,15 +578,10 @@ Partial Public Class Form1
         aRequest.ReadWriteTimeout = 10000
         aRequest.Accept = "application/json"
         aRequest.ContentType = "text/html"
-        Dim encodedApo As String
-        Dim customerApo As String
-        Dim apiApo As String
-        customerApo = APIUser
-        apiApo = APIPassword
-        encodedApo = customerApo & ":" & apiApo
-        Dim encodingBytesApo As Byte() = System.Text.Encoding.ASCII.GetBytes(encodedApo)
-        Dim encodedStringApo As String = Convert.ToBase64String(encodingBytesApo)
-        aRequest.Headers.Add("Authorization", "Basic " & encodedStringApo)
+        Dim credentials As String = APIUser & ":" & APIPassword
+        Dim credentialBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(credentials)
+        Dim encodedCredentials As String = Convert.ToBase64String(credentialBytes)
+        aRequest.Headers.Add("Authorization", "Basic " & encodedCredentials)
         ' Method must be set before GetRequestStream, because HttpWebRequest rejects property
         ' changes once the request has started. A Nothing PostData compares as empty and is sent
         ' as a GET.
@@ -616,8 +597,6 @@ Partial Public Class Form1
         aResponse = aRequest.GetResponse
 
         Dim aReader As New StreamReader(aResponse.GetResponseStream())
-        Dim ApiResponse As String = aReader.ReadToEnd
-
-        Return ApiResponse
+        Return aReader.ReadToEnd
     End Function
 End Class
