@@ -6,7 +6,7 @@ Imports Newtonsoft.Json
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Export Forms"
+#Region "Add Controls"
 
     ''' <summary>
     ''' Adds a 300 by 300 panel centered on the designer window. With Panel1 and Panel4 on the form
@@ -119,8 +119,8 @@ Partial Public Class Form1
             Next
         End If
         sName = "MonthCalendar" & (Val(Mid(sName, 14)) + 1).ToString
-        Dim panel As New SharedClass.Class1.FormControl
-        With panel
+        Dim newModelControl As New SharedClass.Class1.FormControl
+        With newModelControl
             .Name = sName
             .Type = "MonthCalendar"
             .x = (Me.Width - 300) / 2
@@ -132,7 +132,7 @@ Partial Public Class Form1
             .borderStyle = "FixedSingle"
             .backgroundColor = "#FFFFFF"
         End With
-        form.formControls.Add(panel)
+        form.formControls.Add(newModelControl)
         DrawForm(Nothing)
         SelectedControl = Me.Controls(sName)
         ' Unlike the plain panel, these controls are raised to the top of the z-order so they are
@@ -155,8 +155,8 @@ Partial Public Class Form1
             Next
         End If
         sName = "WebBrowser" & (Val(Mid(sName, 11)) + 1).ToString
-        Dim panel As New SharedClass.Class1.FormControl
-        With panel
+        Dim newModelControl As New SharedClass.Class1.FormControl
+        With newModelControl
             .Name = sName
             .Type = "WebBrowser"
             .x = (Me.Width - 300) / 2
@@ -168,7 +168,7 @@ Partial Public Class Form1
             .borderStyle = "FixedSingle"
             .backgroundColor = "#FFFFFF"
         End With
-        form.formControls.Add(panel)
+        form.formControls.Add(newModelControl)
         DrawForm(Nothing)
         SelectedControl = Me.Controls(sName)
         SelectedControl.BringToFront()
@@ -189,8 +189,8 @@ Partial Public Class Form1
             Next
         End If
         sName = "HTMLEditor" & (Val(Mid(sName, 11)) + 1).ToString
-        Dim panel As New SharedClass.Class1.FormControl
-        With panel
+        Dim newModelControl As New SharedClass.Class1.FormControl
+        With newModelControl
             .Name = sName
             .Type = "HTMLEditor"
             .x = (Me.Width - 300) / 2
@@ -202,7 +202,7 @@ Partial Public Class Form1
             .borderStyle = "FixedSingle"
             .backgroundColor = "#FFFFFF"
         End With
-        form.formControls.Add(panel)
+        form.formControls.Add(newModelControl)
         DrawForm(Nothing)
         SelectedControl = Me.Controls(sName)
         SelectedControl.BringToFront()
@@ -223,8 +223,8 @@ Partial Public Class Form1
             Next
         End If
         sName = "PictureBox" & (Val(Mid(sName, 11)) + 1).ToString
-        Dim panel As New SharedClass.Class1.FormControl
-        With panel
+        Dim newModelControl As New SharedClass.Class1.FormControl
+        With newModelControl
             .Name = sName
             .Type = "PictureBox"
             .x = (Me.Width - 300) / 2
@@ -236,7 +236,7 @@ Partial Public Class Form1
             .borderStyle = "FixedSingle"
             .backgroundColor = "#FFFFFF"
         End With
-        form.formControls.Add(panel)
+        form.formControls.Add(newModelControl)
         DrawForm(Nothing)
         SelectedControl = Me.Controls(sName)
         SelectedControl.BringToFront()
@@ -257,8 +257,8 @@ Partial Public Class Form1
             Next
         End If
         sName = "DataGridView" & (Val(Mid(sName, 13)) + 1).ToString
-        Dim panel As New SharedClass.Class1.FormControl
-        With panel
+        Dim newModelControl As New SharedClass.Class1.FormControl
+        With newModelControl
             .Name = sName
             .Type = "DataGridView"
             ' The grid's text starts out equal to its name.
@@ -273,7 +273,7 @@ Partial Public Class Form1
             .backgroundColor = "#FFFFFF"
             .columnHeadersVisible = True
         End With
-        form.formControls.Add(panel)
+        form.formControls.Add(newModelControl)
         DrawForm(Nothing)
         SelectedControl = Me.Controls(sName)
         SelectedControl.BringToFront()
@@ -299,9 +299,9 @@ Partial Public Class Form1
         ' target. This keeps column names unique across the whole form, which is what lets a
         ' column be traced back to its owner by name alone.
         For Each i In form.formControls
-            For Each zz In i.controlColumns
-                If Mid(zz.Name, 1, 14).ToLower() = "listviewcolumn" And IsNumeric(Mid(zz.Name, 15)) = True Then
-                    If Val(Mid(zz.Name, 15)) > Val(Mid(sName, 15)) Then sName = zz.Name
+            For Each existingColumn In i.controlColumns
+                If Mid(existingColumn.Name, 1, 14).ToLower() = "listviewcolumn" And IsNumeric(Mid(existingColumn.Name, 15)) = True Then
+                    If Val(Mid(existingColumn.Name, 15)) > Val(Mid(sName, 15)) Then sName = existingColumn.Name
                 End If
             Next
         Next
@@ -342,16 +342,16 @@ Partial Public Class Form1
         ' grid that owns the selected column, found by matching its name across all controls.
         If SelectedColumn Is Nothing = False Then
             For Each i In form.formControls
-                For Each z In i.controlColumns
-                    If z.Name = SelectedColumn.Name Then control = GetModelControl(SelectedForm, i.Name)
+                For Each ownedColumn In i.controlColumns
+                    If ownedColumn.Name = SelectedColumn.Name Then control = GetModelControl(SelectedForm, i.Name)
                 Next
             Next
         End If
 
         For Each i In form.formControls
-            For Each zz In i.controlColumns
-                If Mid(zz.Name, 1, 25).ToLower() = "datagridviewtextboxcolumn" And IsNumeric(Mid(zz.Name, 26)) = True Then
-                    If Val(Mid(zz.Name, 26)) > Val(Mid(sName, 26)) Then sName = zz.Name
+            For Each existingColumn In i.controlColumns
+                If Mid(existingColumn.Name, 1, 25).ToLower() = "datagridviewtextboxcolumn" And IsNumeric(Mid(existingColumn.Name, 26)) = True Then
+                    If Val(Mid(existingColumn.Name, 26)) > Val(Mid(sName, 26)) Then sName = existingColumn.Name
                 End If
             Next
         Next
@@ -368,8 +368,8 @@ Partial Public Class Form1
         Next
         control.controlColumns.Add(column)
         DrawForm(Nothing)
-        Dim lv As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
-        SelectedColumn = lv.Columns(sName)
+        Dim grid As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
+        SelectedColumn = grid.Columns(sName)
         SelectedListViewColumn = Nothing
         SelectedControl = Nothing
         PropertiesToolStripMenuItem_Click(sender, e)
@@ -383,16 +383,16 @@ Partial Public Class Form1
         Dim control = GetModelControl(SelectedForm, If(SelectedControl Is Nothing, SelectedColumn.Name, SelectedControl.Name))
         If SelectedColumn Is Nothing = False Then
             For Each i In form.formControls
-                For Each z In i.controlColumns
-                    If z.Name = SelectedColumn.Name Then control = GetModelControl(SelectedForm, i.Name)
+                For Each ownedColumn In i.controlColumns
+                    If ownedColumn.Name = SelectedColumn.Name Then control = GetModelControl(SelectedForm, i.Name)
                 Next
             Next
         End If
 
         For Each i In form.formControls
-            For Each zz In i.controlColumns
-                If Mid(zz.Name, 1, 26).ToLower() = "datagridviewcomboboxcolumn" And IsNumeric(Mid(zz.Name, 27)) = True Then
-                    If Val(Mid(zz.Name, 27)) > Val(Mid(sName, 27)) Then sName = zz.Name
+            For Each existingColumn In i.controlColumns
+                If Mid(existingColumn.Name, 1, 26).ToLower() = "datagridviewcomboboxcolumn" And IsNumeric(Mid(existingColumn.Name, 27)) = True Then
+                    If Val(Mid(existingColumn.Name, 27)) > Val(Mid(sName, 27)) Then sName = existingColumn.Name
                 End If
             Next
         Next
@@ -409,8 +409,8 @@ Partial Public Class Form1
         Next
         control.controlColumns.Add(column)
         DrawForm(Nothing)
-        Dim lv As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
-        SelectedColumn = lv.Columns(sName)
+        Dim grid As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
+        SelectedColumn = grid.Columns(sName)
         SelectedListViewColumn = Nothing
         SelectedControl = Nothing
         PropertiesToolStripMenuItem_Click(sender, e)
@@ -424,16 +424,16 @@ Partial Public Class Form1
         Dim control = GetModelControl(SelectedForm, If(SelectedControl Is Nothing, SelectedColumn.Name, SelectedControl.Name))
         If SelectedColumn Is Nothing = False Then
             For Each i In form.formControls
-                For Each z In i.controlColumns
-                    If z.Name = SelectedColumn.Name Then control = GetModelControl(SelectedForm, i.Name)
+                For Each ownedColumn In i.controlColumns
+                    If ownedColumn.Name = SelectedColumn.Name Then control = GetModelControl(SelectedForm, i.Name)
                 Next
             Next
         End If
 
         For Each i In form.formControls
-            For Each zz In i.controlColumns
-                If Mid(zz.Name, 1, 26).ToLower() = "datagridviewcheckboxcolumn" And IsNumeric(Mid(zz.Name, 27)) = True Then
-                    If Val(Mid(zz.Name, 27)) > Val(Mid(sName, 27)) Then sName = zz.Name
+            For Each existingColumn In i.controlColumns
+                If Mid(existingColumn.Name, 1, 26).ToLower() = "datagridviewcheckboxcolumn" And IsNumeric(Mid(existingColumn.Name, 27)) = True Then
+                    If Val(Mid(existingColumn.Name, 27)) > Val(Mid(sName, 27)) Then sName = existingColumn.Name
                 End If
             Next
         Next
@@ -450,8 +450,8 @@ Partial Public Class Form1
         Next
         control.controlColumns.Add(column)
         DrawForm(Nothing)
-        Dim lv As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
-        SelectedColumn = lv.Columns(sName)
+        Dim grid As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
+        SelectedColumn = grid.Columns(sName)
         SelectedListViewColumn = Nothing
         SelectedControl = Nothing
         PropertiesToolStripMenuItem_Click(sender, e)
@@ -478,9 +478,9 @@ Partial Public Class Form1
         Dim control = GetModelControl(SelectedForm, If(SelectedControl Is Nothing, SelectedColumn.Name, SelectedControl.Name))
         Dim Length As Integer = Len(ColumnType)
         For Each i In form.formControls
-            For Each zz In i.controlColumns
-                If Mid(zz.Name, 1, Length).ToLower() = ColumnType.ToLower() And IsNumeric(Mid(zz.Name, Length + 1)) = True Then
-                    If Val(Mid(zz.Name, Length + 1)) > Val(Mid(sName, Length + 1)) Then sName = zz.Name
+            For Each existingColumn In i.controlColumns
+                If Mid(existingColumn.Name, 1, Length).ToLower() = ColumnType.ToLower() And IsNumeric(Mid(existingColumn.Name, Length + 1)) = True Then
+                    If Val(Mid(existingColumn.Name, Length + 1)) > Val(Mid(sName, Length + 1)) Then sName = existingColumn.Name
                 End If
             Next
         Next
@@ -497,8 +497,8 @@ Partial Public Class Form1
         Next
         control.controlColumns.Add(column)
         DrawForm(Nothing)
-        Dim lv As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
-        SelectedColumn = lv.Columns(sName)
+        Dim grid As System.Windows.Forms.DataGridView = GetControl(control.Name, Nothing)
+        SelectedColumn = grid.Columns(sName)
         SelectedListViewColumn = Nothing
         SelectedControl = Nothing
         PropertiesToolStripMenuItem_Click(sender, e)
