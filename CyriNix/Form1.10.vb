@@ -26,11 +26,11 @@ Partial Public Class Form1
                     Dim SearchList As SearchControl.SearchList = GetControl(sender.name)
                     Dim lv1 As ListView = SearchList.ListView1
                     If lv1.SelectedItems.Count = 1 Then
-                        For Each dt In GetModelForm(SelectedForm).formControls
-                            If dt.dataModel Is Nothing Then Continue For
-                            If dt.dataModel.ToLower = GetModel(SelectedForm, sender.name, "dataModel").toLower.Replace("search", "") Then
-                                If dt.isID Then
-                                    FillScreen(dt.dataModel, "ID=" & lv1.SelectedItems(0).Text)
+                        For Each modelControl In GetModelForm(SelectedForm).formControls
+                            If modelControl.dataModel Is Nothing Then Continue For
+                            If modelControl.dataModel.ToLower = GetModel(SelectedForm, sender.name, "dataModel").toLower.Replace("search", "") Then
+                                If modelControl.isID Then
+                                    FillScreen(modelControl.dataModel, "ID=" & lv1.SelectedItems(0).Text)
                                     Dim TabControlName = GetModel(SelectedForm, GetModel(SelectedForm, sender.name, "InControl"), "InControl")
                                     Dim TC = GetControl(TabControlName)
                                     If Not TC Is Nothing Then DirectCast(TC, Guna2TabControl).SelectedIndex = 1
@@ -41,7 +41,7 @@ Partial Public Class Form1
                     End If
                     Exit Sub
                 ElseIf GetModel(SelectedForm, sender.Name, "OnItemSelect") > "" Then
-                    Dim r = ExecuteDynamicCode(sender, GetModel(SelectedForm, sender.Name, "OnItemSelect"))
+                    ExecuteDynamicCode(sender, GetModel(SelectedForm, sender.Name, "OnItemSelect"))
                 End If
             Catch ex As Exception
                 ShowMessageBox("Compile Error: " & ex.Message)
@@ -52,8 +52,8 @@ Partial Public Class Form1
     Private Sub Object_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs)
         If DesignModeToolStripMenuItem.Checked Then
             Dim currentForm = GetModelForm(SelectedForm)
-            For Each dt In currentForm.formControls
-                For Each dc In dt.controlColumns
+            For Each modelControl In currentForm.formControls
+                For Each dc In modelControl.controlColumns
                     If dc.Name.ToLower = e.Column.Name.ToLower Then
                         dc.Width = e.Column.Width
                         Exit For

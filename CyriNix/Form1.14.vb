@@ -19,9 +19,6 @@ Partial Public Class Form1
             GetControl(SelectedControl.Name, Nothing).Focus()
             AutoCompleteListBox.Visible = False
 
-            Dim strModel As String = GetModel(SelectedForm, SelectedControl.Name, "dataModel")
-            Dim strColumn As Object = GetModel(SelectedForm, SelectedControl.Name, "dataColumn") & "=" & sender.text
-
             ' The screen is filtered by "dataColumn=selected text", for example "sku=ABC123".
             FillScreen(GetModel(SelectedForm, SelectedControl.Name, "dataModel"), GetModel(SelectedForm, SelectedControl.Name, "dataColumn") & "=" & sender.text, Nothing)
         End If
@@ -119,13 +116,13 @@ Partial Public Class Form1
                     lsttopics = New List(Of String)
                     lstQOS = New List(Of Byte)
 
-                    Dim dt As SharedClass.Class1.Form
-                    dt = GetModelForm(SelectedForm)
+                    Dim modelForm As SharedClass.Class1.Form
+                    modelForm = GetModelForm(SelectedForm)
                     ' Subscriptions are rebuilt after every connect from the current form's
                     ' controls. Each distinct topic gets one "topic/#" entry at QoS 0, and the two
                     ' lists stay the same length and order. Topics "line1", "line1" and "line2"
                     ' give ["line1/#", "line2/#"] and [0, 0].
-                    For Each fc As FormControl In dt.formControls
+                    For Each fc As FormControl In modelForm.formControls
                         If fc.topic > "" Then
                             If lsttopics.Contains(fc.topic & "/#") Then
                             Else
@@ -364,11 +361,11 @@ Partial Public Class Form1
 
         Dim strControl As String = "Scanner0"
 
-        Dim dt As SharedClass.Class1.Form
-        dt = GetModelForm(SelectedForm)
-        If dt Is Nothing Then Exit Sub
-        If dt.formControls Is Nothing = False Then
-            For Each fc As FormControl In dt.formControls
+        Dim modelForm As SharedClass.Class1.Form
+        modelForm = GetModelForm(SelectedForm)
+        If modelForm Is Nothing Then Exit Sub
+        If modelForm.formControls Is Nothing = False Then
+            For Each fc As FormControl In modelForm.formControls
                 ' The prefix match is case-insensitive and needs a numeric suffix. "scanner2"
                 ' counts, "ScannerA" does not.
                 If Mid(fc.Name, 1, 7).ToLower = "scanner" And IsNumeric(Mid(fc.Name, 8)) Then
@@ -379,14 +376,14 @@ Partial Public Class Form1
         ' The new name is one above the highest suffix found. With Scanner1 and Scanner3 present
         ' the result is Scanner4, and with none it is Scanner1.
         strControl = "Scanner" & (Val(Mid(strControl, 8)) + 1).ToString
-        Dim fcd As New FormControl
+        Dim newModelControl As New FormControl
 
-        fcd.Name = strControl
-        fcd.Type = "Scanner"
+        newModelControl.Name = strControl
+        newModelControl.Type = "Scanner"
         ' This centres a 300 by 300 area in the window. A width of 1000 gives x = 350.
-        fcd.x = (Me.Width - 300) / 2
-        fcd.y = (Me.Height - 300) / 2
-        dt.formControls.Add(fcd)
+        newModelControl.x = (Me.Width - 300) / 2
+        newModelControl.y = (Me.Height - 300) / 2
+        modelForm.formControls.Add(newModelControl)
         ' The control has to be drawn before GetControl can find it. The column selections are
         ' cleared so the properties editor targets the new control.
         DrawForm(Nothing)
@@ -520,7 +517,7 @@ Partial Public Class Form1
             ' whichever scanner control exists.
             strCode = GetModel(SelectedForm, "Scanner1", "OnTextChanged")
             If strCode > "" Then
-                Dim result As Object = ExecuteDynamicCode(Nothing, strCode)
+                ExecuteDynamicCode(Nothing, strCode)
             End If
 
         Catch ex As Exception
@@ -537,18 +534,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem10.Click
-        Dim dt As SharedClass.Class1.Form
+        Dim modelForm As SharedClass.Class1.Form
         Dim x As Integer
 
-        dt = GetModelForm(SelectedForm)
-        If dt Is Nothing = False Then
-            If dt.formControls Is Nothing = False Then
+        modelForm = GetModelForm(SelectedForm)
+        If modelForm Is Nothing = False Then
+            If modelForm.formControls Is Nothing = False Then
 
                 For x = Me.Controls.Count - 1 To 0 Step -1
 
                     ' Every control named in the current form model is removed from the window and
                     ' disposed before the account screen is drawn.
-                    For Each fc As FormControl In dt.formControls
+                    For Each fc As FormControl In modelForm.formControls
                         Dim c As Control = GetControl(fc.Name, Nothing)
                         If c IsNot Nothing Then
                             Me.Controls.Remove(c)
@@ -564,15 +561,15 @@ Partial Public Class Form1
         FillScreen("Users", "", Nothing)
     End Sub
     Private Sub ToolStripMenuItem11_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem11.Click
-        Dim dt As SharedClass.Class1.Form
+        Dim modelForm As SharedClass.Class1.Form
         Dim x As Integer
 
-        dt = GetModelForm(SelectedForm)
-        If dt Is Nothing = False Then
-            If dt.formControls Is Nothing = False Then
+        modelForm = GetModelForm(SelectedForm)
+        If modelForm Is Nothing = False Then
+            If modelForm.formControls Is Nothing = False Then
 
                 For x = Me.Controls.Count - 1 To 0 Step -1
-                    For Each fc As FormControl In dt.formControls
+                    For Each fc As FormControl In modelForm.formControls
                         Dim c As Control = GetControl(fc.Name, Nothing)
                         If c IsNot Nothing Then
                             Me.Controls.Remove(c)

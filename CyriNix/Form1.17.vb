@@ -84,7 +84,7 @@ Partial Public Class Form1
         Try
             Dim Code As String = GetModel(SelectedForm, sender.Name, ScriptName)
             If Code > "" Then
-                Dim r = ExecuteDynamicCode(sender, Code)
+                ExecuteDynamicCode(sender, Code)
             End If
         Catch ex As Exception
             ShowMessageBox("Compile Error: " & ex.Message, MsgBoxStyle.OkOnly)
