@@ -51,10 +51,10 @@ Partial Public Class Form1
                     ' in the previous definition stay on the window.
                     For ControlIndex As Integer = LastActiveForm.Controls.Count - 1 To 0 Step -1
                         For Each CurrentControl As FormControl In PreviousSelectedForm.formControls
-                            Dim SearchControl As Control = LastActiveForm.Controls(CurrentControl.Name)
-                            If SearchControl IsNot Nothing Then
-                                LastActiveForm.Controls.Remove(SearchControl)
-                                SearchControl.Dispose()
+                            Dim oldControl As Control = LastActiveForm.Controls(CurrentControl.Name)
+                            If oldControl IsNot Nothing Then
+                                LastActiveForm.Controls.Remove(oldControl)
+                                oldControl.Dispose()
                             End If
                         Next
                     Next
@@ -316,9 +316,9 @@ Partial Public Class Form1
                             Case "MiddleLeft" : NewObject.TextAlign = ContentAlignment.MiddleLeft
                             Case "MiddleCenter" : NewObject.TextAlign = ContentAlignment.MiddleCenter
                             Case "MiddleRight" : NewObject.TextAlign = ContentAlignment.MiddleRight
-                            Case "BottomLeft" : NewObject.TextAlign = &H100
-                            Case "BottomCenter" : NewObject.TextAlign = &H200
-                            Case "BottomRight" : NewObject.TextAlign = &H400
+                            Case "BottomLeft" : NewObject.TextAlign = ContentAlignment.BottomLeft
+                            Case "BottomCenter" : NewObject.TextAlign = ContentAlignment.BottomCenter
+                            Case "BottomRight" : NewObject.TextAlign = ContentAlignment.BottomRight
                             Case Else : NewObject.TextAlign = ContentAlignment.MiddleCenter
 
                         End Select
@@ -1181,7 +1181,7 @@ Partial Public Class Form1
         ' The screen is fully drawn by this point either way.
         Try
             If GetModel(SelectedForm, "OnLoad") > "" Then
-                Dim a = ExecuteDynamicCode(Me, GetModel(SelectedForm, "OnLoad"))
+                ExecuteDynamicCode(Me, GetModel(SelectedForm, "OnLoad"))
             End If
         Catch ex As Exception
             ShowMessageBox("Compile Error: " & ex.Message, MsgBoxStyle.OkOnly)
