@@ -257,9 +257,9 @@ Partial Public Class Form1
                         ' The remaining columns are renumbered from 0 in their display order.
                         ' Deleting B from A, B, C leaves A = 0 and C = 1.
                         Dim indexColumn = -1
-                        For Each indexColumn1 As ColumnHeader In listViewControl.Columns
+                        For Each remainingColumn As ColumnHeader In listViewControl.Columns
                             indexColumn = indexColumn + 1
-                            UpdateModel(SelectedForm, indexColumn1.Name, "ColumnIndex", indexColumn)
+                            UpdateModel(SelectedForm, remainingColumn.Name, "ColumnIndex", indexColumn)
                         Next
                         ' controlColumns was just changed, so the inner For Each must stop here.
                         ' Continuing it would raise an exception on the modified list.
@@ -282,9 +282,9 @@ Partial Public Class Form1
                         Dim gridView As DataGridView = GetControl(modelControl.Name, Nothing)
                         gridView.Columns.Remove(column.Name)
                         Dim indexColumn = -1
-                        For Each indexColumn1 As DataGridViewColumn In gridView.Columns
+                        For Each remainingColumn As DataGridViewColumn In gridView.Columns
                             indexColumn = indexColumn + 1
-                            UpdateModel(SelectedForm, indexColumn1.Name, "ColumnIndex", indexColumn)
+                            UpdateModel(SelectedForm, remainingColumn.Name, "ColumnIndex", indexColumn)
 
 
                         Next
@@ -354,11 +354,11 @@ Partial Public Class Form1
             ' selection the paste stops below.
             If SelectedColumn Is Nothing Then
             Else
-                parentControl = GetModelControl(SelectedForm, SelectedColumn.Name.ToString)
+                parentControl = GetModelControl(SelectedForm, SelectedColumn.Name)
             End If
             If SelectedControl Is Nothing Then
             Else
-                parentControl = GetModelControl(SelectedForm, SelectedControl.Name.ToString)
+                parentControl = GetModelControl(SelectedForm, SelectedControl.Name)
             End If
             If parentControl Is Nothing Then Exit Sub
             ' A column is pasted only when the target's model type is DataGridView.
@@ -519,8 +519,7 @@ Partial Public Class Form1
 
     Private Sub CopyModelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyModelToolStripMenuItem.Click
         ' This is the same serialization of the whole Forms model that Save writes to disk.
-        Dim json As String = JsonConvert.SerializeObject(Forms)
-        Clipboard.SetText(json)
+        Clipboard.SetText(JsonConvert.SerializeObject(Forms))
     End Sub
 
     Private Sub VersionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VersionToolStripMenuItem.Click
@@ -561,7 +560,7 @@ Partial Public Class Form1
         ExportExcel.ShowDialog()
     End Sub
 
-    Private Sub AutoCompeleteListBox_DrawItem(sender As Object, e As DrawItemEventArgs) Handles AutoCompleteListBox.DrawItem
+    Private Sub AutoCompleteListBox_DrawItem(sender As Object, e As DrawItemEventArgs) Handles AutoCompleteListBox.DrawItem
         ' DrawItem can arrive with index -1 when there is no item to draw.
         If e.Index < 0 Then Exit Sub
 

@@ -105,7 +105,7 @@ Partial Public Class Form1
 
             End If
 
-            If FCon.dataModel.ToLower = DataModel.ToLower And FCon.dataColumn.ToString > "" Then
+            If FCon.dataModel.ToLower = DataModel.ToLower And FCon.dataColumn > "" Then
                 Dim FModel = Value(0)
                 ' A column of the form "Part.Field" with exactly one dot retargets FModel to the
                 ' nested object named by Part. Any other dot count leaves the root record.
