@@ -16,9 +16,8 @@ Partial Public Class Form1
 
         Dim TableName As String = InputBox("Enter the table name to generate a model for")
         If TableName > "" Then
-            Dim Version As String = "inventory"
             Dim FilePath As String = "C:\Ralmeno\OneApp\" & TableName & ".vb"
-            Dim DS As DataSet = ReturnRecords("SELECT TOP 1 * FROM [" & TableName.ToString.Replace("]", "]]") & "]")
+            Dim DS As DataSet = ReturnRecords("SELECT TOP 1 * FROM [" & TableName.Replace("]", "]]") & "]")
             If DS.Tables(0).Columns.Count > 0 Then
                 My.Computer.FileSystem.WriteAllText(FilePath, "'''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''" & vbCrLf, False)
                 My.Computer.FileSystem.WriteAllText(FilePath, "'''' " & TableName & vbCrLf, True)
@@ -331,16 +330,16 @@ Partial Public Class Form1
             For Each DC As DataColumn In DS.Tables(0).Columns
                 If DC.ColumnName.ToLower = "alias" Then DC.ColumnName = "[Alias]"
                 If DC.DataType.ToString = "System.String" Then
-                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName.ToString() & " is Nothing Then" & vbCrLf, True)
-                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName.ToString() & " = " & TableName & "DR(""" & DC.ColumnName.ToString() & """).ToString()" & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName & " is Nothing Then" & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = " & TableName & "DR(""" & DC.ColumnName & """).ToString()" & vbCrLf, True)
                     My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                 Else
                     If DC.AllowDBNull Then
-                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName.ToString() & ".HasValue Then" & vbCrLf, True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName & ".HasValue Then" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "Else" & vbCrLf, True)
-                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "If " & TableName & "DR(""" & DC.ColumnName.ToString() & """).Equals(DBNull.Value) Then" & vbCrLf, True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "If " & TableName & "DR(""" & DC.ColumnName & """).Equals(DBNull.Value) Then" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "Else" & vbCrLf, True)
-                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName.ToString() & " = " & TableName & "DR(""" & DC.ColumnName.ToString() & """).ToString" & vbCrLf, True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = " & TableName & "DR(""" & DC.ColumnName & """).ToString" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                     End If
@@ -350,20 +349,20 @@ Partial Public Class Form1
             For Each DC As DataColumn In DS.Tables(0).Columns
                 If DC.ColumnName.ToLower = "alias" Then DC.ColumnName = "[Alias]"
                 If DC.DataType.ToString = "System.String" Then
-                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName.ToString() & " is Nothing Then" & vbCrLf, True)
-                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName.ToString() & " = """"" & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName & " is Nothing Then" & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = """"" & vbCrLf, True)
                     My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                 Else
                     If DC.AllowDBNull Then
-                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName.ToString() & ".HasValue Then" & vbCrLf, True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName & ".HasValue Then" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "Else" & vbCrLf, True)
                         If DC.DataType.ToString = "System.Boolean" Then
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName.ToString() & " = false" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = false" & vbCrLf, True)
                         Else
                             If DC.DataType.ToString = "System.DateTime" Then
-                                My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName.ToString() & " = ""1/1/1900""" & vbCrLf, True)
+                                My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = ""1/1/1900""" & vbCrLf, True)
                             Else
-                                My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName.ToString() & " = 0" & vbCrLf, True)
+                                My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = 0" & vbCrLf, True)
                             End If
                         End If
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
@@ -375,7 +374,7 @@ Partial Public Class Form1
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "SQLCommand = RalmenoData.ReturnCommand(""UPDATE " & TableName & " SET ", True)
             Dim First As Boolean = True
             For Each DC As DataColumn In DS.Tables(0).Columns
-                If DC.ColumnName.ToString.ToUpper = "ID" Then
+                If DC.ColumnName.ToUpper = "ID" Then
 
                 Else
                     If Not First Then
@@ -383,7 +382,7 @@ Partial Public Class Form1
                     Else
                         First = False
                     End If
-                    My.Computer.FileSystem.WriteAllText(FilePath, DC.ColumnName.ToString() & "='"" & " & TableName & "." & DC.ColumnName.ToString() & ".ToString.Replace(""'"",""''"") & ""'", True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, DC.ColumnName & "='"" & " & TableName & "." & DC.ColumnName & ".ToString.Replace(""'"",""''"") & ""'", True)
                 End If
             Next
             My.Computer.FileSystem.WriteAllText(FilePath, " WHERE ID = "" & " & TableName & ".ID, SqlConnection, DbType)" & vbCrLf, True)
@@ -392,7 +391,7 @@ Partial Public Class Form1
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "SQLCommand = RalmenoData.ReturnCommand(""INSERT INTO " & TableName & " (", True)
             First = True
             For Each DC As DataColumn In DS.Tables(0).Columns
-                If DC.ColumnName.ToString.ToUpper = "ID" Then
+                If DC.ColumnName.ToUpper = "ID" Then
 
                 Else
                     If Not First Then
@@ -400,13 +399,13 @@ Partial Public Class Form1
                     Else
                         First = False
                     End If
-                    My.Computer.FileSystem.WriteAllText(FilePath, DC.ColumnName.ToString(), True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, DC.ColumnName, True)
                 End If
             Next
             My.Computer.FileSystem.WriteAllText(FilePath, ") VALUES (", True)
             First = True
             For Each DC As DataColumn In DS.Tables(0).Columns
-                If DC.ColumnName.ToString.ToUpper = "ID" Then
+                If DC.ColumnName.ToUpper = "ID" Then
 
                 Else
                     If Not First Then
@@ -415,9 +414,9 @@ Partial Public Class Form1
                         First = False
                     End If
                     If DC.DataType.ToString = "System.String" Then
-                        My.Computer.FileSystem.WriteAllText(FilePath, "'"" & " & TableName & "." & DC.ColumnName.ToString() & ".Replace(""'"",""''"") & ""'", True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, "'"" & " & TableName & "." & DC.ColumnName & ".Replace(""'"",""''"") & ""'", True)
                     Else
-                        My.Computer.FileSystem.WriteAllText(FilePath, "'"" & " & TableName & "." & DC.ColumnName.ToString() & " & ""'", True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, "'"" & " & TableName & "." & DC.ColumnName & " & ""'", True)
                     End If
                 End If
             Next

@@ -56,7 +56,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub UpdateExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UpdateExcelToolStripMenuItem.Click
-        Dim col As Int32 = 0
+        Dim sheetIndex As Int32 = 0
         Dim row As Int64
 
         GeneralServices.Url = My.Settings.CyriNix_GeneralServices_GeneralServices
@@ -67,7 +67,7 @@ Partial Public Class Form1
         Dim xlPackage As New ExcelPackage(New IO.FileInfo("C:\Ralmeno\Amazon orders to ship.xlsx"))
 
 
-        Dim sheet = xlPackage.Workbook.Worksheets(col)
+        Dim sheet = xlPackage.Workbook.Worksheets(sheetIndex)
 
         ' Starts at row 1, so a header row is looked up like any order. Only a matching invoice
         ' writes to column 2.
@@ -99,18 +99,16 @@ Partial Public Class Form1
 
         If SelectedForm IsNot Nothing Then
             If GetModel(SelectedForm, "printTemplate") > "" Then
-                Dim familyNbr As Long = 0
-                Dim familyColumn As String = ""
+                Dim recordID As Long = 0
                 ' If several controls are marked as ID, the last one wins.
                 For Each item As SharedClass.Class1.FormControl In GetModelForm(SelectedForm).formControls
                     If item.isID Then
                         ' The "0" prefix makes empty text give 0. For example, "" becomes "0" (0),
                         ' "42" becomes "042" (42), and "-5" becomes "0-5" (0).
-                        familyNbr = Val("0" & GetControl(item.Name, Nothing).Text)
-                        familyColumn = item.dataModel
+                        recordID = Val("0" & GetControl(item.Name, Nothing).Text)
                     End If
                 Next
-                If familyNbr > 0 Then PrintToolStripMenuItem.Enabled = True
+                If recordID > 0 Then PrintToolStripMenuItem.Enabled = True
             End If
         End If
 
@@ -140,16 +138,16 @@ Partial Public Class Form1
     ''' the document and asked to print it.
     ''' </summary>
     Private Async Sub PrintToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintToolStripMenuItem.Click
-        Dim familyNbr As Long = 0
-        Dim familyColumn As String = ""
+        Dim recordID As Long = 0
+        Dim recordDataModel As String = ""
         For Each item As SharedClass.Class1.FormControl In GetModelForm(SelectedForm).formControls
             If item.isID Then
-                familyNbr = Val("0" & GetControl(item.Name, Nothing).Text)
-                familyColumn = item.dataModel
+                recordID = Val("0" & GetControl(item.Name, Nothing).Text)
+                recordDataModel = item.dataModel
             End If
         Next
         Dim Document As String = GetModel(SelectedForm, "printTemplate")
-        For Each Field As KeyValuePair(Of String, Object) In GetRalmenoObject(familyColumn, "ID=" & familyNbr)(0)
+        For Each Field As KeyValuePair(Of String, Object) In GetRalmenoObject(recordDataModel, "ID=" & recordID)(0)
             Document = Document.Replace("{" & Field.Key & "}", Net.WebUtility.HtmlEncode(Convert.ToString(Field.Value)))
         Next
         Await PrintWebView.EnsureCoreWebView2Async()

@@ -176,8 +176,6 @@ Partial Public Class Form1
 
     Private Sub MQTTClient_MqttMsgPublishReceived1(sender As Object, e As uPLibrary.Networking.M2Mqtt.Messages.MqttMsgPublishEventArgs)
         Dim Message As String = System.Text.Encoding.Default.GetString(e.Message)
-        Dim key As String = ""
-        Dim Topics() As String = (e.Topic.Split("/"c))
 
 
         Dim frm As SharedClass.Class1.Form

@@ -28,13 +28,7 @@ Partial Public Class Form1
         Dim rsp As HttpWebResponse
         Dim dataStream As Stream
         Dim result As String
-        Dim username As String
-        Dim password As String
-
-        username = APIUser
-        password = APIPassword
-
-        Dim credentials As String = $"{username}:{password}"
+        Dim credentials As String = $"{APIUser}:{APIPassword}"
         Dim base64Credentials As String = Convert.ToBase64String(Encoding.ASCII.GetBytes(credentials))
         request.Headers.Add("Authorization", $"Basic {base64Credentials}")
 
@@ -185,7 +179,6 @@ Partial Public Class Form1
                                 DataGridView.Rows.Clear()
 
                                 Dim Items As JObject = JObject.Parse(JsonConvert.SerializeObject(dt(0)))
-                                Dim valueObject As JObject = Nothing
                                 For Each item As JProperty In Items.Properties()
                                     If item.Name.ToLower = control.listDataModel.ToLower Then
                                         Dim dataRows = JsonConvert.DeserializeObject(Of List(Of System.Dynamic.ExpandoObject))(item.Value.ToString)
@@ -226,7 +219,6 @@ Partial Public Class Form1
 
                                 ListView.Items.Clear()
                                 Dim Items As JObject = JObject.Parse(JsonConvert.SerializeObject(dt(0)))
-                                Dim valueObject As JObject = Nothing
                                 For Each item As JProperty In Items.Properties()
                                     If item.Name.ToLower = control.listDataModel.ToLower Then
                                         Dim dataRows = JsonConvert.DeserializeObject(Of List(Of System.Dynamic.ExpandoObject))(item.Value.ToString)
