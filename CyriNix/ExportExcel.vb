@@ -35,9 +35,7 @@ Public Class ExportExcel
                 sheet.Column(column).Width = sheet.Cells(1, column).Value.Length + 3
                 sheet.Cells(1, column).Style.Font.Bold = True
 
-                Dim myString As String = dtcol.DataType.ToString
-
-                Select Case myString
+                Select Case dtcol.DataType.ToString
                     Case "System.DateTime"
                         sheet.Cells(1, column).Style.HorizontalAlignment = OfficeOpenXml.Style.ExcelHorizontalAlignment.Left
                     Case "System.Int32", "System.Int64", "System.Single"
@@ -61,8 +59,7 @@ Public Class ExportExcel
                 For Each col As DataColumn In ds.Tables(0).Columns
                     column += 1
                     Dim celdata As ExcelRange = sheet.Cells(CInt(rowCounter), (column + 1))
-                    Dim myString As String = col.DataType.ToString
-                    Select Case myString
+                    Select Case col.DataType.ToString
                         Case "System.DateTime"
                             celdata.Value = row(column).ToString
                             celdata.Style.HorizontalAlignment = OfficeOpenXml.Style.ExcelHorizontalAlignment.Left
@@ -99,21 +96,21 @@ Public Class ExportExcel
             Application.DoEvents()
 
 
-            Dim filePath As Process
-            filePath = Process.Start(myFile)
-            filePath.WaitForInputIdle(30000)
+            Dim excelProcess As Process
+            excelProcess = Process.Start(myFile)
+            excelProcess.WaitForInputIdle(30000)
             ProgressBar1.Visible = False
             SQLCommandString.Visible = False
             StatusLabel.Visible = False
             newFileDateTime = File.GetLastWriteTime(myFile)
-            filePath.WaitForExit()
+            excelProcess.WaitForExit()
             Dim lastChangedDateTime As DateTime = File.GetLastWriteTime(myFile)
             If newFileDateTime = lastChangedDateTime Then
                 Me.DialogResult = DialogResult.Cancel
             Else
                 If Form1.ShowMessageBox("The excel file has been updated.  Do you wish to apply these changes", vbYesNo) = vbYes Then
                     Dim myArray() As String = SQLCommandString.Text.Split(" "c)
-                    Dim ListTables As New List(Of String)
+                    Dim selectColumns As New List(Of String)
                     Dim location As Integer = 0
                     For i As Integer = 1 To UBound(myArray)
                         Select Case myArray(i).ToUpper
@@ -136,18 +133,18 @@ Public Class ExportExcel
                                         Dim splitarray() As String = myArray(i).Split(","c)
                                         For x As Integer = 0 To UBound(splitarray)
                                             If splitarray(x).Trim > "" Then
-                                                ListTables.Add(splitarray(x).Trim)
+                                                selectColumns.Add(splitarray(x).Trim)
                                             End If
                                         Next
                                     Else
                                         If myArray(i).Trim > "" Then
-                                            ListTables.Add(myArray(i).Trim)
+                                            selectColumns.Add(myArray(i).Trim)
                                         End If
                                     End If
                                 End If
                         End Select
                     Next
-                    Dim whereList As New List(Of String)
+                    Dim fromTables As New List(Of String)
                     For i As Integer = location + 1 To UBound(myArray)
                         Select Case myArray(i).ToUpper
                             Case "WHERE"
@@ -157,31 +154,31 @@ Public Class ExportExcel
                                     Dim splitarray() As String = myArray(i).Split(","c)
                                     For x As Integer = 0 To UBound(splitarray)
                                         If splitarray(x).Trim > "" Then
-                                            whereList.Add(splitarray(x).Trim)
+                                            fromTables.Add(splitarray(x).Trim)
                                         End If
                                     Next
                                 Else
                                     If myArray(i).Trim > "" Then
-                                        whereList.Add(myArray(i).Trim)
+                                        fromTables.Add(myArray(i).Trim)
                                     End If
                                 End If
                         End Select
                     Next
-                    Dim finalTables() As String = ListTables.ToArray
-                    Dim finalWhere() As String = whereList.ToArray
+                    Dim columnNames() As String = selectColumns.ToArray
+                    Dim tableNames() As String = fromTables.ToArray
                     ProgressBar1.Value = 0
-                    ProgressBar1.Maximum = ds.Tables(0).Rows.Count * whereList.Count
+                    ProgressBar1.Maximum = ds.Tables(0).Rows.Count * fromTables.Count
 
-                    For j As Integer = 0 To UBound(finalWhere)
-                        Dim updateSQL As String = "UPDATE " & finalWhere(j) & " SET "
+                    For j As Integer = 0 To UBound(tableNames)
+                        Dim updateSQL As String = "UPDATE " & tableNames(j) & " SET "
                         Dim idColumn As Integer = 0
-                        For i As Integer = 0 To UBound(finalTables)
-                            If InStr(finalTables(i), ".") = 0 Then
-                                finalTables(i) = finalWhere(j) & "." & finalTables(i)
+                        For i As Integer = 0 To UBound(columnNames)
+                            If InStr(columnNames(i), ".") = 0 Then
+                                columnNames(i) = tableNames(j) & "." & columnNames(i)
                             End If
-                            Dim temp() As String = finalTables(i).Split("."c)
+                            Dim temp() As String = columnNames(i).Split("."c)
                             If UBound(temp) = 1 Then
-                                If temp(0).ToUpper = finalWhere(j).ToUpper Then
+                                If temp(0).ToUpper = tableNames(j).ToUpper Then
                                     If temp(1).ToUpper = "ID" Then
                                         idColumn = i
                                     Else
@@ -198,8 +195,7 @@ Public Class ExportExcel
                                     ProgressBar1.Value = ProgressBar1.Value + 1
                                     Dim newsql As String = updateSQL
                                     For iCol As Integer = 1 To excelWorkSheet.Dimension.Columns
-                                        Dim retval As String = CStr(excelWorkSheet.Cells(iRow, iCol).GetValue(Of String))
-                                        newsql = newsql.Replace("<column" & iCol.ToString & ">", retval)
+                                        newsql = newsql.Replace("<column" & iCol.ToString & ">", excelWorkSheet.Cells(iRow, iCol).GetValue(Of String))
                                     Next
                                     Console.WriteLine(newsql)
                                 Next
