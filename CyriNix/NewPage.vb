@@ -36,13 +36,13 @@ Public Class NewPage
         'Delete all the existing Form Controls
         For p As Integer = Form1.Controls.Count - 1 To 0 Step -1
 
-            For Each keyValueP As SharedClass.Class1.FormControl In newForm.formControls
+            For Each modelControl As SharedClass.Class1.FormControl In newForm.formControls
 
                 Dim foundControl As Control
 
                 ' Controls are matched by name; names with no live control are skipped, and
                 ' removed ones are also disposed.
-                foundControl = Form1.Controls.Item(keyValueP.Name)
+                foundControl = Form1.Controls.Item(modelControl.Name)
 
                 If Not foundControl Is Nothing Then
                     Form1.Controls.Remove(foundControl)
@@ -75,9 +75,9 @@ createandsave:
                 Dim propY As Integer = 20
                 Dim propX As Integer = 125
 
-                Dim schemaTable As String() = Form1.GeneralServices.GetSchemaColumns(DataModel.Text)
+                Dim schemaColumns As String() = Form1.GeneralServices.GetSchemaColumns(DataModel.Text)
 
-                For Each f As String In schemaTable
+                For Each f As String In schemaColumns
 
                     Dim dModel As New SharedClass.Class1.FormControl
 
@@ -176,8 +176,8 @@ createandsave:
         Dim input As String = reader.ReadToEnd()
 
         ' Each item is read late-bound, so one without ApplicationName fails at runtime.
-        Dim objstr As Object = JsonConvert.DeserializeObject(Of List(Of ExpandoObject))(input.Replace("{""d"":null}", ""))
-        For Each itm As Object In objstr
+        Dim applications As Object = JsonConvert.DeserializeObject(Of List(Of ExpandoObject))(input.Replace("{""d"":null}", ""))
+        For Each itm As Object In applications
             ApplicationComboBox.Items.Add(itm.ApplicationName)
         Next
 

@@ -48,7 +48,6 @@ Partial Public Class Properties
                 visibleSortCell.Items.Add("True")
                 visibleSortCell.Items.Add("False")
 
-                Dim confidentialCell As New DataGridViewComboBoxCell()
                 Dim dataColumnCell As New DataGridViewComboBoxCell()
 
                 PropertiesGridView.Rows.Add("Name", Form1.SelectedColumn.Name)
@@ -111,13 +110,12 @@ Partial Public Class Properties
                 If Form1.SelectedControl.Name = "Form1" Then
                     PropertiesGridView.Rows.Add("Name", Form1.SelectedControl.Name)
 
-                    Dim ff As String = ""
                     PropertiesGridView.Rows.Add("Location", Form1.GetModel(Form1.SelectedForm, "left") + "," + Form1.GetModel(Form1.SelectedForm, "top"))
 
                     PropertiesGridView.Rows.Add("PrintTemplate", Form1.GetModel(Form1.SelectedForm, "printTemplate"))
-                    Dim onLoadButtonCel As New DataGridViewButtonCell()
+                    Dim onLoadButtonCell As New DataGridViewButtonCell()
                     PropertiesGridView.Rows.Add("OnLoad", "")
-                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onLoadButtonCel
+                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onLoadButtonCell
                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
 
                 End If
@@ -126,13 +124,13 @@ Partial Public Class Properties
 
                     If fc.Name.ToLower = Form1.SelectedControl.Name.ToLower Then
 
-                        Dim allowDraw As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
-                        allowDraw.Items.Add("True")
-                        allowDraw.Items.Add("False")
+                        Dim autoSizeCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
+                        autoSizeCell.Items.Add("True")
+                        autoSizeCell.Items.Add("False")
 
-                        Dim allowKeyboardInput As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
-                        allowKeyboardInput.Items.Add("True")
-                        allowKeyboardInput.Items.Add("False")
+                        Dim multiLineCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
+                        multiLineCell.Items.Add("True")
+                        multiLineCell.Items.Add("False")
 
 
                         Dim checkedCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
@@ -191,7 +189,7 @@ Partial Public Class Properties
 
                         Dim columnsCell As DataGridViewButtonCell = New DataGridViewButtonCell()
                         Dim nodesCell As DataGridViewButtonCell = New DataGridViewButtonCell()
-                        Dim code As DataGridViewButtonCell = New DataGridViewButtonCell()
+                        Dim imageCell As DataGridViewButtonCell = New DataGridViewButtonCell()
                         Dim onClick As DataGridViewButtonCell = New DataGridViewButtonCell()
                         Dim onGotFocus As DataGridViewButtonCell = New DataGridViewButtonCell()
                         Dim onLostFocus As DataGridViewButtonCell = New DataGridViewButtonCell()
@@ -202,8 +200,6 @@ Partial Public Class Properties
 
                         Dim listDataModelCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
                         Dim iconDataColumnCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
-                        Dim formCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
-                        Dim folderDataModelCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
                         Dim itemDataModelCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
                         Dim itemDataColumnCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
                         Dim controlCell As DataGridViewComboBoxCell = New DataGridViewComboBoxCell()
@@ -221,7 +217,6 @@ Partial Public Class Properties
                         controlCell.Items.Add("ToggleSwitch")
                         controlCell.Items.Add("WebBrowser")
 
-                        Dim ff As String = ""
                         PropertiesGridView.Rows.Add("Name", fc.Name)
 
                         PropertiesGridView.Rows.Add("Location", fc.x & "," & fc.y)
@@ -371,7 +366,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows.Add("ForeColor", fc.foreColor)
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Style.BackColor = Color.Black
                             Case "MonthCalendar"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("TabIndex", fc.tabIndex)
                                 AddSizeVisibleProperty(fc)
                                 PropertiesGridView.Rows.Add("BackgroundColor", fc.backgroundColor)
@@ -391,7 +386,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onLostFocus
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
                             Case "CheckBox"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("Text", fc.text)
                                 PropertiesGridView.Rows.Add("Checked", checkedCell)
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = checkedCell
@@ -420,7 +415,7 @@ Partial Public Class Properties
 
 
                             Case "ComboBox"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("Text", fc.text)
 
                                 PropertiesGridView.Rows.Add("ListDataSource", fc.listDataSource)
@@ -527,7 +522,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onClick
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
                             Case "DateTimePicker"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
 
                                 PropertiesGridView.Rows.Add("Text", fc.text)
                                 PropertiesGridView.Rows.Add("Caption", Form1.GetModel(Form1.SelectedForm, fc.caption, "Text"))
@@ -609,7 +604,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onClick
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
                             Case "HTMLEditor"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
 
                                 PropertiesGridView.Rows.Add("TabIndex", fc.tabIndex)
                                 AddSizeVisibleProperty(fc)
@@ -626,15 +621,15 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onLostFocus
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
                             Case "Label"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("Text", fc.text)
 
-                                PropertiesGridView.Rows.Add("AutoSize", allowDraw)
-                                PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = allowDraw
+                                PropertiesGridView.Rows.Add("AutoSize", autoSizeCell)
+                                PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = autoSizeCell
                                 If fc.autoSize = "True" Then
-                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = allowDraw.Items(0)
+                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = autoSizeCell.Items(0)
                                 Else
-                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = allowDraw.Items(1)
+                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = autoSizeCell.Items(1)
                                 End If
                                 AddFontProperty(fc)
                                 PropertiesGridView.Rows.Add("TextAlign", dateCell)
@@ -787,9 +782,9 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onClick
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
                             Case "PictureBox"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("Image", "")
-                                PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = code
+                                PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = imageCell
                                 If (fc.image = "") Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Assign New Image"
                                 Else
@@ -811,7 +806,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onClick
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
                             Case "RadioButton"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("Text", fc.text)
                                 PropertiesGridView.Rows.Add("Checked", checkedCell)
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = checkedCell
@@ -906,7 +901,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onClick
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
                             Case "TextBox"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("Text", fc.text)
                                 PropertiesGridView.Rows.Add("Caption", Form1.GetModel(Form1.SelectedForm, fc.caption, "Text"))
 
@@ -915,11 +910,11 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows.Add("SearchTextSize", fc.searchTextSize)
                                 PropertiesGridView.Rows.Add("MaxLength", fc.maxLength)
                                 PropertiesGridView.Rows.Add("MultiLine", "")
-                                PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = allowKeyboardInput
+                                PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = multiLineCell
                                 If fc.multiLine = "True" Then
-                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = allowKeyboardInput.Items(0)
+                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = multiLineCell.Items(0)
                                 Else
-                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = allowKeyboardInput.Items(1)
+                                    PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = multiLineCell.Items(1)
                                 End If
                                 PropertiesGridView.Rows.Add("ReadOnly", readOnlyCell)
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = readOnlyCell
@@ -978,7 +973,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
 
                             Case "ToggleSwitch"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
 
                                 PropertiesGridView.Rows.Add("Checked", checkedCell)
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = checkedCell
@@ -1070,7 +1065,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = "Code"
 
                             Case "WebBrowser"
-                                AddDatatSourceProperty(fc)
+                                AddDataSourceProperty(fc)
                                 PropertiesGridView.Rows.Add("Url", "")
                                 PropertiesGridView.Rows.Add("OnClick", "")
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = onClick

@@ -174,7 +174,7 @@ Partial Public Class Properties
     ''' Appends the data source rows for FormControl. Which rows follow DataSource depends on its
     ''' dataSource: table, column and IsID for RestAPI, or client, topic and item for MQTT.
     ''' </summary>
-    Sub AddDatatSourceProperty(FormControl As SharedClass.Class1.FormControl)
+    Sub AddDataSourceProperty(FormControl As SharedClass.Class1.FormControl)
         Dim DataSourceComboBox As New DataGridViewComboBoxCell()
         DataSourceComboBox.Items.Add("RestAPI")
         DataSourceComboBox.Items.Add("MQTT")
