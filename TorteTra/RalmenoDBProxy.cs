@@ -104,7 +104,7 @@ namespace TorteTra
                 {
                     fi = "[" + fi + "]";
                 }
-                bool b = ReturnFieldType(FieldNames[i].ToString(), tableName);
+                bool b = IsStringField(FieldNames[i].ToString(), tableName);
                 if (!b && fv == "")
                 {
                     fv = "0";
@@ -129,46 +129,22 @@ namespace TorteTra
                     }
                     if (fieldvalues == "")
                     {
-                        if (b)
-                        {
-                            fieldvalues = "'" + fv + "'";
-                        }
-                        else
-                        {
-                            fieldvalues = "'" + fv + "'";
-                        }
+                        fieldvalues = "'" + fv + "'";
                     }
                     else
                     {
-                        if (b)
-                        {
-                            fieldvalues = fieldvalues + ",'" + fv + "'";
-                        }
-                        else
-                        {
-                            fieldvalues = fieldvalues + ",'" + fv + "'";
-                        }
+                        fieldvalues = fieldvalues + ",'" + fv + "'";
                     }
                 }
                 else
                 {
                     if (fieldPart == "")
                     {
-                        if (b)
-                        {
-                            fieldPart = fi + " = '" + fv + "'";
-                        } else {
-                            fieldPart = fi + " = '" + fv + "'";
-                        }
+                        fieldPart = fi + " = '" + fv + "'";
                     }
                     else
                     {
-                        if (b)
-                        {
-                            fieldPart = fieldPart + ',' + fi + " = '" + fv + "'";
-                        } else {
-                            fieldPart = fieldPart + ',' + fi + " = '" + fv + "'";
-                        }
+                        fieldPart = fieldPart + ',' + fi + " = '" + fv + "'";
                     }
                 }
             }
@@ -212,7 +188,7 @@ namespace TorteTra
         /// </summary>
         /// <param name="FieldName">Specify datafield to test</param>
         /// <returns>True if it is a string. False if it is not a string</returns>
-        private bool ReturnFieldType(String FieldName, String TableName)
+        private bool IsStringField(String FieldName, String TableName)
         {
             bool returnValue;
             returnValue = true;

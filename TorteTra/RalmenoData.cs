@@ -190,7 +190,7 @@ namespace TorteTra
                     }
                     catch (Exception ex)
                     {
-                        SqlError = ex.Message.ToString();
+                        SqlError = ex.Message;
                     }
                 }
             }
@@ -218,7 +218,7 @@ namespace TorteTra
         {
             DbParameter p = cmd.CreateParameter();
             p.ParameterName = "@" + name;
-            p.Value = value == null ? (Object)"" : value;
+            p.Value = value == null ? "" : value;
             cmd.Parameters.Add(p);
         }
     }
