@@ -5,7 +5,7 @@ Imports Newtonsoft.Json
 Imports OfficeOpenXml
 
 ''' <summary>
-''' The Tools and File jobs: Publish, Version Update, Export to Excel, Update Excel, Generate Data
+''' The Tools and File menu items: Publish, Version Update, Export to Excel, Update Excel, Generate Data
 ''' Model and Print, each started from its menu item as a user starts it.
 ''' </summary>
 Public Class ToolsTests
@@ -247,7 +247,7 @@ Public Class ToolsTests
         ' A small program whose Main calls UpdateExcelAsAUser, run as a user runs CyriNix.
         Dim Launcher As String = Path.Combine(Harness.Folder, "UpdateExcel.exe")
         Dim Source As String = "Module Launcher" & vbCrLf & "<System.STAThread> Sub Main(Args() As String)" & vbCrLf & "CyriNix.Tests.ToolsTests.UpdateExcelAsAUser(Args(0))" & vbCrLf & "End Sub" & vbCrLf & "End Module"
-        Dim References = From a In AppDomain.CurrentDomain.GetAssemblies() Where Not a.IsDynamic AndAlso a.Location > "" Select CType(MetadataReference.CreateFromFile(a.Location), MetadataReference)
+        Dim References = From a In AppDomain.CurrentDomain.GetAssemblies() Where Not a.IsDynamic AndAlso a.Location > "" Select MetadataReference.CreateFromFile(a.Location)
         Dim Result = VisualBasicCompilation.Create("UpdateExcel", {VisualBasicSyntaxTree.ParseText(Source)}, References, New VisualBasicCompilationOptions(OutputKind.ConsoleApplication)).Emit(Launcher)
         Assert.IsTrue(Result.Success, String.Join(vbCrLf, Result.Diagnostics))
         Dim Info As New ProcessStartInfo("mono", """" & Launcher & """ " & Harness.Url) With {.UseShellExecute = False, .RedirectStandardError = True, .WorkingDirectory = Harness.Folder}
