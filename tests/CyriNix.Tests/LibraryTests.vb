@@ -1,5 +1,5 @@
 ''' <summary>
-''' The libraries' own jobs as their callers use them: SearchList on a form over the stand-in's
+''' The libraries as their callers use them: SearchList on a form over the stand-in's
 ''' search route, the chart control, and the program's direct database mode.
 ''' </summary>
 Public Class LibraryTests

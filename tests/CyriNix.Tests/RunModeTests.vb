@@ -7,7 +7,7 @@ Imports SharedClass
 ''' Run mode as a user meets it: pages of the user's forms.txt drawn by the signed-in program, their
 ''' scripts, records shown from and saved to the stand-in server, search lists, autocomplete, combo
 ''' lists, charts, server message boxes and the text-box menu. The records are the tests' own tables
-''' (T6…) in the stand-in's database, made through the program's own SQL call.
+''' (Run…) in the stand-in's database, made through the program's own SQL call.
 ''' </summary>
 Public Class RunModeTests
 
@@ -56,33 +56,33 @@ Public Class RunModeTests
     End Sub
 
     Private Shared Function Orders() As Class1.Form
-        Sql("CREATE TABLE IF NOT EXISTS T6Orders (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Customer NVARCHAR(100), Paid BIT, Rush BIT, OrderDate DATETIME, Notes NTEXT, Shipping JSON);
-             CREATE TABLE IF NOT EXISTS T6OrderLines (ID INTEGER PRIMARY KEY, T6OrdersID INT NOT NULL, CompanyNbr INT NOT NULL, Item NVARCHAR(100), Qty INT);
-             DELETE FROM T6Orders; DELETE FROM T6OrderLines;
-             INSERT INTO T6Orders VALUES (1, 1, 'Acme', 1, 0, '2024-03-15 13:47:00', '<p>Back door</p>', '{""City"":""Lyon"",""Insured"":true,""Fragile"":true,""ShipDate"":""2024-03-20T00:00:00""}'),
+        Sql("CREATE TABLE IF NOT EXISTS RunOrders (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Customer NVARCHAR(100), Paid BIT, Rush BIT, OrderDate DATETIME, Notes NTEXT, Shipping JSON);
+             CREATE TABLE IF NOT EXISTS RunOrderLines (ID INTEGER PRIMARY KEY, RunOrdersID INT NOT NULL, CompanyNbr INT NOT NULL, Item NVARCHAR(100), Qty INT);
+             DELETE FROM RunOrders; DELETE FROM RunOrderLines;
+             INSERT INTO RunOrders VALUES (1, 1, 'Acme', 1, 0, '2024-03-15 13:47:00', '<p>Back door</p>', '{""City"":""Lyon"",""Insured"":true,""Fragile"":true,""ShipDate"":""2024-03-20T00:00:00""}'),
                                          (2, 1, 'Globex', 0, 1, '2024-05-02 00:00:00', '', '{""City"":""Oslo"",""Insured"":false,""Fragile"":false,""ShipDate"":""2024-05-09T00:00:00""}');
-             INSERT INTO T6OrderLines VALUES (1, 1, 1, 'Anvil', 2), (2, 1, 1, 'Rocket skates', 1), (3, 2, 1, 'Stapler', 10)")
-        Picture("t6logo.png") : Picture("t6panel.png")
+             INSERT INTO RunOrderLines VALUES (1, 1, 1, 'Anvil', 2), (2, 1, 1, 'Rocket skates', 1), (3, 2, 1, 'Stapler', 10)")
+        Picture("runlogo.png") : Picture("runpanel.png")
         Dim O = Function(Control As Class1.FormControl, Column As String) As Class1.FormControl
-                    Control.dataModel = "T6Orders" : Control.dataColumn = Column : Return Control
+                    Control.dataModel = "RunOrders" : Control.dataColumn = Column : Return Control
                 End Function
         Dim Tree = O(C("OrdersTree", "TreeView", 700, 300, 280, 150), Nothing)
         Tree.text = "All orders"
         Tree.controlColumns.Add(New Class1.controlColumns With {.columnIndex = 0, .folderDataColumn = "Customer"})
-        Tree.controlColumns.Add(New Class1.controlColumns With {.columnIndex = 1, .folderDataModel = "T6OrderLines", .folderDataColumn = "Item"})
+        Tree.controlColumns.Add(New Class1.controlColumns With {.columnIndex = 1, .folderDataModel = "RunOrderLines", .folderDataColumn = "Item"})
         Dim Grid = O(C("LinesGrid", "DataGridView", 10, 300, 330, 150), Nothing)
-        Grid.listDataModel = "T6OrderLines" : Grid.controlColumns.AddRange({Col("GridItem", 0, "Item"), Col("GridQty", 1, "Qty")})
+        Grid.listDataModel = "RunOrderLines" : Grid.controlColumns.AddRange({Col("GridItem", 0, "Item"), Col("GridQty", 1, "Qty")})
         Dim List = O(C("LinesList", "ListView", 350, 300, 330, 150), Nothing)
-        List.listDataModel = "T6OrderLines" : List.controlColumns.AddRange({Col("ListItem", 0, "Item"), Col("ListQty", 1, "Qty")})
+        List.listDataModel = "RunOrderLines" : List.controlColumns.AddRange({Col("ListItem", 0, "Item"), Col("ListQty", 1, "Qty")})
         Dim Flow = O(C("PanelList0", "FlowlayoutPanel", 10, 470, 600, 250), Nothing)
         Dim Panel = C("PanelList0-0", "Panel", 0, 0, 560, 60) : Panel.inControl = "PanelList0"
         Dim PanelLabel = C("PLCustomer", "Label", 70, 20) : PanelLabel.inControl = "PanelList0-0" : PanelLabel.dataColumn = "Customer"
-        Dim PanelPicture = C("PLLogo", "PictureBox", 5, 5, 50, 50) : PanelPicture.inControl = "PanelList0-0" : PanelPicture.image = "t6panel.png"
-        Dim Show = C("ShowButton", "Button", 200, 40, 90, 30) : Show.text = "Show" : Show.OnClick = "Form1.FillScreen(""T6Orders"", ""ID="" & Form1.GetControl(""OrderID"").Text)"
-        Dim Logo = C("Logo", "PictureBox", 600, 40, 64, 64) : Logo.image = "t6logo.png"
+        Dim PanelPicture = C("PLLogo", "PictureBox", 5, 5, 50, 50) : PanelPicture.inControl = "PanelList0-0" : PanelPicture.image = "runpanel.png"
+        Dim Show = C("ShowButton", "Button", 200, 40, 90, 30) : Show.text = "Show" : Show.OnClick = "Form1.FillScreen(""RunOrders"", ""ID="" & Form1.GetControl(""OrderID"").Text)"
+        Dim Logo = C("Logo", "PictureBox", 600, 40, 64, 64) : Logo.image = "runlogo.png"
         Dim Site = C("Site", "WebBrowser", 700, 200, 280, 60) : Site.url = "https://www.example.com/orders"
         Dim Picker = O(C("OrderPicker", "DateTimePicker", 10, 250, 200, 28), "OrderDate") : Picker.format = "Short"
-        Return Page("T6Order", O(C("OrderID", "TextBox"), "ID"), Show, O(C("Customer", "TextBox", 10, 80), "Customer"),
+        Return Page("RunOrder", O(C("OrderID", "TextBox"), "ID"), Show, O(C("Customer", "TextBox", 10, 80), "Customer"),
                     O(C("Paid", "CheckBox", 10, 120), "Paid"), O(C("Rush", "ToggleSwitch", 200, 120, 50, 22), "Rush"),
                     O(C("ShipCity", "TextBox", 10, 150), "Shipping.City"), O(C("Insured", "CheckBox", 10, 190), "Shipping.Insured"),
                     O(C("Fragile", "ToggleSwitch", 200, 190, 50, 22), "Shipping.Fragile"), O(C("ShipCalendar", "MonthCalendar", 350, 40, 230, 170), "Shipping.ShipDate"),
@@ -90,40 +90,40 @@ Public Class RunModeTests
     End Function
 
     Private Shared Function Products() As Class1.Form
-        Sql("CREATE TABLE IF NOT EXISTS T6Products (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Name NVARCHAR(100), Category NVARCHAR(100));
-             CREATE TABLE IF NOT EXISTS T6ProductParts (ID INTEGER PRIMARY KEY, T6ProductsID INT NOT NULL, CompanyNbr INT NOT NULL, Part NVARCHAR(100), Category NVARCHAR(100));
-             CREATE TABLE IF NOT EXISTS T6Categories (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Name NVARCHAR(100));
-             DELETE FROM T6Products; DELETE FROM T6ProductParts; DELETE FROM T6Categories;
-             INSERT INTO T6Products VALUES (1, 1, 'Widget', 'Tools'), (2, 1, 'Wind-up robot', 'Toys'), (3, 1, 'Stapler', 'Office'), (4, 1, 'Gadget', 'Tools'), (5, 1, 'Gizmo', NULL);
-             INSERT INTO T6ProductParts VALUES (1, 2, 1, 'Spring', 'Toys'), (2, 2, 1, 'Box', 'Office');
-             INSERT INTO T6Categories VALUES (1, 1, 'Toys'), (2, 1, 'Tools'), (3, 1, 'Office')")
+        Sql("CREATE TABLE IF NOT EXISTS RunProducts (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Name NVARCHAR(100), Category NVARCHAR(100));
+             CREATE TABLE IF NOT EXISTS RunProductParts (ID INTEGER PRIMARY KEY, RunProductsID INT NOT NULL, CompanyNbr INT NOT NULL, Part NVARCHAR(100), Category NVARCHAR(100));
+             CREATE TABLE IF NOT EXISTS RunCategories (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Name NVARCHAR(100));
+             DELETE FROM RunProducts; DELETE FROM RunProductParts; DELETE FROM RunCategories;
+             INSERT INTO RunProducts VALUES (1, 1, 'Widget', 'Tools'), (2, 1, 'Wind-up robot', 'Toys'), (3, 1, 'Stapler', 'Office'), (4, 1, 'Gadget', 'Tools'), (5, 1, 'Gizmo', NULL);
+             INSERT INTO RunProductParts VALUES (1, 2, 1, 'Spring', 'Toys'), (2, 2, 1, 'Box', 'Office');
+             INSERT INTO RunCategories VALUES (1, 1, 'Toys'), (2, 1, 'Tools'), (3, 1, 'Office')")
         Dim P = Function(Control As Class1.FormControl, Column As String, InTab As String) As Class1.FormControl
-                    Control.dataModel = "T6Products" : Control.dataColumn = Column : Control.inControl = InTab : Return Control
+                    Control.dataModel = "RunProducts" : Control.dataColumn = Column : Control.inControl = InTab : Return Control
                 End Function
         Dim SearchTab = C("SearchTab", "TabPage") : SearchTab.inControl = "ProductTabs" : SearchTab.text = "Search"
         Dim DetailTab = C("DetailTab", "TabPage") : DetailTab.inControl = "ProductTabs" : DetailTab.text = "Detail"
-        Dim Search = C("ProductSearch", "SearchList", 5, 5, 600, 300) : Search.inControl = "SearchTab" : Search.dataModel = "T6ProductsSearch" : Search.pageSize = "2"
+        Dim Search = C("ProductSearch", "SearchList", 5, 5, 600, 300) : Search.inControl = "SearchTab" : Search.dataModel = "RunProductsSearch" : Search.pageSize = "2"
         Search.controlColumns.AddRange({Col("SLName", 0, "Name"), Col("SLCategory", 1, "Category")})
-        Dim Combo = P(C("CategoryCombo", "ComboBox", 10, 80), "Category", "DetailTab") : Combo.listDataSource = "T6Categories.Name"
-        Dim Filtered = C("FilteredCombo", "ComboBox", 200, 80) : Filtered.inControl = "DetailTab" : Filtered.listDataSource = "T6Categories.Name (Name <> 'Toys')"
-        Dim Raw = C("RawCombo", "ComboBox", 400, 80) : Raw.inControl = "DetailTab" : Raw.listDataSource = "SELECT Name FROM T6Categories WHERE Name LIKE 'To%' ORDER BY Name DESC"
+        Dim Combo = P(C("CategoryCombo", "ComboBox", 10, 80), "Category", "DetailTab") : Combo.listDataSource = "RunCategories.Name"
+        Dim Filtered = C("FilteredCombo", "ComboBox", 200, 80) : Filtered.inControl = "DetailTab" : Filtered.listDataSource = "RunCategories.Name (Name <> 'Toys')"
+        Dim Raw = C("RawCombo", "ComboBox", 400, 80) : Raw.inControl = "DetailTab" : Raw.listDataSource = "SELECT Name FROM RunCategories WHERE Name LIKE 'To%' ORDER BY Name DESC"
         Dim Parts = P(C("PartsGrid", "DataGridView", 10, 120, 400, 150), Nothing, "DetailTab")
-        Parts.listDataModel = "T6ProductParts"
-        Dim PartCategory = Col("PartCategory", 1, "Category", "DataGridViewComboBoxColumn") : PartCategory.listDataSource = "T6Categories.Name"
+        Parts.listDataModel = "RunProductParts"
+        Dim PartCategory = Col("PartCategory", 1, "Category", "DataGridViewComboBoxColumn") : PartCategory.listDataSource = "RunCategories.Name"
         Parts.controlColumns.AddRange({Col("PartName", 0, "Part"), PartCategory})
         Dim ID = P(C("ProductID", "TextBox", 10, 10), "ID", "DetailTab") : ID.isID = True
-        Dim Lookup = P(C("ProductLookup", "TextBox", 700, 40, 250), "Name", "") : Lookup.searchTextSize = 2 : Lookup.listDataSource = "T6Products.Name,T6Products.Category"
-        Dim Link = C("OrderLink", "TextBox", 700, 400, 250) : Link.dataModel = "T6Orders" : Link.dataColumn = "ID" : Link.hyperlink = "T6Order"
-        Return Page("T6Products", C("ProductTabs", "TabControl", 10, 40, 650, 420), SearchTab, DetailTab, Search,
+        Dim Lookup = P(C("ProductLookup", "TextBox", 700, 40, 250), "Name", "") : Lookup.searchTextSize = 2 : Lookup.listDataSource = "RunProducts.Name,RunProducts.Category"
+        Dim Link = C("OrderLink", "TextBox", 700, 400, 250) : Link.dataModel = "RunOrders" : Link.dataColumn = "ID" : Link.hyperlink = "RunOrder"
+        Return Page("RunProducts", C("ProductTabs", "TabControl", 10, 40, 650, 420), SearchTab, DetailTab, Search,
                     ID, P(C("ProductName", "TextBox", 10, 44), "Name", "DetailTab"),
                     Combo, Filtered, Raw, Parts, Lookup, Link)
     End Function
 
     Private Shared Function Scripts() As Class1.Form
-        Sql("CREATE TABLE IF NOT EXISTS T6Contacts (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, FirstName NVARCHAR(100), LastName NVARCHAR(100)); DELETE FROM T6Contacts")
+        Sql("CREATE TABLE IF NOT EXISTS RunContacts (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, FirstName NVARCHAR(100), LastName NVARCHAR(100)); DELETE FROM RunContacts")
         Dim Log = Function(Text As String) "Form1.GetControl(""EventLog"").Text &= " & Text & " & "" """
         Dim K = Function(Control As Class1.FormControl, Column As String) As Class1.FormControl
-                    Control.dataModel = "T6Contacts" : Control.dataColumn = Column : Return Control
+                    Control.dataModel = "RunContacts" : Control.dataColumn = Column : Return Control
                 End Function
         Dim Box = C("ScriptBox", "TextBox", 10, 100)
         Box.OnGotFocus = Log("""GotFocus""") : Box.OnClick = Log("""BoxClick""") : Box.OnLostFocus = Log("""LostFocus""") : Box.OnTextChanged = Log("""Text("" & sender.Text & "")""")
@@ -133,11 +133,11 @@ Public Class RunModeTests
         Dim Target = C("TargetList", "ListView", 200, 140, 180, 120) : Target.controlColumns.Add(Col("TargetColumn", 0, "Target"))
         Target.OnItemDragDrop = Log("""Drop("" & sender.SelectedItems(0).Text & "")""")
         Dim NameLabel = C("NameLabel", "Label", 450, 100) : NameLabel.text = "Name"
-        Dim Save = C("SaveButton", "Button", 450, 200, 90, 30) : Save.text = "Save" : Save.OnClick = "Form1.UpdateRalmenoObject(""T6Contacts"", Form1.GetControl(""ContactID"").Text)"
+        Dim Save = C("SaveButton", "Button", 450, 200, 90, 30) : Save.text = "Save" : Save.OnClick = "Form1.UpdateRalmenoObject(""RunContacts"", Form1.GetControl(""ContactID"").Text)"
         Dim Clear = C("ClearButton", "Button", 550, 200, 90, 30) : Clear.text = "Clear" : Clear.OnClick = "Form1.ClearScreen()"
-        Dim Popup = C("PopupButton", "Button", 10, 300, 150, 30) : Popup.text = "Order 1" : Popup.OnClick = "Form1.OpenInNewWindow(""T6Order"", ""ID=1"")"
+        Dim Popup = C("PopupButton", "Button", 10, 300, 150, 30) : Popup.text = "Order 1" : Popup.OnClick = "Form1.OpenInNewWindow(""RunOrder"", ""ID=1"")"
         Dim Broken = C("BrokenButton", "Button", 200, 300, 150, 30) : Broken.text = "Broken" : Broken.OnClick = "Dim x As Integer = "
-        Dim Result = Page("T6Scripts", C("LoadLabel", "Label", 10, 40, 300), C("EventLog", "Label", 10, 70, 600), Box, Click, Source, Target,
+        Dim Result = Page("RunScripts", C("LoadLabel", "Label", 10, 40, 300), C("EventLog", "Label", 10, 70, 600), Box, Click, Source, Target,
                           K(C("ContactID", "TextBox", 550, 60), "ID"), NameLabel, K(C("FirstName", "TextBox", 550, 100), "FirstName"),
                           K(C("LastName", "TextBox", 550, 140), "LastName"), Save, Clear, Popup, Broken)
         Result.OnLoad = "Form1.GetControl(""LoadLabel"").Text = ""Loaded"""
@@ -189,7 +189,7 @@ Public Class RunModeTests
         Assert.AreEqual(#3/20/2024#, CType(Ctl("ShipCalendar"), MonthCalendar).SelectionStart)
         ' Pictures come from the service's site into c:\ralmeno\.
         Assert.IsNotNull(CType(Ctl("Logo"), PictureBox).Image)
-        Assert.IsTrue(File.Exists(Path.Combine(Path.GetFullPath("c:\ralmeno\"), "t6logo.png")))
+        Assert.IsTrue(File.Exists(Path.Combine(Path.GetFullPath("c:\ralmeno\"), "runlogo.png")))
         Dim Notes = Ctl("Notes")
         Assert.AreEqual("<p>Back door</p>", Notes.Text)
         Assert.AreEqual(Notes.ClientSize.Height, Notes.Controls(0).Height)
@@ -204,19 +204,19 @@ Public Class RunModeTests
         Dim Panel = Ctl("PanelList0").Controls.Cast(Of Control).Single()
         Assert.AreEqual("Acme", Panel.Controls("PLCustomer-1").Text)
         Assert.IsNotNull(CType(Panel.Controls("PLLogo-1"), PictureBox).Image)
-        Assert.IsTrue(File.Exists("c:\ralmeno\t6panel.png"))
+        Assert.IsTrue(File.Exists("c:\ralmeno\runpanel.png"))
     End Sub
 
     <Test>
     Public Sub AnEmptyResultOrAServerErrorLeavesThePageAsItWas()
         Show(Orders())
-        Quietly(Sub() Harness.Form1.FillScreen("T6Orders", ""))
+        Quietly(Sub() Harness.Form1.FillScreen("RunOrders", ""))
         ' A panel list shows every record of the result, the other controls the first.
         Assert.AreEqual(2, Ctl("PanelList0").Controls.Count)
         Assert.AreEqual("Acme", Ctl("Customer").Text)
-        Quietly(Sub() Harness.Form1.FillScreen("T6Orders", "ID=999"))
+        Quietly(Sub() Harness.Form1.FillScreen("RunOrders", "ID=999"))
         Assert.AreEqual("Acme", Ctl("Customer").Text)
-        Dim Shown = Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.OKButton.PerformClick(), Sub() Harness.Form1.FillScreen("T6Orders", "ID=x"))
+        Dim Shown = Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.OKButton.PerformClick(), Sub() Harness.Form1.FillScreen("RunOrders", "ID=x"))
         Assert.IsNotNull(Shown, "the server's error message is shown")
         Assert.AreEqual("Acme", Ctl("Customer").Text)
         Assert.AreEqual(2, Ctl("PanelList0").Controls.Count)
@@ -273,7 +273,7 @@ Public Class RunModeTests
         Assert.AreEqual({"Toys", "Tools"}, Items("RawCombo"))
         Dim Grid As DataGridView = Ctl("PartsGrid")
         Assert.AreEqual({"Office", "Tools", "Toys"}, CType(Grid.Columns("PartCategory"), DataGridViewComboBoxColumn).Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray())
-        Quietly(Sub() Harness.Form1.FillScreen("T6Products", "ID=2"))
+        Quietly(Sub() Harness.Form1.FillScreen("RunProducts", "ID=2"))
         Assert.AreEqual("Toys", Ctl("CategoryCombo").Text)
         Assert.AreEqual({"Toys", "Office"}, {Grid.Rows(0).Cells(1).Value, Grid.Rows(1).Cells(1).Value})
     End Sub
@@ -310,7 +310,7 @@ Public Class RunModeTests
         Ctl("LastName").Text = "Byron"
         Press("SaveButton")
         Assert.AreEqual(ID, Ctl("ContactID").Text)
-        Dim Saved As Object = Harness.Form1.GetRalmenoObject("T6Contacts", "FirstName=Ada")
+        Dim Saved As Object = Harness.Form1.GetRalmenoObject("RunContacts", "FirstName=Ada")
         Assert.AreEqual(1, Saved.Count)
         Assert.AreEqual("Byron", Saved(0).LastName)
         Press("ClearButton")
@@ -323,7 +323,7 @@ Public Class RunModeTests
         Show(Scripts(), Orders())
         Dim Window = Popup(Sub() Press("PopupButton"))
         Try
-            Assert.AreEqual("T6Order", Window.Text)
+            Assert.AreEqual("RunOrder", Window.Text)
             Assert.AreEqual("Acme", Window.Controls("Customer").Text)
             Assert.IsNull(Harness.Form1.Controls("Customer"), "Form1 keeps its own page")
             Assert.IsNotNull(Harness.Form1.Controls("PopupButton"))
@@ -331,7 +331,7 @@ Public Class RunModeTests
             ClosePopup(Window)
         End Try
         ' The main window's next page takes the place of its own page.
-        Harness.Form1.SelectedForm = "T6Order"
+        Harness.Form1.SelectedForm = "RunOrder"
         Harness.Form1.DrawForm()
         Assert.IsNull(Harness.Form1.Controls("PopupButton"))
     End Sub
@@ -382,14 +382,14 @@ Public Class RunModeTests
 
     <Test>
     Public Sub VerticalBarChartIsFilledFromTheChartsRoute()
-        Sql("CREATE TABLE IF NOT EXISTS T6Sales (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Region NVARCHAR(50), Month NVARCHAR(10), Amount MONEY);
-             DELETE FROM T6Sales; DELETE FROM Charts WHERE Chart = 'T6Sales';
-             INSERT INTO T6Sales VALUES (1, 1, 'North', 'Jan', 120), (2, 1, 'North', 'Feb', 95), (3, 1, 'South', 'Jan', 40), (4, 1, 'South', 'Feb', 25);
-             INSERT INTO Charts (Chart, SQL) VALUES ('T6Sales', 'SELECT Region AS Label, Month AS Text, Amount AS Value FROM T6Sales WHERE CompanyNbr = @CompanyNbr ORDER BY ID')")
+        Sql("CREATE TABLE IF NOT EXISTS RunSales (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Region NVARCHAR(50), Month NVARCHAR(10), Amount MONEY);
+             DELETE FROM RunSales; DELETE FROM Charts WHERE Chart = 'RunSales';
+             INSERT INTO RunSales VALUES (1, 1, 'North', 'Jan', 120), (2, 1, 'North', 'Feb', 95), (3, 1, 'South', 'Jan', 40), (4, 1, 'South', 'Feb', 25);
+             INSERT INTO Charts (Chart, SQL) VALUES ('RunSales', 'SELECT Region AS Label, Month AS Text, Amount AS Value FROM RunSales WHERE CompanyNbr = @CompanyNbr ORDER BY ID')")
         Dim Model = C("SalesChart", "VerticalBarChart", 10, 40, 600, 400)
-        Model.chart = "T6Sales" : Model.text = "Monthly sales" : Model.backgroundColor = "#003366" : Model.foreColor = "#FFCC00"
+        Model.chart = "RunSales" : Model.text = "Monthly sales" : Model.backgroundColor = "#003366" : Model.foreColor = "#FFCC00"
         Model.fontSize = 14 : Model.fontBold = True : Model.fontItalic = True
-        Dim ChartPage = Page("T6Chart", Model)
+        Dim ChartPage = Page("RunChart", Model)
         ChartPage.OnLoad = "Form1.PopulateChart(""SalesChart"", """")"
         Show(ChartPage)
         Dim Drawn As Chart.UserControl1 = Ctl("SalesChart")
@@ -441,9 +441,9 @@ Public Class RunModeTests
         Finally
             ClosePopup(NewPage)
         End Try
-        Window.SelectedForm = "T6Products"
+        Window.SelectedForm = "RunProducts"
         Pick(Window.OpenToolStripMenuItem)
-        Assert.AreEqual("T6Order", Window.SelectedForm)
+        Assert.AreEqual("RunOrder", Window.SelectedForm)
         Assert.AreEqual("Acme", Ctl("Customer").Text)
     End Sub
 

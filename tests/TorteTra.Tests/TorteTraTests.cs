@@ -10,7 +10,7 @@ using NUnit.Framework;
 using TorteTra;
 
 /// <summary>
-/// TorteTra's jobs as a caller uses them: RalmenoData, RalmenoDBProxy and RalmenoUtilities over
+/// TorteTra's classes as a caller uses them: RalmenoData, RalmenoDBProxy and RalmenoUtilities over
 /// ODBC (unixODBC's SQLite3 driver, no DSN) on a fresh SQLite file made from the stand-in's
 /// schema, StringUtility, and RegistryVerification in Mono's registry, kept in a folder of its own.
 /// </summary>
@@ -97,7 +97,7 @@ public class TorteTraTests
     }
 
     [Test, SetCulture("de-DE")]
-    public void DBProxyInsertsAndUpdatesQuotingByTheDataDictionary()
+    public void DBProxyInsertsAndUpdatesQuotedValuesByTheDataDictionary()
     {
         var conn = NewDatabase();
         conn.Open();
