@@ -12,7 +12,7 @@ Partial Public Class Form1
     ''' Adds a 300 by 300 panel centered on the designer window. With Panel1 and Panel4 on the form
     ''' the new one is Panel5. With no panels it is Panel1.
     ''' </summary>
-    Private Sub PanelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SinglePanelToolStripMenuItem.Click
+    Private Sub SinglePanelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SinglePanelToolStripMenuItem.Click
         Dim sName As String = "Panel0"
         Dim form = GetModelForm(SelectedForm)
         If form Is Nothing Then Exit Sub
@@ -56,7 +56,7 @@ Partial Public Class Form1
         PropertiesToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub FlowlayoutPanelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PanelListToolStripMenuItem.Click
+    Private Sub PanelListToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PanelListToolStripMenuItem.Click
         Dim sName As String = "PanelList0"
         Dim form = GetModelForm(SelectedForm)
         If form Is Nothing Then Exit Sub

@@ -174,7 +174,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub MQTTClient_MqttMsgPublishReceived1(sender As Object, e As uPLibrary.Networking.M2Mqtt.Messages.MqttMsgPublishEventArgs)
+    Private Sub MQTTClient_MqttMsgPublishReceived(sender As Object, e As uPLibrary.Networking.M2Mqtt.Messages.MqttMsgPublishEventArgs)
         Dim Message As String = System.Text.Encoding.Default.GetString(e.Message)
 
 

@@ -937,7 +937,7 @@ Partial Public Class Form1
                             ' drawing finishes.
                             Dim NewClient As New uPLibrary.Networking.M2Mqtt.MqttClient(FC.server)
                             ' Incoming messages from every client go to this one handler.
-                            AddHandler NewClient.MqttMsgPublishReceived, AddressOf MQTTClient_MqttMsgPublishReceived1
+                            AddHandler NewClient.MqttMsgPublishReceived, AddressOf MQTTClient_MqttMsgPublishReceived
                             MQTTClients.Add(NewClient)
                             MQTTClientIds.Add(FC.name)
                             MQTTConnectTimer.Enabled = True
