@@ -543,6 +543,7 @@ Partial Public Class Form1
             ' sit directly on the form.
             InControl = Me.Controls(GetModel(SelectedForm, SelectedControl.Name, "InControl"))
         End If
+        If InControl Is Nothing Then Exit Sub
         If Form.formControls IsNot Nothing Then
             For Each Control As Class1.FormControl In Form.formControls
                 If Mid(Control.Name, 1, 7).ToLower = "tabpage" And IsNumeric(Mid(Control.Name, 8)) Then

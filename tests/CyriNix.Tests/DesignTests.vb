@@ -183,6 +183,9 @@ Public Class DesignTests
         Assert.AreEqual("TabControl2", Model("TabPage2").inControl)
         Assert.AreEqual("TabControl2", Model("TabPage3").inControl)
         Assert.AreEqual("Scanner1", F.SelectedControl.Name)
+        ' With a control that is in no container selected, the Tab Page item adds no page.
+        F.TabPageToolStripMenuItem.PerformClick()
+        Assert.IsNull(Model("TabPage4"))
         ' Each panel list's first panel is named after it.
         F.PanelListToolStripMenuItem.PerformClick()
         Assert.AreEqual({"PanelList1", "PanelList2"}, {Model("PanelList1-0").inControl, Model("PanelList2-0").inControl})
