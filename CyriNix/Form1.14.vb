@@ -275,7 +275,7 @@ Partial Public Class Form1
             Case "ebay"
                 SelectedForm = "EBay Audit"
                 DrawForm(Nothing)
-            Case "ebay"
+            Case "category"
                 SelectedForm = "Product"
                 DrawForm(Nothing)
 
@@ -339,6 +339,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AdministrationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AdministrationToolStripMenuItem.Click
+        If sender Is AdministrationToolStripMenuItem Then Exit Sub
         Select Case sender.Text.tolower
             ' Both settings screens are drawn first and then filled from their data model with an
             ' empty filter argument.

@@ -58,6 +58,9 @@ Public Class SignInTests
             Assert.IsNull(.Controls("Label1"))
             .AdministrationToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "User Settings").PerformClick()
             Assert.AreEqual("developer", .Controls("LoginName").Text)
+            ' Opening the Administration menu itself leaves the page shown.
+            .AdministrationToolStripMenuItem.PerformClick()
+            Assert.AreEqual("Users", .SelectedForm)
             Assert.AreEqual({"EBay Shipping"}, .FulfillmentToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text).ToArray())
         End With
     End Sub
