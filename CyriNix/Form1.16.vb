@@ -64,31 +64,32 @@ Partial Public Class Form1
         ExcelPackage.LicenseContext = LicenseContext.Commercial
 
 
-        Dim xlPackage As New ExcelPackage(New IO.FileInfo("C:\Ralmeno\Amazon orders to ship.xlsx"))
+        Using xlPackage As New ExcelPackage(New IO.FileInfo("C:\Ralmeno\Amazon orders to ship.xlsx"))
 
 
-        Dim sheet = xlPackage.Workbook.Worksheets(sheetIndex)
+            Dim sheet = xlPackage.Workbook.Worksheets(sheetIndex)
 
-        ' Starts at row 1, so a header row is looked up like any order. Only a matching invoice
-        ' writes to column 2.
-        For row = 1 To sheet.Dimension.Rows
-            'Process each row
-            If sheet.Cells(row, 1).GetValue(Of String) Is Nothing Then
-                Continue For
-            End If
+            ' Starts at row 1, so a header row is looked up like any order. Only a matching invoice
+            ' writes to column 2.
+            For row = 1 To sheet.Dimension.Rows
+                'Process each row
+                If sheet.Cells(row, 1).GetValue(Of String) Is Nothing Then
+                    Continue For
+                End If
 
-            Dim ds As DataSet
-            ' Single quotes are doubled so the cell text stays inside the SQL literal. CompanyNbr
-            ' limits the match to the current company.
-            ds = ReturnRecords("SELECT InvoiceNbr FROM Invoice WHERE CompanyNbr = " & CompanyNbr & " AND ExternalID = '" & sheet.Cells(row, 1).GetValue(Of String).Trim.Replace("'", "''") & "'")
+                Dim ds As DataSet
+                ' Single quotes are doubled so the cell text stays inside the SQL literal. CompanyNbr
+                ' limits the match to the current company.
+                ds = ReturnRecords("SELECT InvoiceNbr FROM Invoice WHERE CompanyNbr = " & CompanyNbr & " AND ExternalID = '" & sheet.Cells(row, 1).GetValue(Of String).Trim.Replace("'", "''") & "'")
 
-            ' Only the first match is used. With no match, column 2 keeps its old value.
-            If ds.Tables(0).Rows.Count > 0 Then
-                sheet.Cells(row, 2).Value = ds.Tables(0).Rows(0).Item("InvoiceNbr").ToString
-            End If
-        Next
+                ' Only the first match is used. With no match, column 2 keeps its old value.
+                If ds.Tables(0).Rows.Count > 0 Then
+                    sheet.Cells(row, 2).Value = ds.Tables(0).Rows(0).Item("InvoiceNbr").ToString
+                End If
+            Next
 
-        xlPackage.Save()
+            xlPackage.Save()
+        End Using
 
         End
     End Sub
