@@ -98,8 +98,10 @@ Partial Public Class Form1
             response = CType(request.GetResponse(), System.Net.HttpWebResponse)
             Dim reader As New StreamReader(response.GetResponseStream())
             Dim json As String = reader.ReadToEnd()
+            reader.Close()
+            response.Close()
             Dim messageData As Object = Newtonsoft.Json.JsonConvert.DeserializeObject(Of System.Dynamic.ExpandoObject)(json.Replace("{""d"":null}", ""))
-            If messageData.Prompt IsNot Nothing Then Prompt = CType(messageData.Prompt, MsgBoxStyle)
+            If HasMember(messageData, "Prompt") AndAlso messageData.Prompt IsNot Nothing Then Prompt = CType(messageData.Prompt, MsgBoxStyle)
             Select Case Prompt
                 Case MsgBoxStyle.YesNo
                     My.Forms.MessageBox.ShowYesButton = True
@@ -119,12 +121,12 @@ Partial Public Class Form1
             Else
                 My.Forms.MessageBox.WebBrowser1.DocumentText = CStr("<center>" & messageData.message & "</center>")
             End If
-            If messageData.Height Is Nothing Then
+            If Not HasMember(messageData, "Height") OrElse messageData.Height Is Nothing Then
                 My.Forms.MessageBox.Height = 200
             Else
                 My.Forms.MessageBox.Height = CInt(messageData.Height)
             End If
-            If messageData.width Is Nothing Then
+            If Not HasMember(messageData, "width") OrElse messageData.width Is Nothing Then
                 My.Forms.MessageBox.Width = 200
             Else
                 My.Forms.MessageBox.Width = CInt(messageData.width)
@@ -134,6 +136,13 @@ Partial Public Class Form1
             Result = CType(0, MsgBoxResult)
         End Try
         Return Result
+    End Function
+
+    Private Function HasMember(data As Object, name As String) As Boolean
+        For Each k As String In CType(data, System.Collections.Generic.IDictionary(Of String, Object)).Keys
+            If String.Equals(k, name, StringComparison.OrdinalIgnoreCase) Then Return True
+        Next
+        Return False
     End Function
 
     Public Sub SetFormFocus()
@@ -185,7 +194,7 @@ Partial Public Class Form1
                 If FormControl.topic & "/" & FormControl.item = e.Topic Then
                     If FormControl.Type = "PictureBox" Then
                         Try
-                            GetControlPictureBox(FormControl.Name, Nothing).Load(Message)
+                            SafeLoadPicture(GetControlPictureBox(FormControl.Name, Nothing), Message)
                         Catch ex As Exception
 
                         End Try
@@ -198,7 +207,8 @@ Partial Public Class Form1
 
 
                     ElseIf FormControl.Type = "MonthCalendar" Then
-                        SafeSetDate(CType(GetControl(FormControl.Name, Nothing), MonthCalendar), CDate(Message))
+                        Dim dt As Date
+                        If Date.TryParse(Message, dt) Then SafeSetDate(CType(GetControl(FormControl.Name, Nothing), MonthCalendar), dt)
                     Else
                         SafeSetText(GetControl(FormControl.Name, Nothing), Message)
                     End If
@@ -239,7 +249,7 @@ Partial Public Class Form1
     Public Function GetRegistryKey(KeyName As String) As String
         Try
             For i As Integer = 0 To UBound(INIRecords)
-                Dim Parts() As String = Split(INIRecords(i), "=")
+                Dim Parts() As String = Split(INIRecords(i), "=", 2)
                 If Parts(0).Trim.ToLower = KeyName.Trim.ToLower Then Return Parts(1)
             Next
         Catch ex As Exception

@@ -369,12 +369,13 @@ Public Class RunModeTests
                                               End Sub, Sub() Result = Harness.Form1.ShowMessageBox("Go on?", MsgBoxStyle.OkCancel))
         Assert.AreEqual(MsgBoxResult.Cancel, Result)
         Assert.AreEqual({False, False, True, True}, Seen)
-        ' A reply that is no message box shows nothing and answers 0.
+        ' A reply without Prompt, Height and width (here the server's refusal) is shown with the
+        ' buttons asked.
         Harness.Form1.APIPassword = "wrong"
         Try
             Dim Shown = Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.OKButton.PerformClick(), Sub() Result = Harness.Form1.ShowMessageBox("Anyone?", MsgBoxStyle.OkOnly))
-            Assert.IsNull(Shown)
-            Assert.AreEqual(CType(0, MsgBoxResult), Result)
+            Assert.IsNotNull(Shown)
+            Assert.AreEqual(MsgBoxResult.Ok, Result)
         Finally
             Harness.Form1.APIPassword = "developer"
         End Try

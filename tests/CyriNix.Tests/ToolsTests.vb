@@ -121,8 +121,9 @@ Public Class ToolsTests
             Form1.APIPassword = "developer"
             Form1.RunModeToolStripMenuItem.PerformClick()
         End Try
-        ' Nothing is sent, and no error window: the server's message box refuses the user too.
-        Assert.AreEqual(1, Shown.Count)
+        ' Nothing is sent, and the server's refusal is shown in its message box.
+        Assert.AreEqual(2, Shown.Count)
+        Assert.IsInstanceOf(Of CyriNix.MessageBox)(Shown(1))
         Assert.AreEqual(0, Versions(A).Length)
     End Sub
 
