@@ -118,7 +118,7 @@ Partial Public Class Form1
 
     Public Sub OpenInNewWindow(FormToShow As String, QueryString As String)
         Dim popup = New System.Windows.Forms.Form()
-        popup.Name = SelectedForm.Replace(" ", "")
+        popup.Name = FormToShow.Replace(" ", "")
         popup.Text = ""
         popup.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         popup.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
