@@ -71,7 +71,12 @@ Partial Public Class Form1
         Response = oWebRequest.GetResponse()
         oHttpWebResponse = oWebRequest.GetResponse()
         Dim sr As New StreamReader(oHttpWebResponse.GetResponseStream())
-        ResponseString = sr.ReadToEnd()
+        Try
+            ResponseString = sr.ReadToEnd()
+        Finally
+            sr.Close()
+            oHttpWebResponse.Close()
+        End Try
 
         ' Removes the literal {"d":null} wrapper before parsing the reply as an array of records.
         Dim Value As Object = JsonConvert.DeserializeObject(Of List(Of Dynamic.ExpandoObject))(ResponseString.Replace("{""d"":null}", ""))
@@ -81,8 +86,9 @@ Partial Public Class Form1
 
         Dim F = GetModelForm(SelectedForm)
         For Each FCon In F.formControls
-            ' Null model or column names become "" so the ToLower comparisons below do not throw.
-            If IsNothing(FCon.dataModel) Then FCon.dataModel = ""
+            ' Controls with no model are skipped, and null column names become "" so the ToLower
+            ' comparisons below do not throw.
+            If IsNothing(FCon.dataModel) Then Continue For
             If IsNothing(FCon.dataColumn) Then FCon.dataColumn = ""
 
             If FCon.dataModel.ToLower = DataModel.ToLower Then
@@ -110,8 +116,10 @@ Partial Public Class Form1
                 ' A column of the form "Part.Field" with exactly one dot retargets FModel to the
                 ' nested object named by Part. Any other dot count leaves the root record.
                 Dim ByDot = FCon.dataColumn.Split(".")
+                Dim FieldName As String = FCon.dataColumn
                 If UBound(ByDot) = 1 Then
                     FModel = CallByName(Value(0), ByDot(0), CallType.Get)
+                    FieldName = ByDot(1)
                 End If
                 Select Case FCon.Type
                     Case "DateTimePicker"
@@ -144,7 +152,7 @@ Partial Public Class Form1
                                 If FCon.dataModel.ToLower = cntDate.dataModel.ToLower And FCon.dataColumn.ToLower = cntDate.dataColumn.ToLower Then
                                     Dim DP As DateTimePicker = GetControl(cntDate.Name)
                                     DP.Value = CDate(SDate)
-                                    CallByName(FModel, cntDate.dataColumn, CallType.Set, CDate(SDate).ToString)
+                                    CallByName(FModel, FieldName, CallType.Set, CDate(SDate).ToString)
                                     For Each Frm As Form In My.Application.OpenForms
                                         If Not GetControl(FCon.Name, Frm) Is Nothing Then
                                             DP = GetControl(FCon.Name, Frm)
@@ -156,37 +164,37 @@ Partial Public Class Form1
                         Next
 
                     Case "MonthCalendar"
-                        CallByName(FModel, FCon.dataColumn, CallType.Set, GetControlMonthCalendar(FCon.Name).SelectionStart.Date)
+                        CallByName(FModel, FieldName, CallType.Set, GetControlMonthCalendar(FCon.Name).SelectionStart.Date)
                         For Each Frm As Form In My.Application.OpenForms
                             If Not GetControl(FCon.Name, Frm) Is Nothing Then GetControlMonthCalendar(FCon.Name, Frm).SelectionStart = GetControlMonthCalendar(FCon.Name).SelectionStart
                         Next
                     Case "CheckBox"
                         ' Booleans are sent as the strings "True" or "False".
-                        CallByName(FModel, FCon.dataColumn, CallType.Set, GetControlCheckBox(FCon.Name).Checked.ToString)
+                        CallByName(FModel, FieldName, CallType.Set, GetControlCheckBox(FCon.Name).Checked.ToString)
                         For Each Frm As Form In My.Application.OpenForms
                             If Not GetControl(FCon.Name, Frm) Is Nothing Then GetControlCheckBox(FCon.Name, Frm).Checked = GetControlCheckBox(FCon.Name).Checked
                         Next
                     Case "ToggleSwitch"
-                        CallByName(FModel, FCon.dataColumn, CallType.Set, GetControlToggleSwitch(FCon.Name).Checked.ToString)
+                        CallByName(FModel, FieldName, CallType.Set, GetControlToggleSwitch(FCon.Name).Checked.ToString)
                         For Each Frm As Form In My.Application.OpenForms
                             If Not GetControl(FCon.Name, Frm) Is Nothing Then GetControlToggleSwitch(FCon.Name, Frm).Checked = GetControlToggleSwitch(FCon.Name).Checked
                         Next
                     Case "DataGridView"
                         'Nothing to do
                     Case "Label"
-                        Dim Prop = CallByName(FModel, FCon.dataColumn, CallType.Get)
+                        Dim Prop = CallByName(FModel, FieldName, CallType.Get)
                         ' A Boolean property on a Label is carried by the label's visibility
                         ' rather than its text.
                         If TypeOf Prop Is Boolean Then
-                            CallByName(FModel, FCon.dataColumn, CallType.Set, GetControl(FCon.Name).Visible)
+                            CallByName(FModel, FieldName, CallType.Set, GetControl(FCon.Name).Visible)
                         Else
-                            CallByName(FModel, FCon.dataColumn, CallType.Set, GetControl(FCon.Name).Text)
+                            CallByName(FModel, FieldName, CallType.Set, GetControl(FCon.Name).Text)
                         End If
                     Case "PictureBox"
 
                     Case Else
                         Console.WriteLine(FCon.Name & "=" & GetControl(FCon.Name).Text)
-                        CallByName(FModel, FCon.dataColumn, CallType.Set, GetControl(FCon.Name).Text)
+                        CallByName(FModel, FieldName, CallType.Set, GetControl(FCon.Name).Text)
                         For Each Frm As Form In My.Application.OpenForms
                             If Not GetControl(FCon.Name, Frm) Is Nothing Then GetControl(FCon.Name, Frm).Text = GetControl(FCon.Name).Text
                         Next
@@ -222,7 +230,12 @@ Partial Public Class Form1
         Response = oWebRequest.GetResponse()
         oHttpWebResponse = oWebRequest.GetResponse()
         sr = New StreamReader(oHttpWebResponse.GetResponseStream())
-        ResponseString = sr.ReadToEnd()
+        Try
+            ResponseString = sr.ReadToEnd()
+        Finally
+            sr.Close()
+            oHttpWebResponse.Close()
+        End Try
 
         Value = JsonConvert.DeserializeObject(Of Dynamic.ExpandoObject)(ResponseString.Replace("{""d"":null}", ""))
         ' success = 1 means Results(0) holds the record's ID. The screen is then refilled from the

@@ -208,6 +208,17 @@ Public Class RunModeTests
     End Sub
 
     <Test>
+    Public Sub SavingARecordWritesObjFieldColumnsIntoTheNestedObject()
+        Show(Orders())
+        Ctl("OrderID").Text = "1"
+        Press("ShowButton")
+        Ctl("ShipCity").Text = "Lille"
+        Harness.Form1.UpdateRalmenoObject("RunOrders", "1")
+        Dim Saved As Object = Harness.Form1.GetRalmenoObject("RunOrders", "ID=1")
+        Assert.AreEqual("Lille", Saved(0).Shipping.City)
+    End Sub
+
+    <Test>
     Public Sub AnEmptyResultOrAServerErrorLeavesThePageAsItWas()
         Show(Orders())
         Quietly(Sub() Harness.Form1.FillScreen("RunOrders", ""))
