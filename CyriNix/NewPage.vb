@@ -139,7 +139,9 @@ createandsave:
 
         newForm.description = Description.Text
         Form1.SelectedForm = PageName.Text
-        Form1.FormComboBox.Items.Add(PageName.Text)
+        If Not Form1.FormComboBox.Items.Contains(PageName.Text) Then
+            Form1.FormComboBox.Items.Add(PageName.Text)
+        End If
         Form1.FormComboBox.Text = PageName.Text
         Form1.DrawForm(Nothing)
         Close()
@@ -174,6 +176,9 @@ createandsave:
 
         Dim reader As New StreamReader(response.GetResponseStream())
         Dim input As String = reader.ReadToEnd()
+        reader.Close()
+        response.Close()
+        response1.Close()
 
         ' Each item is read late-bound, so one without ApplicationName fails at runtime.
         Dim applications As Object = JsonConvert.DeserializeObject(Of List(Of ExpandoObject))(input.Replace("{""d"":null}", ""))
