@@ -508,7 +508,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -588,7 +588,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -661,7 +661,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -739,7 +739,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -766,7 +766,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -795,7 +795,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -871,7 +871,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -887,7 +887,7 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = borderStyle
                                 If fc.borderStyle = "FixedSingle" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(1)
-                                ElseIf fc.borderStyle = "" Then
+                                ElseIf fc.borderStyle = "Fixed3D" Then
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(2)
                                 Else
                                     PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = borderStyle.Items(0)
@@ -1041,12 +1041,12 @@ Partial Public Class Properties
                                 PropertiesGridView.Rows.Add("ItemDataColumn", "")
                                 PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1) = itemDataColumnCell
                                 itemDataColumnCell.Items.Clear()
-                                If fc.dataModel > "" Then
-                                    Dim tables As String() = Form1.GeneralServices.GetSchemaColumns(fc.listDataModel)
+                                If fc.itemDataModel > "" Then
+                                    Dim tables As String() = Form1.GeneralServices.GetSchemaColumns(fc.itemDataModel)
 
                                     For Each column As String In tables
                                         itemDataColumnCell.Items.Add(column)
-                                        If column = fc.folderDataModel Then
+                                        If column = fc.itemDataColumn Then
                                             PropertiesGridView.Rows(PropertiesGridView.Rows.Count - 1).Cells(1).Value = itemDataColumnCell.Items(itemDataColumnCell.Items.Count - 1)
                                         End If
                                     Next
@@ -1093,6 +1093,7 @@ Partial Public Class Properties
             End If
         Catch ex As Exception
             Console.WriteLine(ex.Message & " | " & ex.StackTrace)
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub

@@ -323,6 +323,14 @@ Public Class DesignTests
         Assert.AreEqual({"Given name", "FirstName"}, {F.GetModelColumn("Design", "ListViewColumn1").Text, F.GetModelColumn("Design", "ListViewColumn1").dataColumn})
         Assert.AreEqual("Given name", F.SelectedListViewColumn.Text)
         Assert.AreSame(CType(F.GetControl("ListView1"), ListView).Columns(0), F.SelectedListViewColumn)
+
+        ' A panel with no border style shows None, and one set to Fixed3D shows Fixed3D.
+        Pick("Panel1")
+        F.PropertiesToolStripMenuItem.PerformClick()
+        Assert.AreEqual("None", Row("BorderStyle").Cells(1).Value)
+        Edit("BorderStyle", "Fixed3D")
+        F.PropertiesToolStripMenuItem.PerformClick()
+        Assert.AreEqual("Fixed3D", Row("BorderStyle").Cells(1).Value)
     End Sub
 
     <Test>
