@@ -164,6 +164,19 @@ Public Class ToolsTests
         Assert.IsTrue(Form1.Enabled, "the closed dialog leaves the window usable")
     End Sub
 
+    <Test>
+    Public Sub VersionUpdateThatCannotReachTheServerKeepsThePages()
+        Harness.Start(JsonConvert.SerializeObject(New With {.forms = {Page("Kept page")}}))
+        OpenFileMenu()
+        Form1.GeneralServices.Url = "http://127.0.0.1:" & Harness.FreePort() & "/generalservices/servicesv1a.asmx"
+        Try
+            Assert.Catch(Sub() Answering(Sub() Form1.VersionUpdateToolStripMenuItem.PerformClick(), Sub(f) CType(f, CyriNix.VersionUpdate).UpgradeButton.PerformClick()))
+        Finally
+            Form1.GeneralServices.Url = Harness.Url
+        End Try
+        Assert.AreEqual({"Kept page"}, Form1.Forms.forms.Select(Function(p) p.name).ToArray())
+    End Sub
+
     Private Shared Function NewInvoice(InvoiceNbr As Long, ExternalID As String, Optional CustomerName As String = "Customer") As Long
         Dim Reply As Object = JsonConvert.DeserializeObject(Of Dynamic.ExpandoObject)(Form1.CallAPIMethod("Invoice", "", JsonConvert.SerializeObject({New With {.ID = "", .InvoiceNbr = InvoiceNbr, .ExternalID = ExternalID, .CustomerName = CustomerName, .InvoiceDate = "2026-12-01"}})))
         Return CLng(Reply.results(0))
