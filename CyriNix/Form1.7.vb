@@ -36,6 +36,8 @@ Partial Public Class Form1
         response = request.GetResponse()
         reader = New StreamReader(response.GetResponseStream())
         result = reader.ReadToEnd()
+        reader.Close()
+        response.Close()
 
         Dim dt As Object
         If Mid(result, 1, 1) = "["c Then
@@ -291,6 +293,8 @@ Partial Public Class Form1
                             response = request.GetResponse()
                             reader = New StreamReader(response.GetResponseStream())
                             result = reader.ReadToEnd()
+                            reader.Close()
+                            response.Close()
                             Dim dt2 As Object
                             If Mid(result, 1, 1) = "["c Then
                                 dt2 = JsonConvert.DeserializeObject(Of List(Of System.Dynamic.ExpandoObject))(result.Replace("{""d"":null}", ""))
@@ -671,6 +675,7 @@ Partial Public Class Form1
 
                                                             ' Close the binary file
                                                             binfile.Close()
+                                                            response2.Close()
                                                             Application.DoEvents()
                                                         End If
                                                     Catch ex As Exception
