@@ -183,6 +183,9 @@ Public Class DesignTests
         Assert.AreEqual("TabControl2", Model("TabPage2").inControl)
         Assert.AreEqual("TabControl2", Model("TabPage3").inControl)
         Assert.AreEqual("Scanner1", F.SelectedControl.Name)
+        ' With a control that is in no container selected, the Tab Page item adds no page.
+        F.TabPageToolStripMenuItem.PerformClick()
+        Assert.IsNull(Model("TabPage4"))
         ' Each panel list's first panel is named after it.
         F.PanelListToolStripMenuItem.PerformClick()
         Assert.AreEqual({"PanelList1", "PanelList2"}, {Model("PanelList1-0").inControl, Model("PanelList2-0").inControl})
@@ -320,6 +323,14 @@ Public Class DesignTests
         Assert.AreEqual({"Given name", "FirstName"}, {F.GetModelColumn("Design", "ListViewColumn1").Text, F.GetModelColumn("Design", "ListViewColumn1").dataColumn})
         Assert.AreEqual("Given name", F.SelectedListViewColumn.Text)
         Assert.AreSame(CType(F.GetControl("ListView1"), ListView).Columns(0), F.SelectedListViewColumn)
+
+        ' A panel with no border style shows None, and one set to Fixed3D shows Fixed3D.
+        Pick("Panel1")
+        F.PropertiesToolStripMenuItem.PerformClick()
+        Assert.AreEqual("None", Row("BorderStyle").Cells(1).Value)
+        Edit("BorderStyle", "Fixed3D")
+        F.PropertiesToolStripMenuItem.PerformClick()
+        Assert.AreEqual("Fixed3D", Row("BorderStyle").Cells(1).Value)
     End Sub
 
     <Test>

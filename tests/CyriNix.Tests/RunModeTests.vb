@@ -208,6 +208,17 @@ Public Class RunModeTests
     End Sub
 
     <Test>
+    Public Sub SavingARecordWritesObjFieldColumnsIntoTheNestedObject()
+        Show(Orders())
+        Ctl("OrderID").Text = "1"
+        Press("ShowButton")
+        Ctl("ShipCity").Text = "Lille"
+        Harness.Form1.UpdateRalmenoObject("RunOrders", "1")
+        Dim Saved As Object = Harness.Form1.GetRalmenoObject("RunOrders", "ID=1")
+        Assert.AreEqual("Lille", Saved(0).Shipping.City)
+    End Sub
+
+    <Test>
     Public Sub AnEmptyResultOrAServerErrorLeavesThePageAsItWas()
         Show(Orders())
         Quietly(Sub() Harness.Form1.FillScreen("RunOrders", ""))
@@ -369,12 +380,13 @@ Public Class RunModeTests
                                               End Sub, Sub() Result = Harness.Form1.ShowMessageBox("Go on?", MsgBoxStyle.OkCancel))
         Assert.AreEqual(MsgBoxResult.Cancel, Result)
         Assert.AreEqual({False, False, True, True}, Seen)
-        ' A reply that is no message box shows nothing and answers 0.
+        ' A reply without Prompt, Height and width (here the server's refusal) is shown with the
+        ' buttons asked.
         Harness.Form1.APIPassword = "wrong"
         Try
             Dim Shown = Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.OKButton.PerformClick(), Sub() Result = Harness.Form1.ShowMessageBox("Anyone?", MsgBoxStyle.OkOnly))
-            Assert.IsNull(Shown)
-            Assert.AreEqual(CType(0, MsgBoxResult), Result)
+            Assert.IsNotNull(Shown)
+            Assert.AreEqual(MsgBoxResult.Ok, Result)
         Finally
             Harness.Form1.APIPassword = "developer"
         End Try

@@ -121,8 +121,9 @@ Public Class ToolsTests
             Form1.APIPassword = "developer"
             Form1.RunModeToolStripMenuItem.PerformClick()
         End Try
-        ' Nothing is sent, and no error window: the server's message box refuses the user too.
-        Assert.AreEqual(1, Shown.Count)
+        ' Nothing is sent, and the server's refusal is shown in its message box.
+        Assert.AreEqual(2, Shown.Count)
+        Assert.IsInstanceOf(Of CyriNix.MessageBox)(Shown(1))
         Assert.AreEqual(0, Versions(A).Length)
     End Sub
 
@@ -161,6 +162,19 @@ Public Class ToolsTests
         Assert.AreEqual(JsonConvert.SerializeObject(Form1.Forms), File.ReadAllText("c:\ralmeno\oneapp\developer\forms.txt"))
         Assert.IsFalse(File.Exists("c:\ralmeno\oneapp\developer\forms.save"))
         Assert.IsTrue(Form1.Enabled, "the closed dialog leaves the window usable")
+    End Sub
+
+    <Test>
+    Public Sub VersionUpdateThatCannotReachTheServerKeepsThePages()
+        Harness.Start(JsonConvert.SerializeObject(New With {.forms = {Page("Kept page")}}))
+        OpenFileMenu()
+        Form1.GeneralServices.Url = "http://127.0.0.1:" & Harness.FreePort() & "/generalservices/servicesv1a.asmx"
+        Try
+            Assert.Catch(Sub() Answering(Sub() Form1.VersionUpdateToolStripMenuItem.PerformClick(), Sub(f) CType(f, CyriNix.VersionUpdate).UpgradeButton.PerformClick()))
+        Finally
+            Form1.GeneralServices.Url = Harness.Url
+        End Try
+        Assert.AreEqual({"Kept page"}, Form1.Forms.forms.Select(Function(p) p.name).ToArray())
     End Sub
 
     Private Shared Function NewInvoice(InvoiceNbr As Long, ExternalID As String, Optional CustomerName As String = "Customer") As Long
