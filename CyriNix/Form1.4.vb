@@ -94,7 +94,6 @@ Partial Public Class Form1
             Dim credentials As String = APIUser & ":" & APIPassword
             Dim encoded As String = Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(credentials))
             request.Headers.Add("Authorization", "Basic " & encoded)
-            Dim firstResponse As System.Net.HttpWebResponse = CType(request.GetResponse(), System.Net.HttpWebResponse)
             response = CType(request.GetResponse(), System.Net.HttpWebResponse)
             Dim reader As New StreamReader(response.GetResponseStream())
             Dim json As String = reader.ReadToEnd()

@@ -393,7 +393,6 @@ Partial Public Class Form1
             Dim encodedCredentials As String = Convert.ToBase64String(credentialBytes)
             aRequest.Headers.Add("Authorization", "Basic " & encodedCredentials)
 
-            Dim oRes As HttpWebResponse = aRequest.GetResponse
             aResponse = aRequest.GetResponse
 
             Dim aReader As New StreamReader(aResponse.GetResponseStream())
@@ -507,7 +506,6 @@ Partial Public Class Form1
         Dim encodedCredentials As String = Convert.ToBase64String(credentialBytes)
         aRequest.Headers.Add("Authorization", "Basic " & encodedCredentials)
 
-        Dim oRes As HttpWebResponse = aRequest.GetResponse
         aResponse = aRequest.GetResponse
 
         Dim aReader As New StreamReader(aResponse.GetResponseStream())
@@ -593,7 +591,6 @@ Partial Public Class Form1
         Else
             aRequest.Method = "GET"
         End If
-        Dim oRes As HttpWebResponse = aRequest.GetResponse
         aResponse = aRequest.GetResponse
 
         Dim aReader As New StreamReader(aResponse.GetResponseStream())

@@ -25,14 +25,11 @@ Partial Public Class Form1
         request.Method = "GET"
         request.ContentType = "text/html"
 
-        Dim rsp As HttpWebResponse
-        Dim dataStream As Stream
         Dim result As String
         Dim credentials As String = $"{APIUser}:{APIPassword}"
         Dim base64Credentials As String = Convert.ToBase64String(Encoding.ASCII.GetBytes(credentials))
         request.Headers.Add("Authorization", $"Basic {base64Credentials}")
 
-        rsp = request.GetResponse()
         response = request.GetResponse()
         reader = New StreamReader(response.GetResponseStream())
         result = reader.ReadToEnd()
@@ -289,7 +286,6 @@ Partial Public Class Form1
                             request.ContentType = "text/html"
                             request.Headers.Add("Authorization", $"Basic {base64Credentials}")
 
-                            rsp = request.GetResponse()
                             response = request.GetResponse()
                             reader = New StreamReader(response.GetResponseStream())
                             result = reader.ReadToEnd()

@@ -67,8 +67,6 @@ Partial Public Class Form1
         oWebRequest.Headers.Add("Authorization", "Basic " & _enc)
 
         Dim ResponseString As String
-        Dim Response As HttpWebResponse
-        Response = oWebRequest.GetResponse()
         oHttpWebResponse = oWebRequest.GetResponse()
         Dim sr As New StreamReader(oHttpWebResponse.GetResponseStream())
         Try
@@ -227,7 +225,6 @@ Partial Public Class Form1
         Dim oStreamWriter As New StreamWriter(oWebRequest.GetRequestStream())
         oStreamWriter.Write(RalmenoObjectJson)
         oStreamWriter.Close()
-        Response = oWebRequest.GetResponse()
         oHttpWebResponse = oWebRequest.GetResponse()
         sr = New StreamReader(oHttpWebResponse.GetResponseStream())
         Try

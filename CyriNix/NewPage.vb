@@ -171,14 +171,12 @@ createandsave:
         request2.Headers.Add("Authorization", "Basic " &
             svcCredentials)
 
-        Dim response1 As HttpWebResponse = request2.GetResponse
         response = request2.GetResponse()
 
         Dim reader As New StreamReader(response.GetResponseStream())
         Dim input As String = reader.ReadToEnd()
         reader.Close()
         response.Close()
-        response1.Close()
 
         ' Each item is read late-bound, so one without ApplicationName fails at runtime.
         Dim applications As Object = JsonConvert.DeserializeObject(Of List(Of ExpandoObject))(input.Replace("{""d"":null}", ""))
