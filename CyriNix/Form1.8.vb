@@ -69,12 +69,9 @@ Partial Public Class Form1
         Dim ResponseString As String
         oHttpWebResponse = oWebRequest.GetResponse()
         Dim sr As New StreamReader(oHttpWebResponse.GetResponseStream())
-        Try
-            ResponseString = sr.ReadToEnd()
-        Finally
-            sr.Close()
-            oHttpWebResponse.Close()
-        End Try
+        ResponseString = sr.ReadToEnd()
+        sr.Close()
+        oHttpWebResponse.Close()
 
         ' Removes the literal {"d":null} wrapper before parsing the reply as an array of records.
         Dim Value As Object = JsonConvert.DeserializeObject(Of List(Of Dynamic.ExpandoObject))(ResponseString.Replace("{""d"":null}", ""))
@@ -227,12 +224,9 @@ Partial Public Class Form1
         oStreamWriter.Close()
         oHttpWebResponse = oWebRequest.GetResponse()
         sr = New StreamReader(oHttpWebResponse.GetResponseStream())
-        Try
-            ResponseString = sr.ReadToEnd()
-        Finally
-            sr.Close()
-            oHttpWebResponse.Close()
-        End Try
+        ResponseString = sr.ReadToEnd()
+        sr.Close()
+        oHttpWebResponse.Close()
 
         Value = JsonConvert.DeserializeObject(Of Dynamic.ExpandoObject)(ResponseString.Replace("{""d"":null}", ""))
         ' success = 1 means Results(0) holds the record's ID. The screen is then refilled from the
