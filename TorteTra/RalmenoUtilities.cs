@@ -21,9 +21,15 @@ namespace TorteTra
         public static void WriteLog(String msg)
         {
             uConn.Open();
-            DbCommand cmd = RalmenoData.ReturnCommand("INSERT INTO ActivityLog (UserID, [DateTime],[Form]) VALUES ('*ES','" + DateTime.Now.ToString() + "','" + msg.Replace("'", "") + "')", uConn, db);
-            cmd.ExecuteNonQuery();
-            uConn.Close();
+            try
+            {
+                DbCommand cmd = RalmenoData.ReturnCommand("INSERT INTO ActivityLog (UserID, [DateTime],[Form]) VALUES ('*ES','" + DateTime.Now.ToString() + "','" + msg.Replace("'", "") + "')", uConn, db);
+                cmd.ExecuteNonQuery();
+            }
+            finally
+            {
+                uConn.Close();
+            }
         }
 
         public static Double DateDiff(String howtocompare, DateTime startDate, DateTime endDate)
@@ -32,7 +38,7 @@ namespace TorteTra
 
             try
             {
-                TimeSpan TS = new TimeSpan(startDate.Ticks - endDate.Ticks);
+                TimeSpan TS = new TimeSpan(endDate.Ticks - startDate.Ticks);
                 switch (howtocompare.ToLower())
                 {
                     case "m":
@@ -69,29 +75,36 @@ namespace TorteTra
         public static void CreateAssignTo(String assign, String key)
         {
             uConn.Open();
-            DbCommand contactCmd = RalmenoData.ReturnCommand("SELECT * FROM [Contacts] WHERE ([HomeEMail] = " + RalmenoData.ParamMarker("home", db) + " OR [WorkEMail] = " + RalmenoData.ParamMarker("work", db) + ")", uConn, db);
-            RalmenoData.AddParameter(contactCmd, "home", assign);
-            RalmenoData.AddParameter(contactCmd, "work", assign);
-            using (DbDataReader li = contactCmd.ExecuteReader())
+            try
             {
-                if (li.Read())
+                DbCommand contactCmd = RalmenoData.ReturnCommand("SELECT * FROM [Contacts] WHERE ([HomeEMail] = " + RalmenoData.ParamMarker("home", db) + " OR [WorkEMail] = " + RalmenoData.ParamMarker("work", db) + ")", uConn, db);
+                RalmenoData.AddParameter(contactCmd, "home", assign);
+                RalmenoData.AddParameter(contactCmd, "work", assign);
+                using (DbDataReader li = contactCmd.ExecuteReader())
                 {
-                    uConn1.Open();
-                    DbCommand linkCmd = RalmenoData.ReturnCommand("SELECT ID FROM [MessageLink] WHERE [LinkType] = 'contacts' AND [LinkKey] = '" + li["ID"].ToString() + "' AND [MessageID] = " + RalmenoData.ParamMarker("key", db), uConn1, db);
-                    RalmenoData.AddParameter(linkCmd, "key", key);
-                    String id = RalmenoData.ReturnScalar(linkCmd, db);
-                    uConn1.Close();
-                    if (id == "")
+                    if (li.Read())
                     {
                         uConn1.Open();
-                        DbCommand insertCmd = RalmenoData.ReturnCommand("INSERT INTO [MessageLink] (MessageID,LinkType,LinkKey) VALUES (" + RalmenoData.ParamMarker("key", db) + ",'contacts'," + li["ID"].ToString() + ")", uConn1, db);
-                        RalmenoData.AddParameter(insertCmd, "key", key);
-                        insertCmd.ExecuteNonQuery();
+                        DbCommand linkCmd = RalmenoData.ReturnCommand("SELECT ID FROM [MessageLink] WHERE [LinkType] = 'contacts' AND [LinkKey] = '" + li["ID"].ToString() + "' AND [MessageID] = " + RalmenoData.ParamMarker("key", db), uConn1, db);
+                        RalmenoData.AddParameter(linkCmd, "key", key);
+                        String id = RalmenoData.ReturnScalar(linkCmd, db);
                         uConn1.Close();
+                        if (id == "")
+                        {
+                            uConn1.Open();
+                            DbCommand insertCmd = RalmenoData.ReturnCommand("INSERT INTO [MessageLink] (MessageID,LinkType,LinkKey) VALUES (" + RalmenoData.ParamMarker("key", db) + ",'contacts'," + li["ID"].ToString() + ")", uConn1, db);
+                            RalmenoData.AddParameter(insertCmd, "key", key);
+                            insertCmd.ExecuteNonQuery();
+                            uConn1.Close();
+                        }
                     }
                 }
             }
-            uConn.Close();
+            finally
+            {
+                uConn1.Close();
+                uConn.Close();
+            }
         }
 
         public static String GetPreference(String userid, String prefname)
@@ -108,19 +121,25 @@ namespace TorteTra
         public static bool SetPreference(String userid, String prefname, String prefvalue)
         {
             uConn.Open();
-            DbCommand updateCmd = RalmenoData.ReturnCommand("UPDATE Preferences SET PreferenceValue = " + RalmenoData.ParamMarker("value", db) + " WHERE Preference = " + RalmenoData.ParamMarker("pref", db) + " AND UserID = " + RalmenoData.ParamMarker("user", db), uConn, db);
-            RalmenoData.AddParameter(updateCmd, "value", prefvalue);
-            RalmenoData.AddParameter(updateCmd, "pref", prefname);
-            RalmenoData.AddParameter(updateCmd, "user", userid);
-            if (updateCmd.ExecuteNonQuery() == 0)
+            try
             {
-                DbCommand insertCmd = RalmenoData.ReturnCommand("INSERT INTO Preferences (PreferenceValue, Preference, UserID) VALUES (" + RalmenoData.ParamMarker("value", db) + "," + RalmenoData.ParamMarker("pref", db) + "," + RalmenoData.ParamMarker("user", db) + ")", uConn, db);
-                RalmenoData.AddParameter(insertCmd, "value", prefvalue);
-                RalmenoData.AddParameter(insertCmd, "pref", prefname);
-                RalmenoData.AddParameter(insertCmd, "user", userid);
-                insertCmd.ExecuteNonQuery();
+                DbCommand updateCmd = RalmenoData.ReturnCommand("UPDATE Preferences SET PreferenceValue = " + RalmenoData.ParamMarker("value", db) + " WHERE Preference = " + RalmenoData.ParamMarker("pref", db) + " AND UserID = " + RalmenoData.ParamMarker("user", db), uConn, db);
+                RalmenoData.AddParameter(updateCmd, "value", prefvalue);
+                RalmenoData.AddParameter(updateCmd, "pref", prefname);
+                RalmenoData.AddParameter(updateCmd, "user", userid);
+                if (updateCmd.ExecuteNonQuery() == 0)
+                {
+                    DbCommand insertCmd = RalmenoData.ReturnCommand("INSERT INTO Preferences (PreferenceValue, Preference, UserID) VALUES (" + RalmenoData.ParamMarker("value", db) + "," + RalmenoData.ParamMarker("pref", db) + "," + RalmenoData.ParamMarker("user", db) + ")", uConn, db);
+                    RalmenoData.AddParameter(insertCmd, "value", prefvalue);
+                    RalmenoData.AddParameter(insertCmd, "pref", prefname);
+                    RalmenoData.AddParameter(insertCmd, "user", userid);
+                    insertCmd.ExecuteNonQuery();
+                }
             }
-            uConn.Close();
+            finally
+            {
+                uConn.Close();
+            }
             return true;
         }
 

@@ -139,6 +139,9 @@ public class TorteTraTests
         var conn = RalmenoUtilities.uConn;
         RalmenoUtilities.WriteLog("Can't reach the printer");
         Assert.AreEqual("*ES Cant reach the printer", Scalar(conn, "SELECT UserID || ' ' || Form FROM ActivityLog"));
+        // An insert that fails leaves the shared connection closed for the next call.
+        Scalar(conn, "DROP TABLE ActivityLog");
+        Assert.Catch(() => RalmenoUtilities.WriteLog("lost"));
 
         Assert.AreEqual("", RalmenoUtilities.GetPreference("ada", "Theme"));
         Assert.IsTrue(RalmenoUtilities.SetPreference("ada", "Theme", "Dark"));
@@ -158,14 +161,14 @@ public class TorteTraTests
     }
 
     [Test]
-    public void DateDiffIsStartMinusEndInTheUnitAsked()
+    public void DateDiffIsEndMinusStartInTheUnitAsked()
     {
-        DateTime end = new DateTime(2024, 1, 1), start = end.AddDays(365).AddMinutes(90);
+        DateTime start = new DateTime(2024, 1, 1), end = start.AddDays(365).AddMinutes(90);
         Assert.AreEqual(365 * 1440 + 90, RalmenoUtilities.DateDiff("m", start, end));
         Assert.AreEqual(-(365 * 1440 + 90) * 60.0, RalmenoUtilities.DateDiff("S", end, start));
         Assert.AreEqual(365.0625, RalmenoUtilities.DateDiff("d", start, end));
-        Assert.AreEqual(1, RalmenoUtilities.DateDiff("yyyy", end.AddDays(365), end));
-        Assert.AreEqual(4, RalmenoUtilities.DateDiff("q", end.AddDays(365), end));
+        Assert.AreEqual(1, RalmenoUtilities.DateDiff("yyyy", start, start.AddDays(365)));
+        Assert.AreEqual(4, RalmenoUtilities.DateDiff("q", start, start.AddDays(365)));
         Assert.AreEqual(-1, RalmenoUtilities.DateDiff(null, start, end));
     }
 
