@@ -115,7 +115,7 @@ Partial Public Class Form1
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & "Offset = CLng(Offset).ToString" & vbCrLf, True)
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & "Records = CLng(Records).ToString" & vbCrLf, True)
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & "If ID > """" Then" & vbCrLf, True)
-            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & "Return ""SELECT * FROM " & TableName & " WHERE ID = "" & ID" & vbCrLf, True)
+            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & "Return ""SELECT * FROM " & TableName & " WHERE CompanyNbr = "" & CompanyNbr & "" AND ID = "" & ID" & vbCrLf, True)
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & "Else" & vbCrLf, True)
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & "Dim SQLSearchStatement as string = ""SELECT * FROM " & TableName & " WHERE CompanyNbr = "" & CompanyNbr & "" """ & vbCrLf, True)
             My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & "If Search > """" Then" & vbCrLf, True)
@@ -259,25 +259,25 @@ Partial Public Class Form1
             For Each DC As DataColumn In DS.Tables(0).Columns
                 If DC.ColumnName.ToLower = "alias" Then DC.ColumnName = "[Alias]"
                 If DC.DataType.ToString = "System.String" Then
-                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = " & TableName & "(""" & DC.ColumnName & """).ToString" & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = " & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """).ToString" & vbCrLf, True)
                 Else
-                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "(""" & DC.ColumnName & """).Equals(DBNull.Value) then" & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """).Equals(DBNull.Value) then" & vbCrLf, True)
                     My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "Else" & vbCrLf, True)
                     Select Case DC.DataType.ToString
                         Case "System.DateTime"
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = CDate(" & TableName & "(""" & DC.ColumnName & """))" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = CDate(" & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """))" & vbCrLf, True)
                         Case "System.Int16"
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToInt(" & TableName & "(""" & DC.ColumnName & """))" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToInt(" & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """))" & vbCrLf, True)
                         Case "System.Int32"
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToLong(" & TableName & "(""" & DC.ColumnName & """))" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToLong(" & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """))" & vbCrLf, True)
                         Case "System.Int64"
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToSingle(" & TableName & "(""" & DC.ColumnName & """))" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToLong(" & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """))" & vbCrLf, True)
                         Case "System.Boolean"
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToBoolean(" & TableName & "(""" & DC.ColumnName & """))" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToBoolean(" & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """))" & vbCrLf, True)
                         Case "System.Double"
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToDouble(" & TableName & "(""" & DC.ColumnName & """))" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = ToDouble(" & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """))" & vbCrLf, True)
                         Case Else
-                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = " & TableName & "(""" & DC.ColumnName & """).ToString" & vbCrLf, True)
+                            My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "Rec." & DC.ColumnName & " = " & TableName & "(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """).ToString" & vbCrLf, True)
                     End Select
                     My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                 End If
@@ -331,15 +331,15 @@ Partial Public Class Form1
                 If DC.ColumnName.ToLower = "alias" Then DC.ColumnName = "[Alias]"
                 If DC.DataType.ToString = "System.String" Then
                     My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName & " is Nothing Then" & vbCrLf, True)
-                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = " & TableName & "DR(""" & DC.ColumnName & """).ToString()" & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = " & TableName & "DR(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """).ToString()" & vbCrLf, True)
                     My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                 Else
                     If DC.AllowDBNull Then
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "If " & TableName & "." & DC.ColumnName & ".HasValue Then" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "Else" & vbCrLf, True)
-                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "If " & TableName & "DR(""" & DC.ColumnName & """).Equals(DBNull.Value) Then" & vbCrLf, True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "If " & TableName & "DR(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """).Equals(DBNull.Value) Then" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "Else" & vbCrLf, True)
-                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = " & TableName & "DR(""" & DC.ColumnName & """).ToString" & vbCrLf, True)
+                        My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & TableName & "." & DC.ColumnName & " = " & TableName & "DR(""" & DC.ColumnName.Replace("[", "").Replace("]", "") & """).ToString" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                         My.Computer.FileSystem.WriteAllText(FilePath, vbTab & vbTab & vbTab & vbTab & "End If" & vbCrLf, True)
                     End If

@@ -282,19 +282,28 @@ Public Class ToolsTests
     <Test>
     Public Sub GenerateDataModelWritesTheServerCodeFileOfATable()
         Harness.Start()
-        Dim FilePath As String = "C:\Ralmeno\OneApp\Invoice.vb"
-        File.Delete(FilePath)
-        Dim Shown = Answering(Sub() Form1.GenerateDataModelToolStripMenuItem.PerformClick(),
-                  Sub(f)
-                      f.Controls.OfType(Of TextBox).Single().Text = "Invoice"
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub, OK)
+        Dim Generate = Function(TableName As String)
+                           File.Delete("C:\Ralmeno\OneApp\" & TableName & ".vb")
+                           Dim Shown = Answering(Sub() Form1.GenerateDataModelToolStripMenuItem.PerformClick(),
+                                     Sub(f)
+                                         f.Controls.OfType(Of TextBox).Single().Text = TableName
+                                         CType(f.AcceptButton, Button).PerformClick()
+                                     End Sub, OK)
+                           Assert.IsInstanceOf(Of CyriNix.MessageBox)(Shown(1))
+                           Return File.ReadAllText("C:\Ralmeno\OneApp\" & TableName & ".vb")
+                       End Function
 
-        Dim Code As String = File.ReadAllText(FilePath)
+        Dim Code As String = Generate("Invoice")
         StringAssert.Contains("Public Class Invoice" & vbCrLf & vbTab & "Public ID AS Long" & vbCrLf & vbTab & "Public InvoiceNbr AS Nullable(Of Long)" & vbCrLf & vbTab & "Public CompanyNbr AS Long" & vbCrLf & vbTab & "Public ExternalID AS String" & vbCrLf & vbTab & "Public InvoiceDate AS Nullable(Of Date)" & vbCrLf, Code)
         StringAssert.Contains("""INSERT INTO Invoice (InvoiceNbr,CompanyNbr,ExternalID,InvoiceDate,CustomerName,Total) VALUES (", Code)
         StringAssert.Contains("Function ReturnInvoiceSQLString(", Code)
-        Assert.IsInstanceOf(Of CyriNix.MessageBox)(Shown(1))
+        ' A record asked for by its ID is still one of the caller's company.
+        StringAssert.Contains("WHERE CompanyNbr = "" & CompanyNbr & "" AND ID = "" & ID", Code)
+        ' Rows are read by the column's own name, and a 64-bit column keeps every digit.
+        Form1.ExecuteNonQuery("CREATE TABLE IF NOT EXISTS GenTags (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Alias NVARCHAR(50), Views BIGINT NOT NULL)")
+        Code = Generate("GenTags")
+        StringAssert.Contains("GenTagsRec.[Alias] = GenTags(""Alias"").ToString", Code)
+        StringAssert.Contains("GenTagsRec.Views = ToLong(GenTags(""Views""))", Code)
     End Sub
 
     <Test>
