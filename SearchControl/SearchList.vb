@@ -114,6 +114,7 @@ Public Class SearchList
 
         ' A PageNumber or PageSize of 0 means unset and falls back to the defaults.
         If PageNumber = 0 Then
+            PageNumber = 1
             PageNumberComboBox.Text = "1"
         Else
             PageNumberComboBox.Text = PageNumber

@@ -86,8 +86,9 @@ Public Class LibraryTests
         City.columnIndex = 2
         City.sort = "DESC"
         Dim List = ShowList(SeedContacts(), {NameCol(), City})
-        List.PageNumber = 1
+        ' Left unset by the caller, the page number is the first page's.
         List.PopulateList()
+        Assert.AreEqual("1", Part(Of ComboBox)(List, "PageNumberComboBox").Text)
         Assert.AreEqual({"Baker", "Carter"}, Rows(List))
         List.APIPassword = "wrong"
         Assert.Catch(Of MissingMemberException)(Sub() List.PopulateList())
