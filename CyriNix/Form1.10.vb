@@ -232,7 +232,7 @@ Partial Public Class Form1
 
         AutoCompleteListBox.Items.Clear()
         If sender.Text.Length >= Val(sender.tag) Then
-            Dim p As TabControl = sender.Parent.Parent
+            Dim p As TabControl = TryCast(sender.Parent.Parent, TabControl)
             Dim lp As Point
             If p Is Nothing Then
                 AutoCompleteListBox.Left = sender.left

@@ -241,7 +241,7 @@ Partial Public Class Form1
 
         End Try
         If cControl Is Nothing Then
-            Return LastActiveForm.Controls(ControlName)
+            Return fForm.Controls(ControlName)
         Else
             Return cControl.Controls(ControlName)
         End If
@@ -265,8 +265,7 @@ Partial Public Class Form1
                 ' Check columns inside the control
                 For Each c In fControl.controlColumns
                     If c.Name IsNot Nothing AndAlso c.Name.ToLower = ControlName.ToLower Then
-                        CallByName(c, ControlProperty, CallType.Get)
-                        Return True
+                        Return CallByName(c, ControlProperty, CallType.Get)
                     End If
                 Next
 

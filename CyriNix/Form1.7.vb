@@ -196,7 +196,7 @@ Partial Public Class Form1
                                                         Dim columns = column.dataColumn.Split(".")
                                                         If UBound(columns) = 1 Then
                                                             Dim column1 = CallByName(row, columns(0), CallType.Get)
-                                                            DataGridView.Rows(rowIndex).Cells(colIndex).Value = CallByName(column1, column.dataColumn, CallType.Get)
+                                                            DataGridView.Rows(rowIndex).Cells(colIndex).Value = CallByName(column1, columns(1), CallType.Get)
                                                         Else
                                                             DataGridView.Rows(rowIndex).Cells(colIndex).Value = CallByName(row, column.dataColumn, CallType.Get)
                                                         End If
@@ -243,7 +243,7 @@ Partial Public Class Form1
 
 
                                                             Dim column1 = CallByName(row, columns(0), CallType.Get)
-                                                            value = CallByName(column1, column.dataColumn, CallType.Get)
+                                                            value = CallByName(column1, columns(1), CallType.Get)
                                                         Else
 
                                                             value = CallByName(row, column.dataColumn, CallType.Get)

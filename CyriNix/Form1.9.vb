@@ -310,8 +310,8 @@ Partial Public Class Form1
                         If FC.backgroundColor > "" Then NewObject.BackColor = ColorTranslator.FromHtml(FC.backgroundColor)
                         If FC.foreColor > "" Then NewObject.ForeColor = ColorTranslator.FromHtml(FC.foreColor)
                         Select Case FC.textAlign
-                            Case "TopLeft" : NewObject.TextAlign = HorizontalAlignment.Right
-                            Case "TopCenter" : NewObject.TextAlign = HorizontalAlignment.Center
+                            Case "TopLeft" : NewObject.TextAlign = ContentAlignment.TopLeft
+                            Case "TopCenter" : NewObject.TextAlign = ContentAlignment.TopCenter
                             Case "TopRight" : NewObject.TextAlign = ContentAlignment.TopRight
                             Case "MiddleLeft" : NewObject.TextAlign = ContentAlignment.MiddleLeft
                             Case "MiddleCenter" : NewObject.TextAlign = ContentAlignment.MiddleCenter
@@ -1037,11 +1037,16 @@ Partial Public Class Form1
                                             'add datasource
                                             If Col.listDataSource > "" Then
                                                 ' Items come from the first column of the first
-                                                ' result table, added as text.
+                                                ' result table, added as text. A result with no
+                                                ' tables shows a message, as for a combo box.
                                                 Dim ds As DataSet = ReturnRecords(BuildSQLFromListDataSource(Col.listDataSource, ""))
-                                                For Each r As DataRow In ds.Tables(0).Rows
-                                                    NewColumn.Items.Add(r(0).ToString)
-                                                Next
+                                                If ds.Tables.Count > 0 Then
+                                                    For Each r As DataRow In ds.Tables(0).Rows
+                                                        NewColumn.Items.Add(r(0).ToString)
+                                                    Next
+                                                Else
+                                                    ShowMessageBox("The control " & Col.Name & " has an invalid listDataSource (" & Col.listDataSource, MsgBoxStyle.OkOnly)
+                                                End If
                                             End If
 
                                             If DesignModeToolStripMenuItem.Checked = True Then NewColumn.ContextMenuStrip = ContextMenuStrip1 Else NewColumn.ContextMenuStrip = Nothing

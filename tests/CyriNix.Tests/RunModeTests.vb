@@ -57,11 +57,11 @@ Public Class RunModeTests
 
     Private Shared Function Orders() As Class1.Form
         Sql("CREATE TABLE IF NOT EXISTS RunOrders (ID INTEGER PRIMARY KEY, CompanyNbr INT NOT NULL, Customer NVARCHAR(100), Paid BIT, Rush BIT, OrderDate DATETIME, Notes NTEXT, Shipping JSON);
-             CREATE TABLE IF NOT EXISTS RunOrderLines (ID INTEGER PRIMARY KEY, RunOrdersID INT NOT NULL, CompanyNbr INT NOT NULL, Item NVARCHAR(100), Qty INT);
+             CREATE TABLE IF NOT EXISTS RunOrderLines (ID INTEGER PRIMARY KEY, RunOrdersID INT NOT NULL, CompanyNbr INT NOT NULL, Item NVARCHAR(100), Qty INT, Pack JSON);
              DELETE FROM RunOrders; DELETE FROM RunOrderLines;
              INSERT INTO RunOrders VALUES (1, 1, 'Acme', 1, 0, '2024-03-15 13:47:00', '<p>Back door</p>', '{""City"":""Lyon"",""Insured"":true,""Fragile"":true,""ShipDate"":""2024-03-20T00:00:00""}'),
                                          (2, 1, 'Globex', 0, 1, '2024-05-02 00:00:00', '', '{""City"":""Oslo"",""Insured"":false,""Fragile"":false,""ShipDate"":""2024-05-09T00:00:00""}');
-             INSERT INTO RunOrderLines VALUES (1, 1, 1, 'Anvil', 2), (2, 1, 1, 'Rocket skates', 1), (3, 2, 1, 'Stapler', 10)")
+             INSERT INTO RunOrderLines VALUES (1, 1, 1, 'Anvil', 2, '{""Size"":""L""}'), (2, 1, 1, 'Rocket skates', 1, '{""Size"":""S""}'), (3, 2, 1, 'Stapler', 10, '{""Size"":""S""}')")
         Picture("runlogo.png") : Picture("runpanel.png")
         Dim O = Function(Control As Class1.FormControl, Column As String) As Class1.FormControl
                     Control.dataModel = "RunOrders" : Control.dataColumn = Column : Return Control
@@ -71,9 +71,9 @@ Public Class RunModeTests
         Tree.controlColumns.Add(New Class1.controlColumns With {.columnIndex = 0, .folderDataColumn = "Customer"})
         Tree.controlColumns.Add(New Class1.controlColumns With {.columnIndex = 1, .folderDataModel = "RunOrderLines", .folderDataColumn = "Item"})
         Dim Grid = O(C("LinesGrid", "DataGridView", 10, 300, 330, 150), Nothing)
-        Grid.listDataModel = "RunOrderLines" : Grid.controlColumns.AddRange({Col("GridItem", 0, "Item"), Col("GridQty", 1, "Qty")})
+        Grid.listDataModel = "RunOrderLines" : Grid.controlColumns.AddRange({Col("GridItem", 0, "Item"), Col("GridQty", 1, "Qty"), Col("GridSize", 2, "Pack.Size")})
         Dim List = O(C("LinesList", "ListView", 350, 300, 330, 150), Nothing)
-        List.listDataModel = "RunOrderLines" : List.controlColumns.AddRange({Col("ListItem", 0, "Item"), Col("ListQty", 1, "Qty")})
+        List.listDataModel = "RunOrderLines" : List.controlColumns.AddRange({Col("ListItem", 0, "Item"), Col("ListQty", 1, "Qty"), Col("ListSize", 2, "Pack.Size")})
         Dim Flow = O(C("PanelList0", "FlowlayoutPanel", 10, 470, 600, 250), Nothing)
         Dim Panel = C("PanelList0-0", "Panel", 0, 0, 560, 60) : Panel.inControl = "PanelList0"
         Dim PanelLabel = C("PLCustomer", "Label", 70, 20) : PanelLabel.inControl = "PanelList0-0" : PanelLabel.dataColumn = "Customer"
@@ -114,9 +114,10 @@ Public Class RunModeTests
         Dim ID = P(C("ProductID", "TextBox", 10, 10), "ID", "DetailTab") : ID.isID = True
         Dim Lookup = P(C("ProductLookup", "TextBox", 700, 40, 250), "Name", "") : Lookup.searchTextSize = 2 : Lookup.listDataSource = "RunProducts.Name,RunProducts.Category"
         Dim Link = C("OrderLink", "TextBox", 700, 400, 250) : Link.dataModel = "RunOrders" : Link.dataColumn = "ID" : Link.hyperlink = "RunOrder"
+        Dim PanelLookup = C("PanelLookup", "TextBox", 5, 5, 250) : PanelLookup.inControl = "LookupPanel" : PanelLookup.searchTextSize = 2 : PanelLookup.listDataSource = "RunProducts.Name"
         Return Page("RunProducts", C("ProductTabs", "TabControl", 10, 40, 650, 420), SearchTab, DetailTab, Search,
                     ID, P(C("ProductName", "TextBox", 10, 44), "Name", "DetailTab"),
-                    Combo, Filtered, Raw, Parts, Lookup, Link)
+                    Combo, Filtered, Raw, Parts, Lookup, Link, C("LookupPanel", "Panel", 700, 100, 270, 40), PanelLookup)
     End Function
 
     Private Shared Function Scripts() As Class1.Form
@@ -198,6 +199,8 @@ Public Class RunModeTests
         Assert.AreEqual({"Anvil", "2", "Rocket skates", "1"}, {Grid.Rows(0).Cells(0).Value, Grid.Rows(0).Cells(1).Value, Grid.Rows(1).Cells(0).Value, Grid.Rows(1).Cells(1).Value}.Select(Function(v) CStr(v)).ToArray())
         Dim List As ListView = Ctl("LinesList")
         Assert.AreEqual({"Anvil", "2", "Rocket skates", "1"}, List.Items.Cast(Of ListViewItem).SelectMany(Function(i) {i.Text, i.SubItems(1).Text}).ToArray())
+        ' Obj.Field columns of a list read the nested object of each row.
+        Assert.AreEqual({"L", "S", "L", "S"}, {Grid.Rows(0).Cells(2).Value, Grid.Rows(1).Cells(2).Value, List.Items(0).SubItems(2).Text, List.Items(1).SubItems(2).Text})
         Dim Tree As TreeView = Ctl("OrdersTree")
         Assert.AreEqual({"Acme", "Globex"}, Tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
         Assert.AreEqual({"Anvil", "Rocket skates"}, Tree.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
@@ -272,6 +275,10 @@ Public Class RunModeTests
         Assert.AreEqual("2", Ctl("ProductID").Text)
         Assert.AreEqual("Wind-up robot", Box.Text)
         Assert.IsFalse(Choices.Visible)
+        ' A box in a panel on the page lists its matches too.
+        Dim Inner = Ctl("PanelLookup")
+        Inner.Text = "Ga" : Raise(Inner, "OnKeyUp", New KeyEventArgs(Keys.A))
+        Assert.AreEqual({"Gadget"}, Choices.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray())
     End Sub
 
     <Test>
@@ -338,6 +345,9 @@ Public Class RunModeTests
             Assert.AreEqual("Acme", Window.Controls("Customer").Text)
             Assert.IsNull(Harness.Form1.Controls("Customer"), "Form1 keeps its own page")
             Assert.IsNotNull(Harness.Form1.Controls("PopupButton"))
+            ' With the main window active again, a lookup on the pop-up still finds its picture.
+            Harness.Form1.LastActiveForm = Harness.Form1
+            Assert.AreSame(Window.Controls("Logo"), Harness.Form1.GetControlPictureBox("Logo", Window))
         Finally
             ClosePopup(Window)
         End Try
