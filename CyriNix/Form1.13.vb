@@ -232,11 +232,15 @@ Partial Public Class Form1
 
     Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
         If SelectedControl IsNot Nothing Then
-            ' The name Form1 stands for the whole form. Only the model entry is removed, after
-            ' confirmation, and the method always exits here.
+            ' The name Form1 stands for the whole form. After confirmation its model entry is
+            ' removed, the pages left are listed and the first drawn; the method always exits here.
             If SelectedControl.Name = "Form1" Then
                 If ShowMessageBox("You are about to delete this entire form.  Are you sure?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Forms.forms.Remove(GetModelForm(SelectedForm))
+                    If Forms.forms.Count > 0 Then
+                        SelectedForm = Forms.forms(0).name
+                        DesignModeToolStripMenuItem_Click(sender, e)
+                    End If
                 End If
                 Exit Sub
             End If

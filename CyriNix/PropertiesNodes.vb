@@ -114,7 +114,7 @@ Public Class PropertiesNodes
             If DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
                 'Empty model/name code just set data column to nothing
                 DataGridView1.Rows(e.RowIndex).Cells(1).Value = ""
-                Dim cboDataColumnNodes As DataGridViewComboBoxColumn = DataGridView1.Columns(1)
+                Dim cboDataColumnNodes As DataGridViewComboBoxCell = DataGridView1.Rows(e.RowIndex).Cells(1)
                 cboDataColumnNodes.Items.Clear()
                 cboDataColumnNodes.Items.Add("")
             Else

@@ -313,6 +313,8 @@ Public Class DesignTests
         Dim Column = CType(F.GetControl("DataGridView1"), DataGridView).Columns("DataGridViewTextBoxColumn2")
         Assert.AreEqual({"Amount", "150"}, {Column.HeaderText, Column.Width.ToString})
         Assert.AreSame(Column, F.SelectedColumn)
+        ' A script reads a column's property as it reads a control's.
+        Assert.AreEqual("Amount", F.GetModel("Design", "DataGridViewTextBoxColumn2", "Text"))
 
         Raise(F.GetControl("ListView1"), "ColumnClick", New ColumnClickEventArgs(0))
         F.PropertiesToolStripMenuItem.PerformClick()
@@ -531,6 +533,10 @@ Public Class DesignTests
         Harness.Answer(Of CyriNix.MessageBox)(Sub(m) m.YesButton.PerformClick(), Sub() Menu(F, F.DeleteToolStripMenuItem))
         Assert.IsNull(F.GetModelForm("Design"))
         Assert.AreEqual({"Second"}, F.Forms.forms.Select(Function(f) f.name).ToArray())
+        ' The page left is drawn in its place.
+        Assert.AreEqual({"Second", "Second"}, {F.SelectedForm, F.FormComboBox.Items.Cast(Of Object).Single()})
+        Assert.IsNull(F.GetControl("TextBox1"))
+        Assert.IsNotNull(F.Controls("Button1"))
     End Sub
 
     <Test>
