@@ -663,7 +663,7 @@ Partial Public Class Form1
 
                                                             ' Read the content as a byte array
                                                             buf = reader2.ReadBytes(1000)
-                                                            Do While UBound(buf) > 0
+                                                            Do While UBound(buf) >= 0
                                                                 binWrite.Write(buf)
                                                                 buf = reader2.ReadBytes(1000)
                                                             Loop
@@ -674,10 +674,9 @@ Partial Public Class Form1
                                                             response2.Close()
                                                             Application.DoEvents()
                                                         End If
+                                                        PictureBox.Image = Image.FromFile("c:\ralmeno\" + fcontrol.image)
                                                     Catch ex As Exception
                                                     End Try
-
-                                                    PictureBox.Image = Image.FromFile("c:\ralmeno\" + fcontrol.image)
 
                                                 End If
                                                 AddHandler PictureBox.Click, New EventHandler(AddressOf Object_Click)
@@ -690,19 +689,19 @@ Partial Public Class Form1
 
                                             Case "MonthCalendar"
                                                 Dim MonthCalendar As New MonthCalendar
-                                                MonthCalendar.Name = control.Name
-                                                MonthCalendar.Size = New System.Drawing.Size(control.width, control.height)
+                                                MonthCalendar.Name = fcontrol.Name
+                                                MonthCalendar.Size = New System.Drawing.Size(fcontrol.width, fcontrol.height)
                                                 If DesignModeToolStripMenuItem.Checked Then
                                                     MonthCalendar.Enabled = True
                                                     MonthCalendar.Visible = True
                                                 Else
-                                                    MonthCalendar.Enabled = control.enabled
-                                                    MonthCalendar.Visible = control.visible
+                                                    MonthCalendar.Enabled = fcontrol.enabled
+                                                    MonthCalendar.Visible = fcontrol.visible
                                                 End If
 
-                                                MonthCalendar.TabIndex = control.tabIndex
-                                                If control.backgroundColor > "" Then
-                                                    MonthCalendar.BackColor = System.Drawing.ColorTranslator.FromHtml(control.backgroundColor)
+                                                MonthCalendar.TabIndex = fcontrol.tabIndex
+                                                If fcontrol.backgroundColor > "" Then
+                                                    MonthCalendar.BackColor = System.Drawing.ColorTranslator.FromHtml(fcontrol.backgroundColor)
                                                 End If
                                                 If fcontrol.foreColor > "" Then
                                                     MonthCalendar.ForeColor = System.Drawing.ColorTranslator.FromHtml(fcontrol.foreColor)
@@ -721,13 +720,13 @@ Partial Public Class Form1
                                                 AddHandler MonthCalendar.LostFocus, New EventHandler(AddressOf Object_LostFocus)
                                                 AddHandler MonthCalendar.MouseDown, New MouseEventHandler(AddressOf Object_MouseDown)
                                                 AddHandler MonthCalendar.MouseUp, New MouseEventHandler(AddressOf Object_MouseUp)
-                                                MonthCalendar.Location = New System.Drawing.Point(control.x, control.y)
+                                                MonthCalendar.Location = New System.Drawing.Point(fcontrol.x, fcontrol.y)
                                                 Panel.Controls.Add(MonthCalendar)
 
                                             Case "DateTimePicker"
                                                 Dim DateTimePicker As New DateTimePicker
-                                                DateTimePicker.Name = control.Name
-                                                Select Case control.format
+                                                DateTimePicker.Name = fcontrol.Name
+                                                Select Case fcontrol.format
                                                     Case "Long"
                                                         DateTimePicker.Format = DateTimePickerFormat.Long
                                                         DateTimePicker.ShowUpDown = False
@@ -738,21 +737,21 @@ Partial Public Class Form1
                                                         DateTimePicker.Format = DateTimePickerFormat.Time
                                                         DateTimePicker.ShowUpDown = True
                                                 End Select
-                                                If IsDate(control.text) Then
-                                                    DateTimePicker.Value = DateValue(control.text)
+                                                If IsDate(fcontrol.text) Then
+                                                    DateTimePicker.Value = CDate(fcontrol.text)
                                                 End If
-                                                DateTimePicker.Size = New System.Drawing.Size(control.width, control.height)
+                                                DateTimePicker.Size = New System.Drawing.Size(fcontrol.width, fcontrol.height)
                                                 If DesignModeToolStripMenuItem.Checked Then
                                                     DateTimePicker.Enabled = True
                                                     DateTimePicker.Visible = True
                                                 Else
-                                                    DateTimePicker.Enabled = control.enabled
-                                                    DateTimePicker.Visible = control.visible
+                                                    DateTimePicker.Enabled = fcontrol.enabled
+                                                    DateTimePicker.Visible = fcontrol.visible
                                                 End If
 
-                                                DateTimePicker.TabIndex = control.tabIndex
-                                                If control.backgroundColor > "" Then
-                                                    DateTimePicker.BackColor = System.Drawing.ColorTranslator.FromHtml(control.backgroundColor)
+                                                DateTimePicker.TabIndex = fcontrol.tabIndex
+                                                If fcontrol.backgroundColor > "" Then
+                                                    DateTimePicker.BackColor = System.Drawing.ColorTranslator.FromHtml(fcontrol.backgroundColor)
                                                 End If
                                                 If fcontrol.foreColor > "" Then
                                                     DateTimePicker.ForeColor = System.Drawing.ColorTranslator.FromHtml(fcontrol.foreColor)
@@ -770,15 +769,15 @@ Partial Public Class Form1
                                                 AddHandler DateTimePicker.LostFocus, New EventHandler(AddressOf Object_LostFocus)
                                                 AddHandler DateTimePicker.MouseDown, New MouseEventHandler(AddressOf Object_MouseDown)
                                                 AddHandler DateTimePicker.MouseUp, New MouseEventHandler(AddressOf Object_MouseUp)
-                                                DateTimePicker.Location = New System.Drawing.Point(control.x, control.y)
+                                                DateTimePicker.Location = New System.Drawing.Point(fcontrol.x, fcontrol.y)
                                                 Panel.Controls.Add(DateTimePicker)
 
                                             Case "WebBrowser"
                                                 Dim WebBrowserPanel As Panel
                                                 If DesignModeToolStripMenuItem.Checked Then
                                                     WebBrowserPanel = New Panel
-                                                    WebBrowserPanel.Name = control.Name
-                                                    WebBrowserPanel.Size = New System.Drawing.Size(control.width, control.height)
+                                                    WebBrowserPanel.Name = fcontrol.Name
+                                                    WebBrowserPanel.Size = New System.Drawing.Size(fcontrol.width, fcontrol.height)
                                                     WebBrowserPanel.BorderStyle = BorderStyle.FixedSingle
                                                     WebBrowserPanel.BackColor = Color.Gray
                                                     WebBrowserPanel.Visible = True
@@ -788,48 +787,48 @@ Partial Public Class Form1
                                                     AddHandler WebBrowserPanel.KeyDown, New KeyEventHandler(AddressOf Object_KeyDown)
                                                     AddHandler WebBrowserPanel.MouseDown, New MouseEventHandler(AddressOf Object_MouseDown)
                                                     AddHandler WebBrowserPanel.MouseUp, New MouseEventHandler(AddressOf Object_MouseUp)
-                                                    WebBrowserPanel.Location = New System.Drawing.Point(control.x, control.y)
+                                                    WebBrowserPanel.Location = New System.Drawing.Point(fcontrol.x, fcontrol.y)
                                                     Panel.Controls.Add(WebBrowserPanel)
                                                 Else
                                                     Dim WebBrowser = New Microsoft.Web.WebView2.WinForms.WebView2
-                                                    WebBrowser.Name = control.Name
-                                                    WebBrowser.Size = New System.Drawing.Size(control.width, control.height)
-                                                    WebBrowser.Location = New System.Drawing.Point(control.x, control.y)
+                                                    WebBrowser.Name = fcontrol.Name
+                                                    WebBrowser.Size = New System.Drawing.Size(fcontrol.width, fcontrol.height)
+                                                    WebBrowser.Location = New System.Drawing.Point(fcontrol.x, fcontrol.y)
 
 
-                                                    If control.url Is Nothing Then
+                                                    If fcontrol.url Is Nothing Then
                                                     Else
-                                                        WebBrowser.Source = New Uri(control.url)
+                                                        WebBrowser.Source = New Uri(fcontrol.url)
                                                     End If
                                                     If DesignModeToolStripMenuItem.Checked Then
                                                         WebBrowser.Visible = True
                                                     Else
-                                                        WebBrowser.Visible = control.visible
+                                                        WebBrowser.Visible = fcontrol.visible
                                                     End If
-                                                    WebBrowser.Location = New System.Drawing.Point(control.x, control.y)
+                                                    WebBrowser.Location = New System.Drawing.Point(fcontrol.x, fcontrol.y)
                                                     Panel.Controls.Add(WebBrowser)
 
                                                 End If
                                             Case "ListView"
                                                 Dim ListView As New ListView
-                                                ListView.Name = control.Name
-                                                ListView.Size = New System.Drawing.Size(control.width, control.height)
+                                                ListView.Name = fcontrol.Name
+                                                ListView.Size = New System.Drawing.Size(fcontrol.width, fcontrol.height)
                                                 If DesignModeToolStripMenuItem.Checked Then
                                                     ListView.Enabled = True
                                                     ListView.Visible = True
                                                 Else
-                                                    ListView.Visible = control.visible
-                                                    ListView.Enabled = control.enabled
+                                                    ListView.Visible = fcontrol.visible
+                                                    ListView.Enabled = fcontrol.enabled
                                                 End If
-                                                If control.backgroundColor > "" Then
-                                                    ListView.BackColor = System.Drawing.ColorTranslator.FromHtml(control.backgroundColor)
+                                                If fcontrol.backgroundColor > "" Then
+                                                    ListView.BackColor = System.Drawing.ColorTranslator.FromHtml(fcontrol.backgroundColor)
                                                 End If
                                                 If fcontrol.foreColor > "" Then
                                                     ListView.ForeColor = System.Drawing.ColorTranslator.FromHtml(fcontrol.foreColor)
                                                 End If
                                                 ListView.View = View.Details
 
-                                                If control.columnHeadersVisible Then
+                                                If fcontrol.columnHeadersVisible Then
                                                     If DesignModeToolStripMenuItem.Checked Then
                                                         ListView.HeaderStyle = ColumnHeaderStyle.Clickable
                                                     Else
@@ -853,15 +852,15 @@ Partial Public Class Form1
                                                 AddHandler ListView.KeyDown, New KeyEventHandler(AddressOf Object_KeyDown)
                                                 AddHandler ListView.MouseDown, New MouseEventHandler(AddressOf Object_MouseDown)
                                                 AddHandler ListView.MouseUp, New MouseEventHandler(AddressOf Object_MouseUp)
-                                                If control.inControl = "" Then
-                                                    ListView.Location = New System.Drawing.Point(control.x, control.y)
+                                                If fcontrol.inControl = "" Then
+                                                    ListView.Location = New System.Drawing.Point(fcontrol.x, fcontrol.y)
 
                                                     LastActiveForm.Controls.Add(ListView)
 
                                                 Else
-                                                    ListView.Location = New System.Drawing.Point(control.x, control.y)
+                                                    ListView.Location = New System.Drawing.Point(fcontrol.x, fcontrol.y)
 
-                                                    GetControl(control.inControl, Nothing).Controls.Add(ListView)
+                                                    Panel.Controls.Add(ListView)
                                                 End If
 
                                                 ListView.TabStop = True
@@ -870,7 +869,7 @@ Partial Public Class Form1
                                                 Do
                                                     colIndex += 1
                                                     Dim found = False
-                                                    For Each column In control.controlColumns
+                                                    For Each column In fcontrol.controlColumns
                                                         If column.columnIndex = colIndex Then
                                                             found = True
                                                             Dim col As New ColumnHeader

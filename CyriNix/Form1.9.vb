@@ -453,9 +453,9 @@ Partial Public Class Form1
                             Case "Short" : NewObject.Format = DateTimePickerFormat.Short : NewObject.ShowUpDown = False
                             Case "Time" : NewObject.Format = DateTimePickerFormat.Time : NewObject.ShowUpDown = True
                         End Select
-                        ' DateValue keeps only the date part of the stored text. Text that is not
+                        ' The stored text sets the date and the time of day. Text that is not
                         ' a date leaves the picker's initial value.
-                        If IsDate(FC.text) Then NewObject.Value = DateValue(FC.text)
+                        If IsDate(FC.text) Then NewObject.Value = CDate(FC.text)
                         NewObject.Size = New Size(FC.width, FC.height)
                         If DesignModeToolStripMenuItem.Checked = True Then NewObject.Enabled = True : NewObject.Visible = True Else NewObject.Enabled = FC.enabled : NewObject.Visible = FC.visible
                         NewObject.TabIndex = FC.tabIndex

@@ -63,6 +63,8 @@ Public Class RunModeTests
                                          (2, 1, 'Globex', 0, 1, '2024-05-02 00:00:00', '', '{""City"":""Oslo"",""Insured"":false,""Fragile"":false,""ShipDate"":""2024-05-09T00:00:00""}');
              INSERT INTO RunOrderLines VALUES (1, 1, 1, 'Anvil', 2, '{""Size"":""L""}'), (2, 1, 1, 'Rocket skates', 1, '{""Size"":""S""}'), (3, 2, 1, 'Stapler', 10, '{""Size"":""S""}')")
         Picture("runlogo.png") : Picture("runpanel.png")
+        ' A last piece of a single byte, as the download reads 1000 at a time.
+        Using Served = File.Open(Path.Combine(Harness.Folder, "images", "runpanel.png"), FileMode.Open) : Served.SetLength(1001) : End Using
         Dim O = Function(Control As Class1.FormControl, Column As String) As Class1.FormControl
                     Control.dataModel = "RunOrders" : Control.dataColumn = Column : Return Control
                 End Function
@@ -78,6 +80,12 @@ Public Class RunModeTests
         Dim Panel = C("PanelList0-0", "Panel", 0, 0, 560, 60) : Panel.inControl = "PanelList0"
         Dim PanelLabel = C("PLCustomer", "Label", 70, 20) : PanelLabel.inControl = "PanelList0-0" : PanelLabel.dataColumn = "Customer"
         Dim PanelPicture = C("PLLogo", "PictureBox", 5, 5, 50, 50) : PanelPicture.inControl = "PanelList0-0" : PanelPicture.image = "runpanel.png"
+        Dim PanelMissing = C("PLMissing", "PictureBox", 60, 5, 20, 20) : PanelMissing.inControl = "PanelList0-0" : PanelMissing.image = "missing.png"
+        Dim PanelTime = C("PLTime", "DateTimePicker", 150, 5, 100, 26) : PanelTime.inControl = "PanelList0-0" : PanelTime.format = "Time" : PanelTime.text = "2024-03-15 13:47:00"
+        Dim PanelLines = C("PLLines", "ListView", 300, 5, 200, 50) : PanelLines.inControl = "PanelList0-0" : PanelLines.controlColumns.Add(Col("PLLinesItem", 0, "Item"))
+        Dim PanelCalendar = C("PLCalendar", "MonthCalendar", 600, 5, 230, 170) : PanelCalendar.inControl = "PanelList0-0"
+        Dim PanelSite = C("PLSite", "WebBrowser", 520, 5, 60, 50) : PanelSite.inControl = "PanelList0-0" : PanelSite.url = "https://www.example.com/row"
+        Dim ShipTime = C("ShipTime", "DateTimePicker", 220, 250, 100, 28) : ShipTime.format = "Time" : ShipTime.text = "2024-03-15 13:47:00"
         Dim Show = C("ShowButton", "Button", 200, 40, 90, 30) : Show.text = "Show" : Show.OnClick = "Form1.FillScreen(""RunOrders"", ""ID="" & Form1.GetControl(""OrderID"").Text)"
         Dim Logo = C("Logo", "PictureBox", 600, 40, 64, 64) : Logo.image = "runlogo.png"
         Dim Site = C("Site", "WebBrowser", 700, 200, 280, 60) : Site.url = "https://www.example.com/orders"
@@ -86,7 +94,8 @@ Public Class RunModeTests
                     O(C("Paid", "CheckBox", 10, 120), "Paid"), O(C("Rush", "ToggleSwitch", 200, 120, 50, 22), "Rush"),
                     O(C("ShipCity", "TextBox", 10, 150), "Shipping.City"), O(C("Insured", "CheckBox", 10, 190), "Shipping.Insured"),
                     O(C("Fragile", "ToggleSwitch", 200, 190, 50, 22), "Shipping.Fragile"), O(C("ShipCalendar", "MonthCalendar", 350, 40, 230, 170), "Shipping.ShipDate"),
-                    Picker, Logo, O(C("Notes", "HTMLEditor", 700, 40, 280, 120), "Notes"), Site, Grid, List, Tree, Flow, Panel, PanelLabel, PanelPicture)
+                    Picker, Logo, O(C("Notes", "HTMLEditor", 700, 40, 280, 120), "Notes"), Site, Grid, List, Tree, Flow, Panel, PanelLabel, PanelPicture,
+                    PanelMissing, PanelTime, PanelLines, PanelCalendar, PanelSite, ShipTime)
     End Function
 
     Private Shared Function Products() As Class1.Form
@@ -183,6 +192,7 @@ Public Class RunModeTests
         Assert.IsFalse(CType(Ctl("Rush"), CheckBox).Checked)
         ' A date with a time of day, as a save stores it.
         Assert.AreEqual(#3/15/2024 1:47:00 PM#, CType(Ctl("OrderPicker"), DateTimePicker).Value)
+        Assert.AreEqual(#3/15/2024 1:47:00 PM#, CType(Ctl("ShipTime"), DateTimePicker).Value)
         ' Obj.Field columns read the nested object, on every kind of control.
         Assert.AreEqual("Lyon", Ctl("ShipCity").Text)
         Assert.IsTrue(CType(Ctl("Insured"), CheckBox).Checked)
@@ -207,7 +217,15 @@ Public Class RunModeTests
         Dim Panel = Ctl("PanelList0").Controls.Cast(Of Control).Single()
         Assert.AreEqual("Acme", Panel.Controls("PLCustomer-1").Text)
         Assert.IsNotNull(CType(Panel.Controls("PLLogo-1"), PictureBox).Image)
-        Assert.IsTrue(File.Exists("c:\ralmeno\runpanel.png"))
+        Assert.AreEqual(1001, New FileInfo("c:\ralmeno\runpanel.png").Length)
+        ' A picture that can't be had leaves its box empty; the row's other controls are built
+        ' from their own definitions, in the row's panel.
+        Assert.IsNull(CType(Panel.Controls("PLMissing-1"), PictureBox).Image)
+        Dim RowTime As DateTimePicker = Panel.Controls("PLTime")
+        Assert.AreEqual({150, 100, #3/15/2024 1:47:00 PM#}, {RowTime.Left, RowTime.Width, RowTime.Value})
+        Assert.AreEqual("Item", CType(Panel.Controls("PLLines"), ListView).Columns(0).Text)
+        Assert.AreEqual(600, Panel.Controls("PLCalendar").Left)
+        Assert.AreEqual("https://www.example.com/row", CType(Panel.Controls("PLSite"), Microsoft.Web.WebView2.WinForms.WebView2).Source.ToString())
     End Sub
 
     <Test>
